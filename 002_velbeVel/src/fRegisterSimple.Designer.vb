@@ -1,0 +1,64 @@
+Partial Class fRegisterSimple
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grpRequestInfo As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txRQOrder As System.Windows.Forms.TextBox
+    Friend WithEvents cmdActivateTrial As System.Windows.Forms.Button
+    Friend WithEvents cmdTHaveKey As System.Windows.Forms.Button
+    Friend WithEvents cmdTClose As System.Windows.Forms.Button
+    Friend WithEvents cmdTEMail As System.Windows.Forms.Button
+    Friend WithEvents cmdTPhone As System.Windows.Forms.Button
+    Friend WithEvents grpOptionalInfo As System.Windows.Forms.GroupBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents txRQComments As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txRQLastName As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents txRQCompany As System.Windows.Forms.TextBox
+    Friend WithEvents txRQFirstName As System.Windows.Forms.TextBox
+    Friend WithEvents txRQEMail As System.Windows.Forms.TextBox
+    Friend WithEvents cmdTPrevious As System.Windows.Forms.Button
+    Friend WithEvents grpCurrentInfo As System.Windows.Forms.GroupBox
+    Friend WithEvents grpRequestType As System.Windows.Forms.GroupBox
+    Friend WithEvents optPro As System.Windows.Forms.RadioButton
+    Friend WithEvents optTrial As System.Windows.Forms.RadioButton
+    Friend WithEvents optTL As System.Windows.Forms.RadioButton
+    Friend WithEvents cmdCPRO As System.Windows.Forms.Button
+    Friend WithEvents cmdCTL As System.Windows.Forms.Button
+    Friend WithEvents cmdCTrial As System.Windows.Forms.Button
+    Friend WithEvents cmdCHaveKey As System.Windows.Forms.Button
+    Friend WithEvents cmdClose01 As System.Windows.Forms.Button
+    Friend WithEvents lblAppName As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents lblVMWare02 As System.Windows.Forms.Label
+    Friend WithEvents lblVMWare01 As System.Windows.Forms.Label
+    Friend WithEvents lblExpire02 As System.Windows.Forms.Label
+    Friend WithEvents lblTL02 As System.Windows.Forms.Label
+    Friend WithEvents lblLicenseLevel As System.Windows.Forms.Label
+    Friend WithEvents lblLicenseKey As System.Windows.Forms.Label
+    Friend WithEvents lblWorkstation As System.Windows.Forms.Label
+    Friend WithEvents lblSerialNo As System.Windows.Forms.Label
+    Friend WithEvents lblUserEMail As System.Windows.Forms.Label
+    Friend WithEvents lblUserName As System.Windows.Forms.Label
+    Friend WithEvents lblCompany As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents lblTL01 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblExpire01 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents sbarStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents sbarStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents sbarExMsg As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents grpHaveKey As System.Windows.Forms.GroupBox
+    Friend WithEvents grpRegisterLKeyInfo As System.Windows.Forms.GroupBox
+    Friend WithEvents lblTLSerial As System.Windows.Forms.Label
+    Friend WithEvents cmdRPaste As System.Windows.Forms.Button
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class fDefaults
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picHDrive As System.Windows.Forms.PictureBox
+    Friend WithEvents lbHDrive As System.Windows.Forms.Label
+    Friend WithEvents picSubFoldersCheck As System.Windows.Forms.PictureBox
+    Friend WithEvents lbSubFoldersInclude As System.Windows.Forms.Label
+    Friend WithEvents picCDVD As System.Windows.Forms.PictureBox
+    Friend WithEvents lbCDVD As System.Windows.Forms.Label
+    Friend WithEvents picRMedia As System.Windows.Forms.PictureBox
+    Friend WithEvents lbRMedia As System.Windows.Forms.Label
+    Friend WithEvents panDefaults01 As System.Windows.Forms.Panel
+    Friend WithEvents picSizeCustom As System.Windows.Forms.PictureBox
+    Friend WithEvents lbSizeCustom As System.Windows.Forms.Label
+    Friend WithEvents picSizeMid As System.Windows.Forms.PictureBox
+    Friend WithEvents lbSizeMid As System.Windows.Forms.Label
+    Friend WithEvents picSizeSmall As System.Windows.Forms.PictureBox
+    Friend WithEvents lbSizeSmall As System.Windows.Forms.Label
+    Friend WithEvents txCustomSize As System.Windows.Forms.TextBox
+    Friend WithEvents picSizeTiny As System.Windows.Forms.PictureBox
+    Friend WithEvents lbSizeTiny As System.Windows.Forms.Label
+    Friend WithEvents picPlusMinus As System.Windows.Forms.PictureBox
+    Friend WithEvents lstExtensions As System.Windows.Forms.ListBox
+    Friend WithEvents txAddExtension As System.Windows.Forms.TextBox
+    Friend WithEvents picHelpFixRatation As System.Windows.Forms.PictureBox
+    Friend WithEvents picFixRotation As System.Windows.Forms.PictureBox
+    Friend WithEvents picFilterByDate As System.Windows.Forms.PictureBox
+    Friend WithEvents lbFixRotation As System.Windows.Forms.Label
+    Friend WithEvents picReducePicSize As System.Windows.Forms.PictureBox
+    Friend WithEvents lbFilterByDate As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lbReducePicSize As System.Windows.Forms.Label
+    Friend WithEvents txMaxPicWidth As System.Windows.Forms.TextBox
+    Friend WithEvents lbUseFileDate As System.Windows.Forms.Label
+    Friend WithEvents lbUseTakenDate As System.Windows.Forms.Label
+    Friend WithEvents picTargetRoot As System.Windows.Forms.PictureBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txTargetRoot As System.Windows.Forms.TextBox
+    Friend WithEvents txEndDate As System.Windows.Forms.TextBox
+    Friend WithEvents picUseFileDate As System.Windows.Forms.PictureBox
+    Friend WithEvents txStartDate As System.Windows.Forms.TextBox
+    Friend WithEvents picUseTakenDate As System.Windows.Forms.PictureBox
+    Friend WithEvents dtpickEndDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpickStartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txSourcePath As System.Windows.Forms.TextBox
+    Friend WithEvents panDefaults02 As System.Windows.Forms.Panel
+    Friend WithEvents picTDateOverwrite As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelpAuthor As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelpTDate As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelpGPS As System.Windows.Forms.PictureBox
+    Friend WithEvents lbTDateOverwrite As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+End Class

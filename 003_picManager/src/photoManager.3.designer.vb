@@ -1,0 +1,55 @@
+Partial Class photoManager
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lstProcExt As System.Windows.Forms.ListView
+    Friend WithEvents hdProdInclude As System.Windows.Forms.ColumnHeader
+    Friend WithEvents hdProcExt As System.Windows.Forms.ColumnHeader
+    Friend WithEvents picUseFileDate As System.Windows.Forms.PictureBox
+    Friend WithEvents picUseTakenDate As System.Windows.Forms.PictureBox
+    Friend WithEvents lbEndDate As System.Windows.Forms.Label
+    Friend WithEvents lbStartDate As System.Windows.Forms.Label
+    Friend WithEvents txEndDate As System.Windows.Forms.TextBox
+    Friend WithEvents mnuDRangeContext As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuToday As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuThisWeek As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuThisMonth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txStartDate As System.Windows.Forms.TextBox
+    Friend WithEvents dtpickEndDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpickStartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lbUseFileDate As System.Windows.Forms.Label
+    Friend WithEvents lbUseTakenDate As System.Windows.Forms.Label
+    Friend WithEvents panSTabProcOpt03 As System.Windows.Forms.Panel
+    Friend WithEvents lbStab03 As System.Windows.Forms.Label
+    Friend WithEvents panPhotoArea As System.Windows.Forms.Panel
+    Friend WithEvents lbMinSize As System.Windows.Forms.Label
+    Friend WithEvents lbSrch01 As System.Windows.Forms.Label
+    Friend WithEvents picRefreshSearch As System.Windows.Forms.PictureBox
+    Friend WithEvents lbStab02 As System.Windows.Forms.Label
+    Friend WithEvents picProcessChecked As System.Windows.Forms.PictureBox
+    Friend WithEvents panProcPanel01 As System.Windows.Forms.Panel
+    Friend WithEvents picFixRotation As System.Windows.Forms.PictureBox
+    Friend WithEvents lbFixRotation As System.Windows.Forms.Label
+    Friend WithEvents picTargetRoot As System.Windows.Forms.PictureBox
+    Friend WithEvents lbTargetRoot As System.Windows.Forms.Label
+    Friend WithEvents txTargetRoot As System.Windows.Forms.TextBox
+    Friend WithEvents picFilterByDate As System.Windows.Forms.PictureBox
+    Friend WithEvents panImageToolsVertical As System.Windows.Forms.Panel
+    Friend WithEvents picDateTaken As System.Windows.Forms.PictureBox
+    Friend WithEvents picRotateLeft As System.Windows.Forms.PictureBox
+    Friend WithEvents picRotateRight As System.Windows.Forms.PictureBox
+    Friend WithEvents picWatermark As System.Windows.Forms.PictureBox
+    Friend WithEvents picTitle As System.Windows.Forms.PictureBox
+    Friend WithEvents picAuthor As System.Windows.Forms.PictureBox
+    Friend WithEvents lbMaxLongEdge As System.Windows.Forms.Label
+    Friend WithEvents txMaxPicWidth As System.Windows.Forms.TextBox
+    Friend WithEvents picReducePicSize As System.Windows.Forms.PictureBox
+    Friend WithEvents lbReducePicSize As System.Windows.Forms.Label
+    Friend WithEvents panProcPanel02 As System.Windows.Forms.Panel
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents cmbDays As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents cmbHours As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbSeconds As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+End Class
