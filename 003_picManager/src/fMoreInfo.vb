@@ -55,6 +55,18 @@ Public Class fMoreInfo
     End Sub
 
 
+    Private Sub lbDragBar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Try
+            If e.Button = MouseButtons.Left Then
+                bDrag = True
+                pntMStart = lbDragBar.PointToScreen(New Point(e.X, e.Y))
+                pntFStart = Me.Location
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
     Private Sub lbDragBar_MouseMove(ByVal sender As System.Object, _
                                     ByVal e As System.Windows.Forms.MouseEventArgs) _
                                     Handles lbDragBar.MouseMove

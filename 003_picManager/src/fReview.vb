@@ -801,6 +801,18 @@ Public Class fReview
   ''' coordinates. Example: a drag started at cursor (500,300) with the form at (200,100) puts the
   ''' form at (230,90) when the cursor reaches (530,290).
   ''' </summary>
+  Private Sub lbDragBar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Try
+      If e.Button = MouseButtons.Left Then
+        bDrag = True
+        pntMStart = lbDragBar.PointToScreen(New Point(e.X, e.Y))
+        pntFStart = Me.Location
+      End If
+    Catch ex As Exception
+
+    End Try
+  End Sub
+
   Private Sub lbDragBar_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseMove
     Try
       If bDrag Then

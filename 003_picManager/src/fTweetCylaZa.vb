@@ -26,6 +26,18 @@ Public Class fTweetCylaZa
 
 
 
+    Private Sub lbDragBar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseDown
+        Try
+            If e.Button = MouseButtons.Left Then
+                bDrag = True
+                pntMStart = lbDragBar.PointToScreen(New Point(e.X, e.Y))
+                pntFStart = Me.Location
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
     Private Sub lbDragBar_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lbDragBar.MouseMove
         Try
             If bDrag Then

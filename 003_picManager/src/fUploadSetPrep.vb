@@ -163,6 +163,18 @@ Public Class fUploadSetPrep
     ''' screen X 500 with Left 300, mouse now at 540, gives Left 340. Screen coordinates are used
     ''' because the label moves with the form.
     ''' </summary>
+    Private Sub lbDragBar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Try
+            If e.Button = MouseButtons.Left Then
+                bDrag = True
+                pntMStart = lbDragBar.PointToScreen(New Point(e.X, e.Y))
+                pntFStart = Me.Location
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
     Private Sub lbDragBar_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseMove
         If bDrag Then
             Try

@@ -10,8 +10,6 @@ Partial Public Class photoManager
     Inherits System.Windows.Forms.Form
 
 #Region "Private MISC Declarations Region"
-    Friend ConfigOptions As clsConfigOptions
-    Friend ProcessingOptions As clsConfigOptions
 #End Region
 
 #Region "Private TOOLTIPS Declarations Region"

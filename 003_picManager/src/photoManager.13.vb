@@ -3,7 +3,6 @@ Partial Public Class photoManager
     Inherits System.Windows.Forms.Form
 
 #Region "Class level Variables"
-    Friend Property ProcessingOptions As helperClasses.clsConfigOptions
 #End Region
 
 #Region "Title, Description Tab Events"

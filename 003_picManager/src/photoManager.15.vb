@@ -5,12 +5,6 @@ Partial Public Class photoManager
 
     'SUPPLEMENTAL APPLICATION DECLARATIONS 
 
-    Public Property DefaultOptions As clsConfigOptions
-    ''' <summary>
-    ''' Keyed by the lower-cased original full path of each deleted photo.
-    ''' </summary>
-    Public Property DeletedPhotos As Dictionary(Of String, clsDeletedPic)
-    Friend Property ProcessingOptions As clsConfigOptions
 
 #Region "Synch Operations"
 

@@ -295,8 +295,6 @@ Partial Public Class photoManager
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub picHelp_Click(sender As Object, e As EventArgs) Handles picHelp.MouseClick
-    End Sub
     Private Sub ActivateApp()
         Try
             Me.Cursor = Cursors.WaitCursor

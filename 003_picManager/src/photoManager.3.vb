@@ -112,6 +112,9 @@ Partial Public Class photoManager
         End Set
     End Property
 
+    ''' <summary>
+    ''' Keyed by the lower-cased original full path of each deleted photo.
+    ''' </summary>
     Public Property DeletedPhotos() As Generic.Dictionary(Of String, clsDeletedPic)
         Get
             If IsNothing(cDeletes) Then
@@ -523,6 +526,18 @@ Partial Public Class photoManager
 #End Region
 
 #Region ""
+
+    Private Sub lbDragBar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseDown
+        Try
+            If e.Button = MouseButtons.Left Then
+                bDrag = True
+                pntMStart = lbDragBar.PointToScreen(New Point(e.X, e.Y))
+                pntFStart = Me.Location
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
 
     Private Sub lbDragBar_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseMove
         Try
