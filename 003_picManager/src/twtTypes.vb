@@ -345,7 +345,7 @@ Public Class twtTweetWord
                 Dim iURL As String
                 Dim oWClient As New System.Net.WebClient
                 Dim sTmpl As String = ""
-                iURL = "http://api.bit.ly/shorten?version=2.0.1&longUrl=" & sLink & "&login=YOUR_BITLY_LOGIN&apiKey=YOUR_BITLY_API_KEY"
+                iURL = System.Configuration.ConfigurationManager.AppSettings("BitlyApiAddress") & "shorten?version=2.0.1&longUrl=" & sLink & "&login=YOUR_BITLY_LOGIN&apiKey=YOUR_BITLY_API_KEY"
                 sTmpl = oWClient.DownloadString(iURL)
                 Dim oBRsp As New bitlyResponse(CObj(sTmpl))
 
