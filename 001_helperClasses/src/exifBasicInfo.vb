@@ -1,4 +1,7 @@
+Imports System.Drawing
 Imports System.IO
+Imports ExifUtils.Exif
+Imports ExifUtils.Exif.IO
 Imports System.Runtime.Serialization.Formatters.Binary
 
 Namespace Global.EXIF_Helper
@@ -141,6 +144,13 @@ Namespace Global.EXIF_Helper
                 lStampLength = oFInfo.Length
                 dFileDate = If(oFInfo.CreationTime < oFInfo.LastWriteTime, oFInfo.CreationTime, oFInfo.LastWriteTime)
                 iImageType = GetImageType(sPath)
+                iSupportType = If(iImageType >= exImageType.JPEG AndAlso iImageType <= exImageType.TIFF, clsExifTools.EXIFSupport.ImageMagick, clsExifTools.EXIFSupport.NotSupported)
+                Dim cProps As ExifPropertyCollection = ExifReader.GetExifData(sPath)
+                dTakenDate = clsEXIFHelper.ExifDate(cProps(ExifTag.DateTimeOriginal).Value)
+                sAuthor = If(cProps(ExifTag.Artist).Value, "").ToString
+                iExifOrientation = If(IsNothing(cProps(ExifTag.Orientation).Value), 0, CInt(cProps(ExifTag.Orientation).Value))
+                Dim oSize As Size = clsEXIFHelper.HeaderSize(sPath, iImageType)
+                iPhysicalOrientation = If(oSize.Height > oSize.Width, 2, 1)
             Catch ex As Exception
             End Try
         End Sub
