@@ -829,7 +829,7 @@ Public Class fGridView
             ' file to validate comes from the list's first selected row.
             If Not IsNothing(photoManager.trvSourceFiles.SelectedNode) AndAlso _
                     Not IsNothing(photoManager.trvSourceFiles.SelectedNode.Tag) AndAlso _
-                    DirectCast(photoManager.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = tvNodeType.cPtPic Then
+                    DirectCast(photoManager.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
 
                 If Not photoManager.ValidateFile(lstPicList.SelectedItems(0).Name) Then Throw New ApplicationException("File selection validation failed (738)")
 
@@ -1139,7 +1139,7 @@ Public Class fGridView
             ' images below use the same test.
             If Not IsNothing(photoManager.trvSourceFiles.SelectedNode) AndAlso _
                     Not IsNothing(photoManager.trvSourceFiles.SelectedNode.Tag) AndAlso _
-                    DirectCast(photoManager.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = tvNodeType.cPtPic Then
+                    DirectCast(photoManager.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 If Not photoManager.ValidateFile(photoManager.trvSourceFiles.SelectedNode.Name) Then Throw New ApplicationException("File Validation Failed (952).")
                 Dim fAuth As New fAuthor
                 fAuth.lbCurrentAuthor.Text = DirectCast(photoManager.picPhoto.Tag, clsExtendedInfo).Author
@@ -1183,7 +1183,7 @@ Public Class fGridView
         Try
             If Not IsNothing(photoManager.trvSourceFiles.SelectedNode) AndAlso _
                 Not IsNothing(photoManager.trvSourceFiles.SelectedNode.Tag) AndAlso _
-                DirectCast(photoManager.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = tvNodeType.cPtPic Then
+                DirectCast(photoManager.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
 
                 Dim picBox As PictureBox = sender
                 picBox.Image = My.Resources.btnAuthor30_MClick
@@ -1197,7 +1197,7 @@ Public Class fGridView
         Try
             If Not IsNothing(photoManager.trvSourceFiles.SelectedNode) AndAlso _
             Not IsNothing(photoManager.trvSourceFiles.SelectedNode.Tag) AndAlso _
-            DirectCast(photoManager.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = tvNodeType.cPtPic Then
+            DirectCast(photoManager.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
 
                 Dim picBox As PictureBox = sender
                 picBox.Image = My.Resources.btnAuthor30_MOver

@@ -764,13 +764,13 @@ Partial Public Class photoManager
             For Each tNode As TreeNode In tRoot.Nodes
                 If Not IsNothing(tNode.Tag) Then
                     tClsTag = CType(tNode.Tag, clsTrvTag)
-                    If tClsTag.NodeType = NodeType.SubRoot Then
+                    If tClsTag.NodeType = clsTrvTag.TYPE_FOLDER Then
                         tNodes.AddRange(getFileNodes(tNode, bChecked))
-                    ElseIf tClsTag.NodeType = NodeType.File Then
+                    ElseIf tClsTag.NodeType = clsTrvTag.TYPE_FILE Then
                         If bChecked Then
                             ' The checked test reads NodeState from the tag, not TreeNode.Checked,
                             ' so the tag must be kept in step with the tree's checkboxes.
-                            If tClsTag.NodeState = FileChk.Checked Then tNodes.Add(tNode.Name)
+                            If tClsTag.NodeState = clsTrvTag.STATE_CHECKED Then tNodes.Add(tNode.Name)
                         Else
                             tNodes.Add(tNode.Name)
                         End If

@@ -34,7 +34,7 @@ Partial Public Class photoManager
                     ' icon is at x = 32 and the box at x = 48.
                     Dim NodechkBoxStart As Integer = 16 + (16 * e.Node.Level)
                     Dim boicoStart As Integer = 0 + (16 * e.Node.Level)
-                    If IsNothing(e.Node.Tag) OrElse CType(e.Node.Tag, clsTrvTag).NodeType <> enumNodeType.PhotoFile Then
+                    If IsNothing(e.Node.Tag) OrElse CType(e.Node.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then
                         'it's a Folder
                         If e.Node.Nodes.Count <> 0 Then 'node has Children 
                             If e.Node.IsExpanded Then
@@ -69,7 +69,7 @@ Partial Public Class photoManager
                     e.Graphics.FillRectangle(francBrush, e.Bounds)
                     Dim NodechkBoxStart As Integer = 16 + (16 * e.Node.Level)
                     Dim boicoStart As Integer = 0 + (16 * e.Node.Level)
-                    If tagNode.NodeType <> enumNodeType.PhotoFile Then
+                    If tagNode.NodeType <> clsTrvTag.TYPE_FILE Then
                         If e.Node.Nodes.Count <> 0 Then 'node has Children 
                             If e.Node.IsExpanded Then
                                 'draw a minus
@@ -93,7 +93,7 @@ Partial Public Class photoManager
                         Case 3
                             e.Graphics.DrawImage(My.Resources.chkBox18NotSure, New Rectangle(NodechkBoxStart, e.Bounds.Y + 1, 16, 16))
                     End Select
-                    If tagNode.NodeType = enumNodeType.PhotoFile Then
+                    If tagNode.NodeType = clsTrvTag.TYPE_FILE Then
                         ' In the unselected state photo names are teal and folder names are slate
                         ' grey.
                         e.Graphics.DrawString(e.Node.Text, e.Node.TreeView.Font, Brushes.Teal, nodeBound.Left + 7, nodeBound.Top + 1)
@@ -232,7 +232,7 @@ Partial Public Class photoManager
     Private Sub picFullScreen_Click(sender As Object, e As EventArgs) Handles picFullScreen.Click
         Try
             If Not IsNothing(trvSourceFiles.SelectedNode) Then
-                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = enumNodeType.PhotoFile Then
+                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                     ' The node Name holds the photo's full file path.
                     ShowFullScreen(trvSourceFiles.SelectedNode.Name, True)
                 End If
@@ -276,7 +276,7 @@ Partial Public Class photoManager
     Private Sub picFullScreen_MouseDown(sender As Object, e As MouseEventArgs) Handles picFullScreen.MouseDown
         Try
             If Not IsNothing(trvSourceFiles.SelectedNode) Then
-                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = enumNodeType.PhotoFile Then
+                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                     picFullScreen.Image = My.Resources.bntFullScreen30MClick
                 End If
             End If
@@ -289,7 +289,7 @@ Partial Public Class photoManager
     Private Sub picFullScreen_MouseEnter(sender As Object, e As EventArgs) Handles picFullScreen.MouseEnter
         Try
             If Not IsNothing(trvSourceFiles.SelectedNode) Then
-                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = enumNodeType.PhotoFile Then
+                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                     picFullScreen.Image = My.Resources.bntFullScreen30MOver
                 End If
             End If
@@ -302,7 +302,7 @@ Partial Public Class photoManager
     Private Sub picFullScreen_MouseLeave(sender As Object, e As EventArgs) Handles picFullScreen.MouseLeave
         Try
             If Not IsNothing(trvSourceFiles.SelectedNode) Then
-                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = enumNodeType.PhotoFile Then
+                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                     picFullScreen.Image = My.Resources.bntFullScreen30
                 End If
             End If
@@ -576,7 +576,7 @@ Partial Public Class photoManager
             ' selected.
             If ConfigOptions.ShowBorwsedPhoto AndAlso Not IsNothing(trvSourceFiles.SelectedNode) _
                                 AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) _
-                                AndAlso CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = enumNodeType.PhotoFile Then
+                                AndAlso CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim pic As PictureBox = CType(sender, PictureBox)
                 pic.Image = My.Resources.bntRotateLeft30
                 Dim sFilePath As String = trvSourceFiles.SelectedNode.Name
