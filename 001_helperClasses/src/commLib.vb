@@ -21,6 +21,13 @@ Public Class commLib
 	Public Const prREG_USERS As Int32 = &H616   '1558
     Public Const prREG_CURRENT_CONFIG As Int32 = &H620  '1568
 
+    ''' <summary>
+    ''' The hive codes above under the names the program uses.
+    ''' </summary>
+    Public Enum HKEY As Int32
+        HKEY_LOCAL_MACHINE = prREG_LOCAL_MACHINE
+    End Enum
+
 
     Public Shared Function RegValueWrite(ByVal iHive As Int32, ByVal sKeyPath As String, ByVal sValueName As String, ByVal sValue As String, ByVal bIs64 As Boolean) As Boolean
         Try
