@@ -166,16 +166,14 @@ Public Class commLib
             ' The suffix is written with at least three digits and no dot is added, so sExt must
             ' carry its own dot. For example, folder "C:\out", base "img" and ext ".jpg" give
             ' "C:\out\img000.jpg", then "img001.jpg", and suffix 1000 gives "img1000.jpg".
-            l_RetVal = sFolder + "\" + sBaseName + iNumberSuffix.ToString("000") + sExt
+            l_RetVal = Path.Combine(sFolder, sBaseName + iNumberSuffix.ToString("000") + sExt)
             While File.Exists(l_RetVal)
                 iNumberSuffix += 1
-                l_RetVal = sFolder + "\" + sBaseName + iNumberSuffix.ToString("000") + sExt
+                l_RetVal = Path.Combine(sFolder, sBaseName + iNumberSuffix.ToString("000") + sExt)
                 ' The limit is checked before the new name is tested, so when every name from 000
                 ' through 10000 exists the method throws instead of returning suffix 10001.
                 If iNumberSuffix > 10000 Then Throw New ApplicationException("File Name Suffix Exeeded 10,000 (506)")
             End While
-            ' Collapses the doubled separator that appears when sFolder already ends in a
-            ' backslash.
             Return l_RetVal.Replace("\\", "\")
         Catch ex As Exception
             Throw ex
