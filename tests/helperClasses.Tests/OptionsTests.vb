@@ -3,17 +3,6 @@ Imports System.IO
 Imports Xunit
 
 Public Class OptionsTests
-    Implements IDisposable
-
-    Private ReadOnly sDir As String = Path.Combine(Path.GetTempPath(), "hcOptions" & Guid.NewGuid.ToString("N"))
-
-    Public Sub New()
-        Directory.CreateDirectory(sDir)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(sDir, True)
-    End Sub
 
     ' --- defaults file and copies ---
 
@@ -31,25 +20,29 @@ Public Class OptionsTests
             .Sharing.TargetFolder = "/photos/share"
             .ProcessingExtensionList.Add(".jpg", New ProcExtension("*.jpg", False))
         End With
-        Dim sPath As String = Path.Combine(sDir, "datDefaults.bin")
-        Assert.True(clsConfigOptions.SerializeOptions(oSaved, sPath))
+        Dim sPath As String = Path.Combine(Path.GetTempPath(), "datDefaults" & Guid.NewGuid.ToString("N") & ".bin")
+        Try
+            Assert.True(clsConfigOptions.SerializeOptions(oSaved, sPath))
 
-        Dim oLoaded As clsConfigOptions = clsConfigOptions.DeSerializeOptions(sPath)
-        With oLoaded
-            Assert.Equal("/photos/out", .TargetFolder)
-            Assert.Equal(1600, .MaxLongEdge)
-            Assert.Equal({"*.png"}, .FileSearchOptions.Extensions)
-            Assert.Equal("(c) [^A]", .WatermarkOptions.CustomText)
-            Assert.Equal(Color.Red.ToArgb, .WatermarkOptions.FontColor.ToArgb)
-            Assert.Equal(FontStyle.Italic, .WatermarkOptions.fntFont.Style)
-            Assert.Equal("Ann", .EXIFOptions.Author)
-            Assert.Equal("/photos/share", .Sharing.TargetFolder)
-            ' Path.GetExtension of "IMG.JPG" still finds the entry.
-            Assert.False(.ProcessingExtensionList(".JPG").Selected)
-        End With
+            Dim oLoaded As clsConfigOptions = clsConfigOptions.DeSerializeOptions(sPath)
+            With oLoaded
+                Assert.Equal("/photos/out", .TargetFolder)
+                Assert.Equal(1600, .MaxLongEdge)
+                Assert.Equal({"*.png"}, .FileSearchOptions.Extensions)
+                Assert.Equal("(c) [^A]", .WatermarkOptions.CustomText)
+                Assert.Equal(Color.Red.ToArgb, .WatermarkOptions.FontColor.ToArgb)
+                Assert.Equal(FontStyle.Italic, .WatermarkOptions.fntFont.Style)
+                Assert.Equal("Ann", .EXIFOptions.Author)
+                Assert.Equal("/photos/share", .Sharing.TargetFolder)
+                ' Path.GetExtension of "IMG.JPG" still finds the entry.
+                Assert.False(.ProcessingExtensionList(".JPG").Selected)
+            End With
 
-        File.WriteAllBytes(sPath, New Byte() {1, 2, 3, 4, 5})
-        Assert.ThrowsAny(Of Exception)(Function() clsConfigOptions.DeSerializeOptions(sPath))
+            File.WriteAllBytes(sPath, New Byte() {1, 2, 3, 4, 5})
+            Assert.ThrowsAny(Of Exception)(Function() clsConfigOptions.DeSerializeOptions(sPath))
+        Finally
+            File.Delete(sPath)
+        End Try
     End Sub
 
     <Fact>
