@@ -1,0 +1,57 @@
+Public Class fDateOffsetCalc
+
+    Dim bDrag As Boolean = False, pntMStart As Point, pntFStart As Point
+
+    ''' <summary>
+    ''' The four boxes hold true time - camera time, so adding them to a camera date gives the true date.
+    ''' </summary>
+    Private Sub dtpicDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpicNowDate.ValueChanged, dtpicCameraDate.ValueChanged
+        Try
+            Dim tsOffset As TimeSpan = dtpicNowDate.Value.Subtract(dtpicCameraDate.Value)
+            txDays.Text = tsOffset.Days.ToString
+            txHours.Text = tsOffset.Hours.ToString
+            txMinutes.Text = tsOffset.Minutes.ToString
+            txSeconds.Text = tsOffset.Seconds.ToString
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub picOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picOK.Click
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    Private Sub picCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picCancel.Click, picClose.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    End Sub
+
+#Region "drag functions"
+    Private Sub lbDragBar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseDown
+        Try
+            If e.Button = Windows.Forms.MouseButtons.Left Then
+                ' Both points are in screen coordinates, as MouseMove measures from them.
+                bDrag = True
+                pntMStart = lbDragBar.PointToScreen(e.Location)
+                pntFStart = Me.Location
+            End If
+        Catch ex As Exception
+            bDrag = False
+        End Try
+    End Sub
+
+    Private Sub lbDragBar_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseMove
+        Try
+            If bDrag Then
+                Dim pntM As Point = lbDragBar.PointToScreen(e.Location)
+                Me.Left = pntFStart.X + (pntM.X - pntMStart.X)
+                Me.Top = pntFStart.Y + (pntM.Y - pntMStart.Y)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub lbDragBar_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseUp
+        bDrag = False
+    End Sub
+#End Region
+
+End Class
