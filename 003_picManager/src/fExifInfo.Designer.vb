@@ -115,7 +115,7 @@ Partial Class fExifInfo
         Me.BackColor = System.Drawing.Color.DimGray
         Me.BackgroundImage = My.Resources.Resources.fExifInfo
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.ClientSize = New System.Drawing.Size(540, 500)
+        Me.ClientSize = New System.Drawing.Size(540, 470)
         Me.Controls.Add(Me.picSave)
         Me.Controls.Add(Me.txValue)
         Me.Controls.Add(Me.lstExif)

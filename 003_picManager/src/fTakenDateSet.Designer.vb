@@ -135,7 +135,7 @@ Partial Class fTakenDateSet
         Me.chkOffset.Name = "chkOffset"
         Me.chkOffset.Size = New System.Drawing.Size(140, 21)
         Me.chkOffset.TabIndex = 7
-        Me.chkOffset.Text = "Offset (d / h / m / s):"
+        Me.chkOffset.Text = "Offset (d/h/m/s):"
         Me.chkOffset.UseVisualStyleBackColor = False
         '
         'txDays
