@@ -222,7 +222,7 @@ Partial Class fSingleWatermark
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "fSingleWatermark"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "fSingleWatermark"
         CType(Me.picClose, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.trackOpacity, System.ComponentModel.ISupportInitialize).EndInit()

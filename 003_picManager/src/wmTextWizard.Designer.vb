@@ -195,7 +195,7 @@ Partial Class wmTextWizard
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "wmTextWizard"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "wmTextWizard"
         CType(Me.picClose, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picOK, System.ComponentModel.ISupportInitialize).EndInit()
