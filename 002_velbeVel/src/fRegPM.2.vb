@@ -2,6 +2,17 @@ Partial Public Class fRegPM
     Inherits System.Windows.Forms.Form
 
     ' **** dragging form *****
+    Private Sub lbDragBar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseDown
+        Try
+            ' Where the drag starts, in screen coordinates, and where the form was then.
+            pntMStart = lbDragBar.PointToScreen(New Point(e.X, e.Y))
+            pntFStart = Me.Location
+            bDrag = True
+        Catch ex As Exception
+            bDrag = False
+        End Try
+    End Sub
+
     Private Sub lbDragBar_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseMove
         Try
             If bDrag = True Then

@@ -427,9 +427,6 @@ Partial Public Class fRegisterSimple
         Catch oExcept As Exception
             MsgBox(oExcept.Message)
             sbarExMsg.Text = oExcept.Message
-            ' The message is shown and written to the status bar, then the exception is raised
-            ' again to the caller of the click handler.
-            Throw oExcept
         End Try
     End Sub
 

@@ -304,6 +304,16 @@ Partial Public Class fRegisterSimple
 
     End Sub
 
+    Private Sub lbDragBar_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseDown
+        Try
+            pntMStart = lbDragBar.PointToScreen(New Point(e.X, e.Y))
+            pntFStart = Me.Location
+            bDrag = True
+        Catch ex As Exception
+            bDrag = False
+        End Try
+    End Sub
+
     Private Sub lbDragBar_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lbDragBar.MouseMove
         Try
             If bDrag = True Then

@@ -15,7 +15,7 @@ Public Class fTxtMsg
             dlgSave.FileName = sSaveFileName
             dlgSave.Filter = "Text files (*.txt)|*.txt|All files (*.*)|*.*"
             If dlgSave.ShowDialog(Me) = DialogResult.OK Then
-                IO.File.WriteAllText(dlgSave.FileName, txtMessage.Text.Substring(iRegStart).Replace(vbLf, vbCrLf))
+                IO.File.WriteAllText(dlgSave.FileName, txtMessage.Text.Substring(iRegStart))
             End If
             dlgSave.Dispose()
         Catch ex As Exception
