@@ -16,6 +16,7 @@ Public MustInherit Class DialogTestBase
     ''' <summary>What PM saves; the same path string the dialog builds.</summary>
     Protected Shared ReadOnly sUInfo As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\cylaZa\UInfo.bin"
     Private ReadOnly sUInfoKept As String = Nothing
+    Private ReadOnly bUInfoDir As Boolean
 
     Private Shared ReadOnly sOpenDir As String = Path.Combine(Path.GetTempPath(), "vvt-xdg-" & Process.GetCurrentProcess.Id)
     Protected Shared ReadOnly sOpenLog As String = Path.Combine(sOpenDir, "opened.log")
@@ -33,6 +34,7 @@ Public MustInherit Class DialogTestBase
         sAppPath = Path.Combine(sRoot, "app")
         Directory.CreateDirectory(sAppPath)
         helperClasses.commLib.RegKeyCreate(helperClasses.commLib.prREG_LOCAL_MACHINE, sRegPath, Environment.Is64BitOperatingSystem)
+        bUInfoDir = Directory.Exists(Path.GetDirectoryName(sUInfo.Replace("\", "/")))
         If File.Exists(sUInfo) Then
             sUInfoKept = File.ReadAllText(sUInfo)
             File.Delete(sUInfo)
@@ -43,6 +45,7 @@ Public MustInherit Class DialogTestBase
     Public Sub Dispose() Implements IDisposable.Dispose
         If File.Exists(sUInfo) Then File.Delete(sUInfo)
         If sUInfoKept IsNot Nothing Then File.WriteAllText(sUInfo, sUInfoKept)
+        If Not bUInfoDir AndAlso Directory.Exists(Path.GetDirectoryName(sUInfo.Replace("\", "/"))) Then Directory.Delete(Path.GetDirectoryName(sUInfo.Replace("\", "/")))
         Directory.Delete(sRoot, True)
         Dim oKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, If(Environment.Is64BitOperatingSystem, Microsoft.Win32.RegistryView.Registry64, Microsoft.Win32.RegistryView.Registry32))
         oKey.DeleteSubKeyTree(sRegPath, False)
@@ -76,12 +79,15 @@ Public MustInherit Class DialogTestBase
                     Next
                 End Try
             End Sub
+        oPostedFault = Nothing
         oTimer.Start()
         Try
             oStart()
         Finally
             oTimer.Dispose()
         End Try
+        ' An exception that escaped a posted click (a handler that throws) fails the test too.
+        oFault = If(oFault, oPostedFault)
         If oFault IsNot Nothing Then Throw New Exception(oFault.Message, oFault)
         Assert.Equal(aSteps.Length, iStep)
     End Sub
@@ -116,9 +122,17 @@ Public MustInherit Class DialogTestBase
                End Function
     End Function
 
+    Private Shared oPostedFault As Exception
+
     ''' <summary>Posts an action to the message loop, for one that opens a modal window.</summary>
     Protected Shared Sub Later(f As Form, oAct As Action)
-        f.BeginInvoke(oAct)
+        f.BeginInvoke(Sub()
+                          Try
+                              oAct()
+                          Catch ex As Exception
+                              oPostedFault = If(oPostedFault, ex)
+                          End Try
+                      End Sub)
     End Sub
 
     ''' <summary>Raises a control's event as a user's click or mouse action does.</summary>
