@@ -12,27 +12,19 @@ Public Class License
         Try
             Dim oLic As New clsVelbeVel(sRegPath, sAppPath, sAppName, sAppCode)
             Dim dlgResult As DialogResult = DialogResult.Abort
+            Dim fReg As Form
             If iVariant = 0 Then
-                Dim fReg As New fRegPM
-                fReg.sAppPath = sAppPath
-                fReg.sAppName = sAppName
-                fReg.sUIAppCode = sAppCode.ToUpper
-                fReg.bAllowTrial = bAllowTrial
-                fReg.iVariant = iVariant
-                fReg.Initialize(oLic)
-                If fReg.DialogResult <> DialogResult.Abort Then dlgResult = fReg.ShowDialog()
-                fReg.Dispose()
+                Dim fPM As New fRegPM With {.sAppPath = sAppPath, .sAppName = sAppName, .sUIAppCode = sAppCode.ToUpper, .bAllowTrial = bAllowTrial, .iVariant = iVariant}
+                fPM.Initialize(oLic)
+                fReg = fPM
             Else
-                Dim fReg As New fRegisterSimple
-                fReg.sAppPath = sAppPath
-                fReg.sAppName = sAppName
-                fReg.sUIAppCode = sAppCode.ToUpper
-                fReg.bAllowTrial = bAllowTrial
-                fReg.iVariant = iVariant
-                fReg.Initialize(oLic)
-                If fReg.DialogResult <> DialogResult.Abort Then dlgResult = fReg.ShowDialog()
-                fReg.Dispose()
+                Dim fRS As New fRegisterSimple With {.sAppPath = sAppPath, .sAppName = sAppName, .sUIAppCode = sAppCode.ToUpper, .bAllowTrial = bAllowTrial, .iVariant = iVariant}
+                fRS.Initialize(oLic)
+                fReg = fRS
             End If
+            ' Initialize sets Abort when the licence can't be shown.
+            If fReg.DialogResult <> DialogResult.Abort Then dlgResult = fReg.ShowDialog()
+            fReg.Dispose()
             Return dlgResult
         Catch ex As Exception
             Throw New ApplicationException(ex.Message & " (881)")

@@ -25,18 +25,19 @@ Public Class LicenceDialogTests
     Public Sub BothDialogsShowTheStoredLicenceAsDemo()
         helperClasses.commLib.RegValueWrite(helperClasses.commLib.prREG_LOCAL_MACHINE, sRegPath, "License Key", "ABCDEF-12301DW-ABCD-12345678", Environment.Is64BitOperatingSystem)
         WriteSettingBINFile(sUInfo, Details("company name", "Stored Co", "first name", "Ann", "last name", "Lee", "email", "ann@example.com"), "="c)
+        Dim oShown As Action(Of Form) =
+            Sub(f) Assert.Equal({"DEMO", "picTest", "Stored Co", "Ann Lee", "ann@example.com", "N/A", "N/A", "ABCDEF-12301DW-ABCD-12345678"},
+                                {"lblLicenseLevel", "lblAppName", "lblCompany", "lblUserName", "lblUserEMail", "lblSerialNo", "lblWorkstation", "lblLicenseKey"}.Select(Function(sName) f.Controls.Find(sName, True)(0).Text))
         Register(0, False, OnForm(Of fRegPM)(
             Sub(f)
-                Assert.Equal({"DEMO", "picTest", "Stored Co", "Ann Lee", "ann@example.com", "N/A", "N/A", "ABCDEF-12301DW-ABCD-12345678"},
-                             {f.lblLicenseLevel.Text, f.lblAppName.Text, f.lblCompany.Text, f.lblUserName.Text, f.lblUserEMail.Text, f.lblSerialNo.Text, f.lblWorkstation.Text, f.lblLicenseKey.Text})
+                oShown(f)
                 Assert.False(f.lblExpire02.Visible)
                 Assert.NotNull(f.picCI_Trial.Image)
                 ClickOn(f.picCI_Exit)
             End Sub))
         Register(1, False, OnForm(Of fRegisterSimple)(
             Sub(f)
-                Assert.Equal({"DEMO", "picTest", "Stored Co", "Ann Lee", "ann@example.com", "N/A", "N/A", "ABCDEF-12301DW-ABCD-12345678"},
-                             {f.lblLicenseLevel.Text, f.lblAppName.Text, f.lblCompany.Text, f.lblUserName.Text, f.lblUserEMail.Text, f.lblSerialNo.Text, f.lblWorkstation.Text, f.lblLicenseKey.Text})
+                oShown(f)
                 f.cmdClose01.PerformClick()
             End Sub))
     End Sub
