@@ -18,7 +18,7 @@ Public MustInherit Class DialogTestBase
     Private ReadOnly sUInfoKept As String = Nothing
     Private ReadOnly bUInfoDir As Boolean
 
-    Private Shared ReadOnly sOpenDir As String = Path.Combine(Path.GetTempPath(), "vvt-xdg-" & Process.GetCurrentProcess.Id)
+    Private Shared ReadOnly sOpenDir As String = Path.Combine(Path.GetTempPath(), "vvt-xdg-open")
     Protected Shared ReadOnly sOpenLog As String = Path.Combine(sOpenDir, "opened.log")
 
     Shared Sub New()
