@@ -1,0 +1,122 @@
+Imports Xunit
+Imports System.IO
+Imports System.Reflection
+Imports System.Collections.Generic
+
+''' <summary>
+''' Test aids shared by the test projects: plays steps against modal windows from a WinForms timer,
+''' raises control events as a user does, waits while the message loop runs, and records what
+''' Process.Start hands to xdg-open.
+''' </summary>
+Public Module UiAid
+
+    Private ReadOnly sOpenDir As String = Path.Combine(Path.GetTempPath(), "uia-xdg-" & Process.GetCurrentProcess.Id)
+    Private ReadOnly sOpenLog As String = Path.Combine(sOpenDir, "opened.log")
+
+    ''' <summary>Puts a recording xdg-open first on PATH (Mono hands URLs and files to it).</summary>
+    Public Sub RecordOpened()
+        Dim sScript As String = Path.Combine(sOpenDir, "xdg-open")
+        If Not File.Exists(sScript) Then
+            Directory.CreateDirectory(sOpenDir)
+            File.WriteAllText(sScript, "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" >> '" & sOpenLog & "'" & vbLf)
+            Process.Start("chmod", "+x " & sScript).WaitForExit()
+            Environment.SetEnvironmentVariable("PATH", sOpenDir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        End If
+        File.Delete(sOpenLog)
+    End Sub
+
+    ''' <summary>What was handed to xdg-open since RecordOpened, a line each.</summary>
+    Public Function Opened() As String
+        Return If(File.Exists(sOpenLog), File.ReadAllText(sOpenLog), "")
+    End Function
+
+    ''' <summary>
+    ''' Runs oStart, which may show a modal window, while a timer plays the steps in order. A step
+    ''' returns False to be tried again on the next tick. A step that opens another modal window posts
+    ''' that action (Later), so the next steps can answer the window.
+    ''' </summary>
+    Public Sub RunModal(oStart As Action, ParamArray aSteps() As Func(Of Boolean))
+        Dim iStep As Integer = 0
+        Dim oFault As Exception = Nothing
+        Dim swRun As Stopwatch = Stopwatch.StartNew
+        Dim oTimer As New Timer With {.Interval = 40}
+        AddHandler oTimer.Tick,
+            Sub()
+                Try
+                    If iStep < aSteps.Length AndAlso swRun.Elapsed.TotalSeconds > 60 Then Throw New TimeoutException("Step " & iStep & " never happened")
+                    If iStep < aSteps.Length AndAlso aSteps(iStep)() Then iStep += 1
+                Catch ex As Exception
+                    If oFault Is Nothing Then oFault = ex
+                    iStep = aSteps.Length
+                    For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)).AsEnumerable.Reverse
+                        If f.Modal Then f.DialogResult = DialogResult.Cancel
+                    Next
+                End Try
+            End Sub
+        oTimer.Start()
+        Try
+            oStart()
+            ' Steps left after a modeless start run while the loop turns here.
+            WaitFor(Function() iStep >= aSteps.Length)
+        Finally
+            oTimer.Dispose()
+        End Try
+        If oFault IsNot Nothing Then Throw New Exception(oFault.Message, oFault)
+        Assert.Equal(aSteps.Length, iStep)
+    End Sub
+
+    ''' <summary>Turns the message loop until bDone says so; fails after iSeconds.</summary>
+    Public Sub WaitFor(bDone As Func(Of Boolean), Optional iSeconds As Integer = 60)
+        Dim swRun As Stopwatch = Stopwatch.StartNew
+        Do Until bDone()
+            If swRun.Elapsed.TotalSeconds > iSeconds Then Throw New TimeoutException("Condition never met")
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>A step that runs oAct once.</summary>
+    Public Function Act(oAct As Action) As Func(Of Boolean)
+        Return Function()
+                   oAct()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>A step that waits for an open, visible T, then runs oAct on it.</summary>
+    Public Function OnForm(Of T As Form)(oAct As Action(Of T)) As Func(Of Boolean)
+        Return Function()
+                   Dim f As T = Application.OpenForms.OfType(Of T).LastOrDefault
+                   If f Is Nothing OrElse Not f.Visible Then Return False
+                   oAct(f)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>A step that waits for a message box, checks its text holds sPart and answers it.</summary>
+    Public Function OnMsgBox(sPart As String, dlgAnswer As DialogResult) As Func(Of Boolean)
+        Return Function()
+                   Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) o.GetType.Name = "MessageBoxForm" AndAlso o.Visible)
+                   If f Is Nothing Then Return False
+                   Dim sText As String = CStr(f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
+                   Assert.Contains(sPart, sText)
+                   f.DialogResult = dlgAnswer
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Posts an action to the message loop, for one that opens a modal window.</summary>
+    Public Sub Later(f As Control, oAct As Action)
+        f.BeginInvoke(oAct)
+    End Sub
+
+    ''' <summary>Raises a control's event as a user's click or mouse action does.</summary>
+    Public Sub Raise(c As Control, sOn As String, e As EventArgs)
+        GetType(Control).GetMethod(sOn, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {e.GetType}, Nothing).Invoke(c, New Object() {e})
+    End Sub
+
+    Public Sub ClickOn(c As Control)
+        Raise(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+End Module
