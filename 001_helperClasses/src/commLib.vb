@@ -371,6 +371,18 @@ Public Class commLib
         End Try
     End Function
 
+    ''' <summary>
+    ''' Hands a web address, mailto or file to the shell as Process.Start does. Mono never hands
+    ''' it on to xdg-open, so there xdg-open is started directly. Errors go to the caller.
+    ''' </summary>
+    Public Shared Function ShellOpen(ByVal sTarget As String) As Process
+        Try
+            Return Process.Start(sTarget)
+        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            Return Process.Start("xdg-open", Chr(34) & sTarget & Chr(34))
+        End Try
+    End Function
+
     Public Shared Function OpenEmail(ByVal EmailAddress As String, ByVal Subject As String, ByVal Body As String) As Boolean
         Try
             Dim bReturn As Boolean = True
@@ -398,7 +410,7 @@ Public Class commLib
                 ' Process.Start returns Nothing when the mailto handler hands off to a process
                 ' that is already running; reading Id then throws, and the result is False even
                 ' though the message may have opened.
-                Dim myProcess As Process = System.Diagnostics.Process.Start(uri)
+                Dim myProcess As Process = ShellOpen(uri)
                 Threading.Thread.Sleep(100)
                 If myProcess.Id < 1 Then
                     bReturn = False

@@ -420,13 +420,7 @@ Partial Public Class fRegPM
             Try
                 ' Success means only that the URL was handed to the shell without an exception. It
                 ' does not confirm that any mail was sent.
-                Dim ps As Process
-                Try
-                    ps = Process.Start(EmailURL)
-                Catch exShell As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
-                    ' Mono 6.8 never hands a URL on to xdg-open, so xdg-open is started directly.
-                    ps = Process.Start("xdg-open", Chr(34) & EmailURL & Chr(34))
-                End Try
+                Dim ps As Process = ShellOpen(EmailURL)
                 Dim sMsg As String = "If your default email application will not start, please use the 'REGISTER BY PHONE' option."
                 MsgBox(sMsg)
             Catch

@@ -237,13 +237,7 @@ Partial Public Class fRegisterSimple
             Try
                 ' True means only that Process.Start did not throw. It does not confirm that a
                 ' mail window appeared.
-                Dim p As Process
-                Try
-                    p = Process.Start(emailstring)
-                Catch exShell As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
-                    ' Mono 6.8 never hands a URL on to xdg-open, so xdg-open is started directly.
-                    p = Process.Start("xdg-open", Chr(34) & emailstring & Chr(34))
-                End Try
+                Dim p As Process = ShellOpen(emailstring)
                 MsgBox("If your default email application will not start, please use the 'REGISTER BY PHONE' option.", MsgBoxStyle.OkOnly)
             Catch
                 bolFlag = False

@@ -295,7 +295,7 @@ Partial Public Class fRegisterSimple
 
     Private Sub picLogoNew_Click(sender As Object, e As System.EventArgs) Handles picLogoNew.Click
         Try
-            System.Diagnostics.Process.Start("http://www.vendor.example")
+            ShellOpen("http://www.vendor.example")
         Catch ex As Exception
         End Try
     End Sub

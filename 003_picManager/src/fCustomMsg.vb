@@ -225,7 +225,7 @@ Public Class fCustomMsg
         'Link ClickEvent
         Try
 
-            System.Diagnostics.Process.Start("http://www.vendorsite.example/Contact.aspx")
+            commLib.ShellOpen("http://www.vendorsite.example/Contact.aspx")
 
         Catch ex As Exception
 

@@ -1042,7 +1042,7 @@ Public Class fGridView
                     ' The geo tag text is added as the map query and opened through the shell's
                     ' default handler.
                     Dim strGeoLocatioURL As String = "https://maps.google.com/maps?q=" & picBox.Tag.ToString
-                    System.Diagnostics.Process.Start(strGeoLocatioURL)
+                    commLib.ShellOpen(strGeoLocatioURL)
                 Else
 
                     picBox.Image = My.Resources.brnGeoNoData30

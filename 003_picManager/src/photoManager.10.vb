@@ -556,7 +556,7 @@ Partial Public Class photoManager
     Private Sub picLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picLogo.Click
         Try
 
-            Process.Start("http://www.brightlake.example")
+            commLib.ShellOpen("http://www.brightlake.example")
 
         Catch ex As Exception
 

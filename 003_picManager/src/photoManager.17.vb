@@ -277,7 +277,7 @@ Partial Public Class photoManager
     Private Sub mnuWebEMail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWebEMail.Click
 
         Try
-            System.Diagnostics.Process.Start("http://www.vendor.example/Contact.aspx")
+            commLib.ShellOpen("http://www.vendor.example/Contact.aspx")
 
         Catch ex As Exception
 
@@ -291,7 +291,7 @@ Partial Public Class photoManager
             ' The manual is expected beside the executable. If it cannot be opened, the error is
             ' ignored.
             Dim manualPath As String = Path.GetDirectoryName(Application.ExecutablePath) & "\phManager_Manual.pdf"
-            System.Diagnostics.Process.Start(manualPath)
+            commLib.ShellOpen(manualPath)
 
         Catch ex As Exception
 
@@ -302,7 +302,7 @@ Partial Public Class photoManager
     Private Sub mnuGoToFAQ_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuGoToFAQ.Click
 
         Try
-            System.Diagnostics.Process.Start("http://www.vendor.example/phManagerFAQ.aspx")
+            commLib.ShellOpen("http://www.vendor.example/phManagerFAQ.aspx")
 
         Catch ex As Exception
 

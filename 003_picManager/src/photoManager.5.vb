@@ -357,7 +357,7 @@ Partial Public Class photoManager
     End Sub
     Private Sub picBuy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picBuy.Click
         Try
-            System.Diagnostics.Process.Start("http://www.vendor.example/picManager.aspx")
+            commLib.ShellOpen("http://www.vendor.example/picManager.aspx")
         Catch ex As Exception
 
         End Try

@@ -407,7 +407,7 @@ Partial Public Class photoManager
                 picGeoLocation.Image = My.Resources.brnGeoHasData30MOver
                 Dim sURL As String = "https://maps.google.com/maps?q=" & pic.Tag.ToString()
                 ' This opens the map query in the user's default browser.
-                System.Diagnostics.Process.Start(sURL)
+                commLib.ShellOpen(sURL)
             Else
                 picGeoLocation.Image = My.Resources.brnGeoNoData30
             End If
