@@ -6,7 +6,7 @@ Imports Xunit
 ''' empty application data folder, with the licence root key in place as after a first run, and
 ''' closes it and puts the folder back after the test.
 ''' </summary>
-Public MustInherit Class AppTestBase
+Partial Public MustInherit Class AppTestBase
     Implements IDisposable
 
     ''' <summary>The program's application data folder, as the program builds its path.</summary>
