@@ -412,7 +412,8 @@ Public Class commLib
                 ' though the message may have opened.
                 Dim myProcess As Process = ShellOpen(uri)
                 Threading.Thread.Sleep(100)
-                If myProcess.Id < 1 Then
+                ' Under Mono the process is xdg-open, which answers non-zero when no mail client takes the mailto.
+                If myProcess.Id < 1 OrElse (Environment.OSVersion.Platform = PlatformID.Unix AndAlso myProcess.WaitForExit(2000) AndAlso myProcess.ExitCode <> 0) Then
                     bReturn = False
                 End If
             Catch ex As Exception

@@ -290,7 +290,7 @@ Partial Public Class photoManager
         Try
             ' The manual is expected beside the executable. If it cannot be opened, the error is
             ' ignored.
-            Dim manualPath As String = Path.GetDirectoryName(Application.ExecutablePath) & "\phManager_Manual.pdf"
+            Dim manualPath As String = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "phManager_Manual.pdf")
             commLib.ShellOpen(manualPath)
 
         Catch ex As Exception
