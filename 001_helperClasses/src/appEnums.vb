@@ -14,6 +14,6 @@ Public Class appEnums
         CDDVD = 2
     End Enum
     Public Enum enumDateType As Integer
-        FileDate = 0
+        FileDate = 2
     End Enum
 End Class

@@ -592,7 +592,7 @@ Partial Public Class fDefaults
         End Try
     End Sub
 
-    Private Sub cmbSeconds_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSeconds.SelectedIndexChanged
+    Private Sub cmbSeconds_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSeconds.SelectedIndexChanged, cmbSeconds.TextChanged
         Try
             If (IsNumeric(cmbSeconds.Text)) Then
                 oDefaults.EXIFOptions.SecondsOffset = CInt(cmbSeconds.Text)

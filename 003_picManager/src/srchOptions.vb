@@ -239,6 +239,7 @@ Public Class srchOptions
         Try
             If txCustomSize.Text.Trim.Length > 0 Then
                 If IsNumeric(txCustomSize.Text) Then
+                    If Not txCustomSize.ReadOnly Then Me.oFileSearchOptions.MinimumSize = CInt(txCustomSize.Text)
                     ' Example: "12345" becomes "12,345". IsNumeric accepts the commas on the next
                     ' pass. A value beyond Integer range throws in CInt and the text is left as
                     ' typed.
