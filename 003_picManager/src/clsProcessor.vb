@@ -117,7 +117,7 @@ Public Sub ProcessPhotos()
 
         FinishProcess.Invoke(oCurrentInfo.ProcessingFlag)
     Catch main_exception As Exception
-
+        FinishProcess.Invoke(5)
     End Try
 
 End Sub
@@ -131,7 +131,7 @@ Public Sub ProcessShareSet()
         Do Until (oCurrentInfo.ProcessingFlag = 2 Or oCurrentInfo.ProcessingFlag = 3)
             Try
                 bSkipResize = False
-                Dim bTargetName As String = ProcessingOptions.Sharing.TargetFolder & "\" & IO.Path.GetFileName(oCurrentInfo.EXIF_BasicInfo.FullPath)
+                Dim bTargetName As String = IO.Path.Combine(ProcessingOptions.Sharing.TargetFolder, IO.Path.GetFileName(oCurrentInfo.EXIF_BasicInfo.FullPath))
                 If ((IO.File.Exists(bTargetName) = True) AndAlso (ProcessingOptions.ForceOverwrite = False) AndAlso (ProcessingOptions.ProcessInPlace = False)) Then
                     oCurrentInfo.ProcessingResults.Add(4)
                     oCurrentInfo.ProcessingMessages.Add("File with the same name already exists.")
@@ -292,14 +292,12 @@ Public Function RotatePhoto(ByVal iRotation As System.Drawing.Imaging.EncoderVal
                 oCurrentInfo.ProcessingResults.Add(3)
             End If
         End If
-        Dim codecParams As New Imaging.EncoderParameters(1)
-        codecParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Transformation, CLng(iRotation))
-
-        CImg.Save(tmpPath, cInfo, codecParams)
-
         CImg.Dispose()
         targetStream.Close()
         targetStream.Dispose()
+        ' The helper turns the pixels and writes the EXIF back (orientation 1, turned size): a save
+        ' with Encoder.Transformation neither turns nor keeps the EXIF under Mono.
+        If Not EXIF_Helper.clsEXIFHelper.RotateSynchJPEG(sSource, tmpPath, iRotation, True) Then Throw New ApplicationException("Photo Rotate - Failure (116)")
         oCurrentInfo.ProcessingResults.Add(2)
         Return tmpPath
     Catch ex As Exception
@@ -327,15 +325,15 @@ Public Function ResizePhoto(ByVal sSource As String) As String
         Dim cInfo As System.Drawing.Imaging.ImageCodecInfo
         Select Case iImageType
             Case EXIF_Helper.exifBasicInfo.exImageType.TIFF
-                cInfo = cCodecs(0)
+                cInfo = cCodecs(3)
             Case EXIF_Helper.exifBasicInfo.exImageType.PNG
-                cInfo = cCodecs(2)
+                cInfo = cCodecs(4)
             Case EXIF_Helper.exifBasicInfo.exImageType.JPEG
                 cInfo = cCodecs(1)
             Case EXIF_Helper.exifBasicInfo.exImageType.GIF
-                cInfo = cCodecs(3)
+                cInfo = cCodecs(2)
             Case EXIF_Helper.exifBasicInfo.exImageType.BMP
-                cInfo = cCodecs(4)
+                cInfo = cCodecs(0)
             Case Else
                 oCurrentInfo.ProcessingMessages.Add("Image sizing not supported for this image format")
                 oCurrentInfo.ProcessingResults.Add(8)
@@ -370,7 +368,7 @@ Public Function ResizePhoto(ByVal sSource As String) As String
         End If
 
         CTxm = New System.Drawing.Bitmap(iX, [iN], CImg.PixelFormat)
-        CTxm.SetResolution(CImg.HorizontalResolution, CImg.VerticalResolution)
+        If CImg.HorizontalResolution > 0 AndAlso CImg.VerticalResolution > 0 Then CTxm.SetResolution(CImg.HorizontalResolution, CImg.VerticalResolution)
         oG = Graphics.FromImage(CTxm)
         oG.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
 
@@ -379,8 +377,9 @@ Public Function ResizePhoto(ByVal sSource As String) As String
         oG.DrawImage(CImg, rctDest, rctSource, GraphicsUnit.Pixel)
 
         For Each pItem As System.Drawing.Imaging.PropertyItem In CImg.PropertyItems
-            CTxm.SetPropertyItem(pItem)
-            If pItem.Id = 40963 Then
+            ' libgdiplus refuses property items on a new bitmap; the EXIF is put back by KeepEXIF.
+            Try : CTxm.SetPropertyItem(pItem) : Catch exProp As Exception : End Try
+            If pItem.Id = 40962 Then
                 If Not EXIF_Helper.clsEXIFHelper.SetPropValue(CTxm, 40962, CShort(3), CTxm.Width, "") Then
                     oCurrentInfo.ProcessingMessages.Add("Setting EXIF Image Width failed (179)")
                 End If
@@ -388,7 +387,7 @@ Public Function ResizePhoto(ByVal sSource As String) As String
             End If
             If pItem.Id = 40963 Then
                 If Not EXIF_Helper.clsEXIFHelper.SetPropValue(CTxm, 40963, CShort(3), CTxm.Height, "") Then
-                    oCurrentInfo.ProcessingMessages.Add("Setting EXIF Image Width failed (184)")
+                    oCurrentInfo.ProcessingMessages.Add("Setting EXIF Image Height failed (184)")
                 End If
             End If
 
@@ -402,6 +401,7 @@ Public Function ResizePhoto(ByVal sSource As String) As String
         Dim codecParams As New Imaging.EncoderParameters(1)
         codecParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(100))
         CTxm.Save(tmpPath, cInfo, codecParams)
+        KeepEXIF(sSource, tmpPath, CTxm.Width, CTxm.Height)
         CTxm.Dispose()
         oCurrentInfo.ProcessingResults.Add(7)
         Return tmpPath
@@ -424,17 +424,17 @@ Public Function WatermarkPhoto(ByVal sSource As String, ByVal iQuality As Intege
         Dim cInfo As System.Drawing.Imaging.ImageCodecInfo
         Select Case iImageType
             Case EXIF_Helper.exifBasicInfo.exImageType.TIFF
-                cInfo = cCodecs(0)
+                cInfo = cCodecs(3)
             Case EXIF_Helper.exifBasicInfo.exImageType.PNG
-                cInfo = cCodecs(2)
+                cInfo = cCodecs(4)
             Case EXIF_Helper.exifBasicInfo.exImageType.JPEG
                 cInfo = cCodecs(1)
                 Dim cE As New EXIF_Helper.clsExtendedInfo(sSource, False, cJQualityTable)
                 iQuality = cE.ImageQuality
             Case EXIF_Helper.exifBasicInfo.exImageType.GIF
-                cInfo = cCodecs(3)
+                cInfo = cCodecs(2)
             Case EXIF_Helper.exifBasicInfo.exImageType.BMP
-                cInfo = cCodecs(4)
+                cInfo = cCodecs(0)
             Case Else
                 oCurrentInfo.ProcessingMessages.Add("Image Watermark not supported for this image format")
                 Return sSource
@@ -449,15 +449,31 @@ Public Function WatermarkPhoto(ByVal sSource As String, ByVal iQuality As Intege
         codecParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(iQuality))
 
         CImg.Save(tmpPath, cInfo, codecParams)
+        KeepEXIF(sSource, tmpPath, CImg.Width, CImg.Height)
         CImg.Dispose()
         oCurrentInfo.ProcessingResults.Add(9)
         Return tmpPath
     Catch ex As Exception
         oCurrentInfo.ProcessingMessages.Add(ex.Message & " - while watermarking an image (293)")
+        oCurrentInfo.ProcessingResults.Add(10)
         Return sSource
     End Try
 
 End Function
+''' <summary>
+''' Puts the EXIF of sSource, with the new pixel size, into the re-encoded sTarget: a save under
+''' Mono writes no property items.
+''' </summary>
+Private Sub KeepEXIF(ByVal sSource As String, ByVal sTarget As String, ByVal iWidth As Integer, ByVal iHeight As Integer)
+    Try
+        Dim cProps As ExifUtils.Exif.ExifPropertyCollection = ExifUtils.Exif.IO.ExifReader.GetExifData(sSource)
+        If cProps.Contains(CType(40962, ExifUtils.Exif.ExifTag)) Then cProps(CType(40962, ExifUtils.Exif.ExifTag)).Value = iWidth
+        If cProps.Contains(CType(40963, ExifUtils.Exif.ExifTag)) Then cProps(CType(40963, ExifUtils.Exif.ExifTag)).Value = iHeight
+        ExifUtils.Exif.IO.ExifWriter.AddExifData(sTarget, sTarget, cProps)
+    Catch ex As Exception
+        oCurrentInfo.ProcessingMessages.Add(ex.Message & " - while keeping the EXIF data (297)")
+    End Try
+End Sub
 Public Function SaveEXIFInfo(ByVal sSourcePath As String, ByVal cRProps As ExifUtils.Exif.ExifPropertyCollection) As String
 
     Dim cNewProps As New ExifUtils.Exif.ExifPropertyCollection

@@ -309,12 +309,12 @@ Public Class fReview
 
           'Add Failed
           If bShowFailed Then
-            ' Failed covers codes 8, 3 and 10, and also any file without code 1. A file lacking
+            ' Failed covers codes 8, 3, 10 and 5, and also any file without code 1. A file lacking
             ' code 1 appears here whatever its other codes are.
             bShow = bShow Or tFle.ProcessingResults.Contains(8)
             bShow = bShow Or tFle.ProcessingResults.Contains(3)
             bShow = bShow Or tFle.ProcessingResults.Contains(10)
-            bShow = bShow Or tFle.ProcessingResults.Contains(8)
+            bShow = bShow Or tFle.ProcessingResults.Contains(5)
 
             'SHOW OKs WITHOUT PRCCESSIN CHANGES
             bShow = bShow Or Not tFle.ProcessingResults.Contains(1)
@@ -436,8 +436,8 @@ Public Class fReview
       End If
     Catch ex As Exception
       ' An exception rethrown by ProcessUpdate_Local comes back through Invoke to this thread. The
-      ' worker then receives an empty clsProcessFile rather than the stop marker.
-      Return New clsProcessFile
+      ' worker then receives the stop marker.
+      Return New clsProcessFile With {.ProcessingFlag = 2}
     End Try
   End Function
 
@@ -671,7 +671,7 @@ Public Class fReview
         Return SingleUpdate_Local(tFileInfo)
       End If
     Catch ex As Exception
-      Return New clsProcessFile
+      Return New clsProcessFile With {.ProcessingFlag = 2}
     End Try
   End Function
 
