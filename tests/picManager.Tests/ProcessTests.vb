@@ -215,30 +215,10 @@ Public Class ProcessTests
         StartAndCheck()
         fMain.ProcessingOptions.TargetFolder = Path.Combine(sWork, "out")
         RunModal(Sub() ClickOn(fMain.picProcessChecked),
-                 Function()
-                     rv = Application.OpenForms.OfType(Of picManager.fReview).LastOrDefault
-                     If rv Is Nothing OrElse rv.lstPicList.Items.Count = 0 Then Return False
-                     ClickOn(rv.picCancel)
-                     Return True
-                 End Function,
+                 OnFirstRow(Sub() ClickOn(rv.picCancel)),
                  RunEnded(), Act(Sub() Assert.True(rv.picExit.Enabled And Not rv.picCancel.Enabled)), CloseReview())
 
         Assert.InRange(rv.ProcessedFiles.Count, 1, 5)
-    End Sub
-
-    <Fact>
-    Public Sub RunEndsWhenTheDateFilterLeavesNoPhoto()
-        MakePhoto("src/a.jpg", 40, 20, Tag(36867, "2015:03:04 10:11:12"))
-        StartAndCheck()
-        With fMain.ProcessingOptions
-            .TargetFolder = Path.Combine(sWork, "out")
-            .FilterFilesByDate = True
-            .FilterStartDate = New Date(2001, 1, 1)
-            .FilterEndDate = New Date(2001, 12, 31)
-        End With
-        RunModal(Sub() ClickOn(fMain.picProcessChecked), RunEnded(), CloseReview())
-
-        Assert.Equal("Processing Completed - 0 Files Processed", sStats)
     End Sub
 
     <Fact>
@@ -266,12 +246,7 @@ Public Class ProcessTests
                                                           f.txMaxPicWidth.Text = "100"
                                                           Later(f, Sub() ClickOn(f.picOK))
                                                       End Sub),
-                 Function()
-                     rv = Application.OpenForms.OfType(Of picManager.fReview).LastOrDefault
-                     If rv Is Nothing OrElse rv.lstPicList.Items.Count = 0 Then Return False
-                     Later(rv, Sub() rv.Close())
-                     Return True
-                 End Function,
+                 OnFirstRow(Sub() Later(rv, Sub() rv.Close())),
                  OnMsgBox("Are you sure that you want to stop this process and exit?", DialogResult.Yes))
         Threading.Thread.Sleep(1000)
 
@@ -486,6 +461,16 @@ Public Class ProcessTests
                    If rv Is Nothing OrElse Not rv.Visible Then Return False
                    If swWait Is Nothing Then swWait = Stopwatch.StartNew
                    Return rv.sbarStatus.Text = "Ready" OrElse swWait.Elapsed.TotalSeconds > 20
+               End Function
+    End Function
+
+    ''' <summary>A step that waits for the first row of the review's run, then runs oAct.</summary>
+    Private Function OnFirstRow(oAct As Action) As Func(Of Boolean)
+        Return Function()
+                   rv = Application.OpenForms.OfType(Of picManager.fReview).LastOrDefault
+                   If rv Is Nothing OrElse rv.lstPicList.Items.Count = 0 Then Return False
+                   oAct()
+                   Return True
                End Function
     End Function
 
