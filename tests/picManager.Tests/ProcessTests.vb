@@ -209,10 +209,7 @@ Public Class ProcessTests
 
     <Fact>
     Public Sub StopEndsTheRun()
-        For i As Integer = 1 To 6
-            MakePhoto("src/p" & i & ".jpg", 40, 20)
-        Next
-        StartAndCheck()
+        StartAndCheckPhotos(6, 40, 20)
         fMain.ProcessingOptions.TargetFolder = Path.Combine(sWork, "out")
         RunModal(Sub() ClickOn(fMain.picProcessChecked),
                  OnFirstRow(Sub() ClickOn(rv.picCancel)),
@@ -235,10 +232,7 @@ Public Class ProcessTests
 
     <Fact>
     Public Sub ClosingTheReviewDuringARunStopsTheWork()
-        For i As Integer = 1 To 8
-            MakePhoto("src/p" & i & ".jpg", 400, 300)
-        Next
-        StartAndCheck()
+        StartAndCheckPhotos(8, 400, 300)
         fMain.ProcessingOptions.Sharing.TargetFolder = sWork
         RunModal(Sub() ClickOn(fMain.picShare),
                  OnForm(Of picManager.fUploadSetPrep)(Sub(f)
@@ -429,6 +423,14 @@ Public Class ProcessTests
         fMain.ConfigOptions.FileSearchOptions.AddExtension("png")
         ScanFolder(Path.Combine(sWork, "src"))
         fMain.trvSourceFiles.Nodes(0).Checked = True
+    End Sub
+
+    ''' <summary>Makes iCount photos p1.jpg, p2.jpg ... in the "src" folder, then StartAndCheck.</summary>
+    Private Sub StartAndCheckPhotos(iCount As Integer, iWidth As Integer, iHeight As Integer)
+        For i As Integer = 1 To iCount
+            MakePhoto("src/p" & i & ".jpg", iWidth, iHeight)
+        Next
+        StartAndCheck()
     End Sub
 
     ''' <summary>
