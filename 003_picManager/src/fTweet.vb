@@ -918,6 +918,7 @@ Public Class fTweet
             ' the pixels.
             While fPhotoToUpload.Length > 3000000
                 sFinalPhoto = ResizeTweetPhoto(sPhotoToUpload, 3000000 / fPhotoToUpload.Length)
+                If sPhotoToUpload.ToLower = sFinalPhoto.ToLower Then Throw New ApplicationException("Photo Resize - Failure (754)")
                 ' When a new file was written, the file it was made from is deleted. The
                 ' comparison ignores case because Windows paths are case-insensitive.
                 If sPhotoToUpload.ToLower <> sFinalPhoto.ToLower Then File.Delete(sPhotoToUpload)
@@ -1004,7 +1005,8 @@ Public Class fTweet
             ' The sound is played from an embedded resource stream.
             sndTwtOK.Stream = My.Resources.tweet
             sndTwtOK.Load()
-            sndTwtOK.Play()
+            ' Mono's player spins without end when there is no sound device, so it plays only with one.
+            If IsNothing(Type.GetType("Mono.Runtime")) OrElse Directory.Exists("/dev/snd") Then sndTwtOK.Play()
             sndTwtOK.Dispose()
         Catch ex As Exception
 
@@ -1017,7 +1019,7 @@ Public Class fTweet
 
             sndTwtOK.Stream = My.Resources._error
             sndTwtOK.Load()
-            sndTwtOK.Play()
+            If IsNothing(Type.GetType("Mono.Runtime")) OrElse Directory.Exists("/dev/snd") Then sndTwtOK.Play()
             sndTwtOK.Dispose()
 
         Catch ex As Exception
@@ -1262,7 +1264,7 @@ Public Class fTweet
             End Select
 
 
-            byteArray = stream.GetBuffer()
+            byteArray = stream.ToArray()
             bmpSource.Dispose()
             stream.Close()
 

@@ -490,7 +490,8 @@ Public Class fTweetCylaZa
             sndPlayer.Stream = My.Resources.tweet
             ' Sound failures are swallowed so they never change the outcome of sending.
             sndPlayer.Load()
-            sndPlayer.Play()
+            ' Mono's player spins without end when there is no sound device, so it plays only with one.
+            If IsNothing(Type.GetType("Mono.Runtime")) OrElse IO.Directory.Exists("/dev/snd") Then sndPlayer.Play()
             sndPlayer.Dispose()
         Catch ex As Exception
         End Try
@@ -500,7 +501,7 @@ Public Class fTweetCylaZa
             Dim sndPlayer As New System.Media.SoundPlayer
             sndPlayer.Stream = My.Resources._error
             sndPlayer.Load()
-            sndPlayer.Play()
+            If IsNothing(Type.GetType("Mono.Runtime")) OrElse IO.Directory.Exists("/dev/snd") Then sndPlayer.Play()
             sndPlayer.Dispose()
         Catch ex As Exception
         End Try

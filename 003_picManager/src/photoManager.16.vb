@@ -459,7 +459,7 @@ Partial Public Class photoManager
                                     Case exifBasicInfo.eSupportType.EXIFOnly   ' Exif only
                                     Case exifBasicInfo.eSupportType.ExtendedEXIF, exifBasicInfo.eSupportType.BasicEXIF, exifBasicInfo.eSupportType.ExtendedEXIFBMP
                                         Dim sExisting As String = sTwtTemp
-                                        Dim sNew As String = NextFileName(Path.GetTempPath, "~twtTemp", "jpg", 0).Replace("\\", "\")
+                                        Dim sNew As String = NextFileName(Path.GetTempPath, "~twtTemp", ".jpg", 0).Replace("\\", "\")
                                         ' These types are re-encoded to JPEG at quality 95.
                                         ' Anything other than the requested path coming back
                                         ' counts as failure.

@@ -113,9 +113,9 @@ Partial Public Class photoManager
     Friend Function GetTwtUserDetails() As Boolean
 
         Try
-            ' Calls Show only while more than 5 calls remain in the 15-call window. At 5 or fewer
+            ' Calls Show only while more than 5 calls remain in its 180-call window. At 5 or fewer
             ' it throws, the message goes to the status bar, and the function returns False.
-            If Me.MyRateLimit15.CurrentRateLimit > 5 Then
+            If Me.MyRateLimit180.CurrentRateLimit > 5 Then
                 Dim Tokens As New OAuthTokens()
                 With Me.UserAuthInfo
                     Tokens.AccessToken = .UserAccessToken.Token

@@ -331,7 +331,7 @@ Public Class twtTweetWord
     End Function
 
     ''' <summary>
-    '''     Attempts to get the short URL from bit.ly if we fail return the original passed URL.
+    '''     Attempts to get the short URL from bit.ly if we fail return an empty string.
     ''' </summary>
     ''' <param name="sBaseURL"></param>
     ''' <returns></returns>
@@ -352,7 +352,7 @@ Public Class twtTweetWord
                 Return oBRsp.Results.ShortURL
             End If
         Catch ex As Exception
-            Return sBaseURL
+            Return ""
         End Try
     End Function
 

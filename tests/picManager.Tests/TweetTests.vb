@@ -1,0 +1,325 @@
+Imports System.IO
+Imports System.Text.RegularExpressions
+Imports ExifUtils
+Imports ExifUtils.Exif
+Imports Newtonsoft.Json.Linq
+Imports Xunit
+
+''' <summary>
+''' Twitter jobs: sign in, tweet a photo, Tweet Us and link shortening, on the Twitterizer stand-in
+''' (in a folder of the test) and the bit.ly stand-in (started on the address the test App.config
+''' gives the program).
+''' </summary>
+Public Class TweetTests
+    Inherits AppTestBase
+
+    Private ReadOnly sTwitter As String = Path.Combine(sWork, "twitter")
+    Private ReadOnly sKeptHome As String = Environment.GetEnvironmentVariable("TWITTERIZER_STUB_HOME")
+    Private oBitly As Process
+    Private oLinks As Net.HttpListener
+    Private iLinkHits As Integer
+
+    Public Sub New()
+        Environment.SetEnvironmentVariable("TWITTERIZER_STUB_HOME", sTwitter)
+        Environment.SetEnvironmentVariable("TWITTERIZER_STUB_USER", "tester")
+    End Sub
+
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
+        Environment.SetEnvironmentVariable("TWITTERIZER_STUB_HOME", sKeptHome)
+        If oBitly IsNot Nothing Then oBitly.Kill() : oBitly.WaitForExit()
+        If oLinks IsNot Nothing Then oLinks.Close()
+    End Sub
+
+#Region "Aids"
+    ''' <summary>
+    ''' Answers twtAuthorize as its page handler would: Mono's WebBrowser has no engine, so the PIN
+    ''' is read from the authorization page the stand-in wrote.
+    ''' </summary>
+    Private Function Authorize(Optional sPin As String = Nothing) As Func(Of Boolean)
+        Return OnForm(Of picManager.twtAuthorize)(
+            Sub(f)
+                Dim sPage As String = New DirectoryInfo(Path.Combine(sTwitter, "authorize")).GetFiles.OrderBy(Function(o) o.LastWriteTimeUtc).Last.FullName
+                f.lbPIN.Text = If(sPin, Regex.Match(File.ReadAllText(sPage), "<code>(\d+)</code>").Groups(1).Value)
+                f.cmdAuthorize.Enabled = True
+                ClickOn(f.cmdAuthorize)
+            End Sub)
+    End Function
+
+    ''' <summary>A step that waits until no T is open, and fails on a message box.</summary>
+    Private Function Gone(Of T As Form)() As Func(Of Boolean)
+        Return Function()
+                   If Application.OpenForms.Cast(Of Form).Any(Function(o) o.GetType.Name = "MessageBoxForm") Then Throw New Exception("A message box opened")
+                   Return Not Application.OpenForms.OfType(Of T).Any
+               End Function
+    End Function
+
+    Private Sub EditState(oEdit As Action(Of JObject))
+        Dim sState As String = Path.Combine(sTwitter, "state.json")
+        Dim oState As JObject = JObject.Parse(File.ReadAllText(sState))
+        oEdit(oState)
+        File.WriteAllText(sState, oState.ToString)
+    End Sub
+
+    ''' <summary>Starts the program, scans the photo's folder and selects the photo.</summary>
+    Private Sub SelectPhoto(sPhoto As String)
+        StartApp()
+        fMain.ConfigOptions.FileSearchOptions.MinimumSize = 0
+        fMain.ConfigOptions.FileSearchOptions.AddExtension(Path.GetExtension(sPhoto))
+        ScanFolder(Path.GetDirectoryName(sPhoto))
+        fMain.trvSourceFiles.SelectedNode = fMain.trvSourceFiles.Nodes.Find(sPhoto.ToLower, True)(0)
+    End Sub
+
+    ''' <summary>Serves a page that answers 200 to its first iAnswers requests, then 404; gives its address.</summary>
+    Private Function ServeLink(iAnswers As Integer) As String
+        Dim oFree As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oFree.Start()
+        Dim sRoot As String = "http://127.0.0.1:" & CType(oFree.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        oFree.Stop()
+        oLinks = New Net.HttpListener
+        oLinks.Prefixes.Add(sRoot)
+        oLinks.Start()
+        Dim oServe As New Threading.Thread(Sub()
+                                               Try
+                                                   Do
+                                                       Dim oCtx As Net.HttpListenerContext = oLinks.GetContext()
+                                                       oCtx.Response.StatusCode = If(Threading.Interlocked.Increment(iLinkHits) <= iAnswers, 200, 404)
+                                                       oCtx.Response.Close()
+                                                   Loop
+                                               Catch
+                                               End Try
+                                           End Sub) With {.IsBackground = True}
+        oServe.Start()
+        Return sRoot & "2024/trip/page.html"
+    End Function
+
+    Private Function StartBitly() As String
+        Dim sHome As String = Path.Combine(sWork, "bitly")
+        Dim sExe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/bitly/bin/Debug/net48/bitly.exe")
+        Dim oInfo As New ProcessStartInfo("mono", """" & sExe & """ " & New Uri(Configuration.ConfigurationManager.AppSettings("BitlyApiAddress")).Port) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        oInfo.EnvironmentVariables("BITLY_STUB_HOME") = sHome
+        oBitly = Process.Start(oInfo)
+        Assert.StartsWith("bit.ly stand-in on", oBitly.StandardOutput.ReadLine())
+        Return Path.Combine(sHome, "links.tsv")
+    End Function
+#End Region
+
+    <Fact>
+    Public Sub SignInKeepsTheUserForTheNextStart()
+        StartApp()
+        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
+                 Authorize(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) ClickOn(f.picClose)))
+        Assert.Matches("^Authentication PIN: \d{7}$", fMain.sbarExMsg.Text)
+        Assert.True(File.Exists(AppFile("AuthorizedUsers.bin")))
+        Assert.True(File.Exists(AppFile("LastUser.bin")))
+
+        CloseApp()
+        StartApp()
+        Dim sShown As String = ""
+        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f)
+                                                        sShown = f.cmbTUsers.Items.Count & "|" & f.cmbTUsers.Text & "|" & f.lbUserInfo.Text & "|" & f.picTwtUser.ImageLocation
+                                                        ClickOn(f.picClose)
+                                                    End Sub))
+        Assert.Equal("1|@tester|tester" & vbCrLf & Environment.MachineName & "|" & Path.Combine(sTwitter, "avatars", "1.png"), sShown)
+    End Sub
+
+    <Fact>
+    Public Sub AWrongPinIsRefused()
+        StartApp()
+        Dim iUsers As Integer = -1
+        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
+                 Authorize("1234"),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f)
+                                                        iUsers = f.cmbTUsers.Items.Count
+                                                        ClickOn(f.picClose)
+                                                    End Sub))
+        Assert.Equal("Invalid PIN for this request token (8104)", fMain.sbarExMsg.Text)
+        Assert.Equal(0, iUsers)
+        Assert.False(File.Exists(AppFile("AuthorizedUsers.bin")))
+    End Sub
+
+    <Fact>
+    Public Sub UserDetailsStopBeforeTheRateLimitRunsOut()
+        StartApp()
+        Dim sMsg As String = ""
+        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
+                 Authorize(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f)
+                                                        ' 176 of the 180 calls a window allows are spent; choosing the account again spends the 177th.
+                                                        EditState(Sub(o) o.SelectToken("LimitWindows[?(@.Resource=='users/show')]")("Calls") = 176)
+                                                        f.cmbTUsers.SelectedIndex = -1 : f.cmbTUsers.SelectedIndex = 0
+                                                        f.cmbTUsers.SelectedIndex = -1 : f.cmbTUsers.SelectedIndex = 0
+                                                        sMsg = fMain.sbarExMsg.Text
+                                                        ClickOn(f.picClose)
+                                                    End Sub))
+        Assert.Equal("Twitter Rate Limit exhausted - please try again latter (7434)", sMsg)
+        EditState(Sub(o) Assert.Equal(177, CInt(o.SelectToken("LimitWindows[?(@.Resource=='users/show')].Calls"))))
+    End Sub
+
+    <Fact>
+    Public Sub TweetAPhoto()
+        Dim sPhoto As String = MakePhoto("photos/a.jpg", 800, 600, Tag(ExifTag.GPSLatitudeRef, "N"),
+                                         Tag(ExifTag.GPSLatitude, {New Rational(Of UInteger)(48, 1), New Rational(Of UInteger)(8, 1), New Rational(Of UInteger)(0, 1)}))
+        SelectPhoto(sPhoto)
+        Dim sCopy As String = "", sShown As String = ""
+        RunModal(Sub() ClickOn(fMain.picTweet),
+                 OnForm(Of picManager.fTweet)(Sub(f)
+                                                  sCopy = f.sTwtTemp
+                                                  sShown = f.picPhoto.Image.Width & "|" & f.cmbTUsers.Items.Count
+                                                  Later(f, Sub() ClickOn(f.picAuthenticate))
+                                              End Sub),
+                 Authorize(),
+                 OnForm(Of picManager.fTweet)(Sub(f) Later(f, Sub() ClickOn(f.picWatermark))),
+                 OnForm(Of picManager.fSingleWatermark)(Sub(f)
+                                                            f.txWMText.Text = "TWEET"
+                                                            ClickOn(f.picSave)
+                                                        End Sub),
+                 OnForm(Of picManager.fTweet)(Sub(f)
+                                                  f.txTwtText.Text = "My photo"
+                                                  sShown &= "|" & f.cmbTUsers.Text & "|" & f.lbCharsLeft.Text
+                                                  Later(f, Sub() ClickOn(f.cmdTweet))
+                                              End Sub),
+                 Gone(Of picManager.fTweet)())
+
+        Assert.Equal("800|0|@tester|Characters Left: 109", sShown)
+        Assert.StartsWith(Path.Combine(Path.GetTempPath, "~twtTemp"), sCopy)
+        Assert.False(File.Exists(sCopy))
+        Dim oStatus As JObject = JObject.Parse(File.ReadAllText(Path.Combine(sTwitter, "statuses", "1.json")))
+        Assert.Equal("My photo|media/1.jpg", oStatus("text").ToString & "|" & oStatus("media").ToString)
+        Dim sMedia As String = Path.Combine(sTwitter, "media", "1.jpg")
+        Dim aSent() As Byte = File.ReadAllBytes(sMedia)
+        Assert.Equal(New Byte() {&HFF, &HD9}, aSent.Skip(aSent.Length - 2).ToArray)
+        Assert.Equal(0, ExifUtils.Exif.IO.ExifReader.GetExifData(sMedia).Count)
+        ' The white watermark lies over the blue bottom right.
+        Using bmp As New Bitmap(sMedia)
+            Assert.True(Enumerable.Range(400, 400).Any(Function(x) bmp.GetPixel(x, 560).R > 90))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ARefusedTweetShowsItsMessageAndClosingRemovesTheCopy()
+        SelectPhoto(MakePhoto("photos/a.jpg", 400, 300))
+        Dim sCopy As String = ""
+        RunModal(Sub() ClickOn(fMain.picTweet),
+                 OnForm(Of picManager.fTweet)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
+                 Authorize(),
+                 OnForm(Of picManager.fTweet)(Sub(f)
+                                                  sCopy = f.sTwtTemp
+                                                  ' The account's access was withdrawn at the service.
+                                                  EditState(Sub(o) o("AccessTokens") = New JArray)
+                                                  f.txTwtText.Text = "Refused"
+                                                  Later(f, Sub() ClickOn(f.cmdTweet))
+                                              End Sub),
+                 OnMsgBox("Invalid or expired token (8111)", DialogResult.OK),
+                 OnForm(Of picManager.fTweet)(Sub(f)
+                                                  Assert.True(File.Exists(sCopy))
+                                                  ClickOn(f.picClose)
+                                              End Sub))
+        Assert.False(File.Exists(sCopy))
+        Assert.False(Directory.Exists(Path.Combine(sTwitter, "statuses")))
+    End Sub
+
+    <Fact>
+    Public Sub APngPhotoIsTweetedAsAJpegCopy()
+        Dim sPhoto As String = Path.Combine(sWork, "photos", "b.png")
+        Directory.CreateDirectory(Path.GetDirectoryName(sPhoto))
+        Using bmp As New Bitmap(300, 200)
+            bmp.Save(sPhoto, Imaging.ImageFormat.Png)
+        End Using
+        SelectPhoto(sPhoto)
+        Dim sCopy As String = ""
+        RunModal(Sub() ClickOn(fMain.picTweet),
+                 OnForm(Of picManager.fTweet)(Sub(f)
+                                                  sCopy = f.sTwtTemp
+                                                  Assert.Equal(EXIF_Helper.exifBasicInfo.exImageType.JPEG, EXIF_Helper.exifBasicInfo.GetImageType(sCopy))
+                                                  ClickOn(f.picClose)
+                                              End Sub))
+        Assert.Equal(".jpg", Path.GetExtension(sCopy))
+    End Sub
+
+    <Fact>
+    Public Sub APhotoThatCannotBeShrunkIsRefused()
+        ' A grey JPEG decodes to an indexed bitmap, on which no resize can draw; comments make it over 3,000,000 bytes.
+        Dim aGrey() As Byte = Convert.FromBase64String(GREY_JPEG)
+        Dim sPhoto As String = Path.Combine(sWork, "photos", "big.jpg")
+        Directory.CreateDirectory(Path.GetDirectoryName(sPhoto))
+        Using fs As New FileStream(sPhoto, FileMode.Create)
+            fs.Write(aGrey, 0, 2)
+            For i As Integer = 1 To 50
+                fs.Write({&HFF, &HFE, &HFF, &HFF}, 0, 4)
+                fs.Write(New Byte(65532) {}, 0, 65533)
+            Next
+            fs.Write(aGrey, 2, aGrey.Length - 2)
+        End Using
+        SelectPhoto(sPhoto)
+        RunModal(Sub() ClickOn(fMain.picTweet),
+                 OnForm(Of picManager.fTweet)(Sub(f)
+                                                  f.txTwtText.Text = "Too big"
+                                                  Later(f, Sub() ClickOn(f.cmdTweet))
+                                              End Sub),
+                 OnMsgBox("Photo Resize - Failure (754)", DialogResult.OK),
+                 OnForm(Of picManager.fTweet)(Sub(f) ClickOn(f.picClose)))
+    End Sub
+
+    <Fact>
+    Public Sub TweetUsPostsTheTextWithTheHashtag()
+        StartApp()
+        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
+                 Authorize(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f)
+                                                        f.txTwtText.Text = "A fine program"
+                                                        Later(f, Sub() ClickOn(f.cmdTweet))
+                                                    End Sub),
+                 Gone(Of picManager.fTweetCylaZa)())
+        Assert.Equal("A fine program #phMan40", JObject.Parse(File.ReadAllText(Path.Combine(sTwitter, "statuses", "1.json")))("text").ToString)
+
+        ' The sound played after the tweet leaves no thread running.
+        Dim oSelf As Process = Process.GetCurrentProcess
+        Dim tsBusy As TimeSpan = oSelf.TotalProcessorTime
+        Threading.Thread.Sleep(1000)
+        oSelf.Refresh()
+        Assert.InRange((oSelf.TotalProcessorTime - tsBusy).TotalMilliseconds, 0, 500)
+    End Sub
+
+    <Fact>
+    Public Sub AReachableLinkIsShortenedOnce()
+        Dim sLinks As String = StartBitly()
+        Dim sLong As String = ServeLink(100)
+        StartApp()
+        Dim sText As String = ""
+        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f)
+                                                        f.txTwtText.Text = "see " & sLong & " "
+                                                        sText = f.txTwtText.Text
+                                                        ClickOn(f.picClose)
+                                                    End Sub))
+        Dim aLink() As String = File.ReadAllLines(sLinks).Single.Split(ControlChars.Tab)
+        Assert.Equal(sLong, aLink(1))
+        Assert.Equal("see http://bit.ly/" & aLink(0) & " ", sText)
+        Assert.Equal(2, iLinkHits)
+    End Sub
+
+    <Fact>
+    Public Sub ALinkStaysWhenBitlyCannotBeReached()
+        Dim sLong As String = ServeLink(20)
+        StartApp()
+        Dim sText As String = ""
+        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f)
+                                                        f.txTwtText.Text = "see " & sLong & " "
+                                                        sText = f.txTwtText.Text
+                                                        ClickOn(f.picClose)
+                                                    End Sub))
+        Assert.Equal("see " & sLong & " ", sText)
+        Assert.Equal(2, iLinkHits)
+    End Sub
+
+    Private Const GREY_JPEG As String = "/9j/4AAQSkZJRgABAQAAAQABAAD/2wBDABALDA4MChAODQ4SERATGCgaGBYWGDEjJR0oOjM9PDkzODdASFxOQERXRTc4UG1RV19iZ2hnPk1xeXBkeFxlZ2P/wAALCAAQABABAREA/8QAFQABAQAAAAAAAAAAAAAAAAAAAAT/xAAUEAEAAAAAAAAAAAAAAAAAAAAA/9oACAEBAAA/ALQH/9k="
+
+End Class
