@@ -25,10 +25,11 @@ Public Class TweetTests
     End Sub
 
     Public Overrides Sub Dispose()
-        MyBase.Dispose()
-        Environment.SetEnvironmentVariable("TWITTERIZER_STUB_HOME", sKeptHome)
         If oBitly IsNot Nothing Then oBitly.Kill() : oBitly.WaitForExit()
         If oLinks IsNot Nothing Then oLinks.Close()
+        MyBase.Dispose()
+        Environment.SetEnvironmentVariable("TWITTERIZER_STUB_HOME", sKeptHome)
+        Environment.SetEnvironmentVariable("TWITTERIZER_STUB_USER", Nothing)
     End Sub
 
 #Region "Aids"
@@ -45,6 +46,12 @@ Public Class TweetTests
                 ClickOn(f.cmdAuthorize)
             End Sub)
     End Function
+
+    ''' <summary>Opens Tweet Us from the help menu, signs in there with sPin (the issued PIN when Nothing), then plays aThen.</summary>
+    Private Sub TweetUs(sPin As String, ParamArray aThen() As Func(Of Boolean))
+        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
+                 {OnForm(Of picManager.fTweetCylaZa)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))), Authorize(sPin)}.Concat(aThen).ToArray)
+    End Sub
 
     ''' <summary>A step that waits until no T is open, and fails on a message box.</summary>
     Private Function Gone(Of T As Form)() As Func(Of Boolean)
@@ -107,9 +114,7 @@ Public Class TweetTests
     <Fact>
     Public Sub SignInKeepsTheUserForTheNextStart()
         StartApp()
-        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
-                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
-                 Authorize(),
+        TweetUs(Nothing,
                  OnForm(Of picManager.fTweetCylaZa)(Sub(f) ClickOn(f.picClose)))
         Assert.Matches("^Authentication PIN: \d{7}$", fMain.sbarExMsg.Text)
         Assert.True(File.Exists(AppFile("AuthorizedUsers.bin")))
@@ -130,9 +135,7 @@ Public Class TweetTests
     Public Sub AWrongPinIsRefused()
         StartApp()
         Dim iUsers As Integer = -1
-        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
-                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
-                 Authorize("1234"),
+        TweetUs("1234",
                  OnForm(Of picManager.fTweetCylaZa)(Sub(f)
                                                         iUsers = f.cmbTUsers.Items.Count
                                                         ClickOn(f.picClose)
@@ -146,9 +149,7 @@ Public Class TweetTests
     Public Sub UserDetailsStopBeforeTheRateLimitRunsOut()
         StartApp()
         Dim sMsg As String = ""
-        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
-                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
-                 Authorize(),
+        TweetUs(Nothing,
                  OnForm(Of picManager.fTweetCylaZa)(Sub(f)
                                                         ' 176 of the 180 calls a window allows are spent; choosing the account again spends the 177th.
                                                         EditState(Sub(o) o.SelectToken("LimitWindows[?(@.Resource=='users/show')]")("Calls") = 176)
@@ -257,21 +258,29 @@ Public Class TweetTests
             fs.Write(aGrey, 2, aGrey.Length - 2)
         End Using
         SelectPhoto(sPhoto)
-        RunModal(Sub() ClickOn(fMain.picTweet),
-                 OnForm(Of picManager.fTweet)(Sub(f)
-                                                  f.txTwtText.Text = "Too big"
-                                                  Later(f, Sub() ClickOn(f.cmdTweet))
-                                              End Sub),
-                 OnMsgBox("Photo Resize - Failure (754)", DialogResult.OK),
-                 OnForm(Of picManager.fTweet)(Sub(f) ClickOn(f.picClose)))
+        Dim sCopy As String = ""
+        ' Should the resize loop never end, the copy it works on is taken away after 30 s, which ends it.
+        Using tStop As New Threading.Timer(Sub()
+                                               Try
+                                                   File.Delete(sCopy)
+                                               Catch
+                                               End Try
+                                           End Sub, Nothing, 30000, -1)
+            RunModal(Sub() ClickOn(fMain.picTweet),
+                     OnForm(Of picManager.fTweet)(Sub(f)
+                                                      sCopy = f.sTwtTemp
+                                                      f.txTwtText.Text = "Too big"
+                                                      Later(f, Sub() ClickOn(f.cmdTweet))
+                                                  End Sub),
+                     OnMsgBox("Photo Resize - Failure (754)", DialogResult.OK),
+                     OnForm(Of picManager.fTweet)(Sub(f) ClickOn(f.picClose)))
+        End Using
     End Sub
 
     <Fact>
     Public Sub TweetUsPostsTheTextWithTheHashtag()
         StartApp()
-        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
-                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
-                 Authorize(),
+        TweetUs(Nothing,
                  OnForm(Of picManager.fTweetCylaZa)(Sub(f)
                                                         f.txTwtText.Text = "A fine program"
                                                         Later(f, Sub() ClickOn(f.cmdTweet))
@@ -287,10 +296,8 @@ Public Class TweetTests
         Assert.InRange((oSelf.TotalProcessorTime - tsBusy).TotalMilliseconds, 0, 500)
     End Sub
 
-    <Fact>
-    Public Sub AReachableLinkIsShortenedOnce()
-        Dim sLinks As String = StartBitly()
-        Dim sLong As String = ServeLink(100)
+    ''' <summary>Types "see {link} " into Tweet Us, as from the program's start; gives the text the box then holds.</summary>
+    Private Function TypeLink(sLong As String) As String
         StartApp()
         Dim sText As String = ""
         RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
@@ -299,6 +306,14 @@ Public Class TweetTests
                                                         sText = f.txTwtText.Text
                                                         ClickOn(f.picClose)
                                                     End Sub))
+        Return sText
+    End Function
+
+    <Fact>
+    Public Sub AReachableLinkIsShortenedOnce()
+        Dim sLinks As String = StartBitly()
+        Dim sLong As String = ServeLink(100)
+        Dim sText As String = TypeLink(sLong)
         Dim aLink() As String = File.ReadAllLines(sLinks).Single.Split(ControlChars.Tab)
         Assert.Equal(sLong, aLink(1))
         Assert.Equal("see http://bit.ly/" & aLink(0) & " ", sText)
@@ -307,16 +322,9 @@ Public Class TweetTests
 
     <Fact>
     Public Sub ALinkStaysWhenBitlyCannotBeReached()
+        ' The page stops answering after 20 requests, so shortening that never ends still stops.
         Dim sLong As String = ServeLink(20)
-        StartApp()
-        Dim sText As String = ""
-        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
-                 OnForm(Of picManager.fTweetCylaZa)(Sub(f)
-                                                        f.txTwtText.Text = "see " & sLong & " "
-                                                        sText = f.txTwtText.Text
-                                                        ClickOn(f.picClose)
-                                                    End Sub))
-        Assert.Equal("see " & sLong & " ", sText)
+        Assert.Equal("see " & sLong & " ", TypeLink(sLong))
         Assert.Equal(2, iLinkHits)
     End Sub
 
