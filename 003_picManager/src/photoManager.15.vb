@@ -355,6 +355,9 @@ Partial Public Class photoManager
     Friend Sub DeletePhoto()
         Try
             Dim fInfo As New IO.FileInfo(trvSourceFiles.SelectedNode.Name)
+            ' FileInfo reads the file's dates on first use; read them now, before the rename below
+            ' takes the file from this path and PhotoDate would get no date (year 1601).
+            fInfo.Refresh()
 
             If Not ValidateFile(fInfo.FullName) Then Throw New ApplicationException("File Validation Failed (5823).")
 
@@ -442,9 +445,10 @@ Partial Public Class photoManager
 
                 If fInfo.IsReadOnly Then Throw New ApplicationException("Error - Selected file is Read-Only (5815).")
 
-                ' Only drive-letter paths such as "C:\..." pass this test. UNC paths like
+                ' Only drive-letter paths such as "C:\..." pass this test, and on Unix (no drive
+                ' letters) rooted paths, whose "/" DriveInfo finds. UNC paths like
                 ' \\server\share throw "Invalid path selection".
-                If sFPath.IndexOf(":\") = 1 Then
+                If sFPath.IndexOf(":\") = 1 OrElse (IO.Path.VolumeSeparatorChar = "/"c AndAlso sFPath.StartsWith("/")) Then
                     Dim dInfo As New IO.DriveInfo(sFPath.Substring(0, 1))
 
                     ' The warning only applies to removable drives under 85,899,345,920 bytes (80

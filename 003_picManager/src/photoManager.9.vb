@@ -69,7 +69,7 @@ Partial Public Class photoManager
                         Dim ni As New exifBasicInfo(sFPath, True)
                         ' The grid row is rebuilt from the file on disk, so it reflects the
                         ' written data.
-                        fGrid.UpdateItem_Remote(ni)
+                        If Not IsNothing(fGrid) Then fGrid.UpdateItem_Remote(ni)
                         'End Synching grid
                     Else
                         Throw New ApplicationException("Picture EXIF Synchronization Failed (2546)")
@@ -147,7 +147,7 @@ Partial Public Class photoManager
                         LoadPic(sFPath)
                         'Synching Grid
                         Dim ni As New exifBasicInfo(sFPath, True)
-                        fGrid.UpdateItem_Remote(ni)
+                        If Not IsNothing(fGrid) Then fGrid.UpdateItem_Remote(ni)
                         'End Synching grid
                     Else
                         Throw New ApplicationException("Picture Transformation Failed (2611)")
@@ -224,7 +224,7 @@ Partial Public Class photoManager
                         LoadPic(sFPath)
                         'Synching Grid
                         Dim ni As New exifBasicInfo(sFPath, True)
-                        fGrid.UpdateItem_Remote(ni)
+                        If Not IsNothing(fGrid) Then fGrid.UpdateItem_Remote(ni)
                         'End Synching grid
                     Else
                         Throw New ApplicationException("Picture Transformation Failed (2676)")
