@@ -12,13 +12,13 @@ Public Class EditTests
     Public Sub RotateLeftAndRightTurnTheFileKeepItsExifAndThePreviewAndGridFollow()
         Dim sPhoto As String = ScanAndSelect("a.jpg", 64, 32, Tag(274, CUShort(1)), Tag(36867, "2020:01:02 03:04:05"))
 
-        ClickOn(fMain.picRotateLeft)
+        Press(fMain.picRotateLeft)
         AssertTurned(sPhoto, 32, 64, Color.Blue)
         Assert.Equal("2020:01:02 03:04:05", Exif(sPhoto, ExifTag.DateTimeOriginal))
         Assert.Equal(New Size(32, 64), fMain.picPhoto.Image.Size)
         Assert.Equal("Portrait", GridRow(sPhoto).SubItems(3).Text)
 
-        ClickOn(fMain.picRotateRight)
+        Press(fMain.picRotateRight)
         AssertTurned(sPhoto, 64, 32, Color.Red)
         Assert.Equal(New Size(64, 32), fMain.picPhoto.Image.Size)
         Assert.Equal("Landscape", GridRow(sPhoto).SubItems(3).Text)
@@ -74,7 +74,7 @@ Public Class EditTests
                  OnForm(Of picManager.fTakenDateSet)(Sub(f)
                                                          f.dtpicNewDate.Value = New Date(2001, 1, 1)
                                                          ClickOn(f.picCancel)
-                                                     End Sub))
+                                                     End Sub), Settled())
         Assert.Equal("2019:05:06 07:08:09", Exif(sPhoto, ExifTag.DateTimeOriginal))
     End Sub
 
@@ -82,20 +82,18 @@ Public Class EditTests
     Public Sub TitleIsBuiltFromBaseDateAndNumberWrittenAndTheNumberAdvancesInWindowAndGrid()
         Dim sPhoto As String = ScanAndSelect("a.jpg", 64, 32, Tag(36867, "2020:01:02 03:04:05"))
 
-        RunModal(Sub() ClickOn(fMain.picTitle), OnForm(Of picManager.fNewTitleSetup)(AddressOf TripTitle))
+        RunModal(Sub() ClickOn(fMain.picTitle), OnForm(Of picManager.fNewTitleSetup)(AddressOf TripTitle), Settled())
         Assert.Equal("Trip 2020 #001", Exif(sPhoto, ExifTag.ImageTitle))
         Assert.Equal("Trip 2020 #001", fMain.lbPicTitle.Text)
 
-        RunModal(Sub() ClickOn(fMain.picGridView),
-                 OnForm(Of picManager.fGridView)(Sub(g)
-                                                     SelectRow(g, sPhoto)
-                                                     Later(g, Sub() ClickOn(g.picTitle))
-                                                 End Sub),
-                 OnForm(Of picManager.fNewTitleSetup)(Sub(f)
-                                                          Assert.Equal("Trip", f.txTitleBase.Text)
-                                                          ClickOn(f.picOK)
-                                                      End Sub),
-                 CloseGrid())
+        InGrid(Sub(g)
+                   SelectRow(g, sPhoto)
+                   ClickOn(g.picTitle)
+               End Sub,
+               OnForm(Of picManager.fNewTitleSetup)(Sub(f)
+                                                        Assert.Equal("Trip", f.txTitleBase.Text)
+                                                        ClickOn(f.picOK)
+                                                    End Sub))
         Assert.Equal("Trip 2020 #002", Exif(sPhoto, ExifTag.ImageTitle))
     End Sub
 
@@ -119,7 +117,7 @@ Public Class EditTests
         Dim sPhoto As String = ScanAndSelect("a.jpg", 64, 32)
         Dim dWritten As Date = File.GetLastWriteTime(sPhoto)
 
-        ClickOn(fMain.picDelete)
+        Press(fMain.picDelete)
 
         Assert.False(File.Exists(sPhoto))
         Assert.True(File.Exists(sPhoto & ".del"))
@@ -130,7 +128,7 @@ Public Class EditTests
         Assert.Empty(fMain.trvSourceFiles.Nodes.Find(sPhoto, True))
         Assert.Null(GridRow(sPhoto))
 
-        ClickOn(fMain.picRefreshSearch)
+        Press(fMain.picRefreshSearch)
         WaitFor(Function() fMain.lbTrvTitle.Text = "FOLDER / FILE COUNT:" AndAlso Not fMain.sbarWait.Visible)
         Assert.Empty(fMain.trvSourceFiles.Nodes.Find(sPhoto, True))
         Assert.Empty(fMain.trvSourceFiles.Nodes.Find(sPhoto & ".del", True))
@@ -141,8 +139,7 @@ Public Class EditTests
         Dim sPhoto As String = ScanAndSelect("a.jpg", 64, 32, Tag(274, CUShort(1)))
         fMain.fGrid = Nothing
 
-        RunModal(Sub() ClickOn(fMain.picRotateRight),
-                 Act(Sub() Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) f.Modal AndAlso f.Visible)))
+        Press(fMain.picRotateRight)
         AssertTurned(sPhoto, 32, 64, Color.Red)
     End Sub
 
@@ -195,31 +192,47 @@ Public Class EditTests
         g.lstPicList.Items(sPhoto.ToLower).Selected = True
     End Sub
 
-    ''' <summary>Opens the grid, acts in it and closes it.</summary>
-    Private Sub InGrid(oAct As Action(Of picManager.fGridView))
-        RunModal(Sub() ClickOn(fMain.picGridView),
-                 OnForm(Of picManager.fGridView)(Sub(g)
-                                                     oAct(g)
-                                                     ClickOn(g.picClose)
-                                                 End Sub))
+    ''' <summary>Clicks c as a user does; a message box it shows fails the test.</summary>
+    Private Shared Sub Press(c As Control)
+        RunModal(Sub() ClickOn(c), Settled())
     End Sub
 
-    ''' <summary>A step that closes the grid once no dialog is open over it.</summary>
-    Private Shared Function CloseGrid() As Func(Of Boolean)
+    ''' <summary>
+    ''' A step that waits until no dialog but the grid is open; an open message box fails the test
+    ''' with its text.
+    ''' </summary>
+    Private Shared Function Settled() As Func(Of Boolean)
         Return Function()
-                   If Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible AndAlso f.Modal AndAlso TypeOf f IsNot picManager.fGridView) Then Return False
-                   Dim g As picManager.fGridView = Application.OpenForms.OfType(Of picManager.fGridView).First
-                   ClickOn(g.picClose)
-                   Return True
+                   Dim fMsg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible)
+                   If fMsg IsNot Nothing Then Throw New Exception(CStr(fMsg.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fMsg)))
+                   Return Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible AndAlso f.Modal AndAlso TypeOf f IsNot picManager.fGridView)
                End Function
     End Function
+
+    ''' <summary>Opens the grid, acts in it (aSteps answer the dialogs it opens) and closes it.</summary>
+    Private Sub InGrid(oAct As Action(Of picManager.fGridView), ParamArray aSteps() As Func(Of Boolean))
+        Dim bDone As Boolean = False
+        Dim oSettled As Func(Of Boolean) = Settled()
+        Dim cSteps As New List(Of Func(Of Boolean)) From {
+            OnForm(Of picManager.fGridView)(Sub(g) Later(g, Sub()
+                                                                oAct(g)
+                                                                bDone = True
+                                                            End Sub))}
+        cSteps.AddRange(aSteps)
+        cSteps.Add(Function()
+                       If Not (oSettled() AndAlso bDone) Then Return False
+                       ClickOn(fMain.fGrid.picClose)
+                       Return True
+                   End Function)
+        RunModal(Sub() ClickOn(fMain.picGridView), cSteps.ToArray)
+    End Sub
 
     Private Sub SetDate(oChoose As Action(Of picManager.fTakenDateSet))
         RunModal(Sub() ClickOn(fMain.picDateTaken),
                  OnForm(Of picManager.fTakenDateSet)(Sub(f)
                                                          oChoose(f)
                                                          ClickOn(f.picOK)
-                                                     End Sub))
+                                                     End Sub), Settled())
     End Sub
 
     Private Shared Sub TripTitle(f As picManager.fNewTitleSetup)
@@ -235,7 +248,7 @@ Public Class EditTests
                  OnForm(Of picManager.fAuthor)(Sub(f)
                                                    f.txNewAuthor.Text = sName
                                                    ClickOn(f.picOK)
-                                               End Sub))
+                                               End Sub), Settled())
     End Sub
 
 End Class
