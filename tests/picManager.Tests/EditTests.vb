@@ -33,6 +33,8 @@ Public Class EditTests
         InGrid(Sub(g)
                    SelectRow(g, sPhoto)
                    ClickOn(g.picRotateRight)
+               End Sub)
+        InGrid(Sub(g)
                    SelectRow(g, sTurned)
                    ClickOn(g.picFixExifMismatch)
                End Sub)
@@ -71,7 +73,7 @@ Public Class EditTests
         Assert.Contains("Date Taken: " & New Date(2019, 5, 6).ToShortDateString, fMain.lbPicInfo.Text)
 
         RunModal(Sub() ClickOn(fMain.picDateTaken),
-                 OnForm(Of picManager.fTakenDateSet)(Sub(f)
+                 Answer(Of picManager.fTakenDateSet)(Sub(f)
                                                          f.dtpicNewDate.Value = New Date(2001, 1, 1)
                                                          ClickOn(f.picCancel)
                                                      End Sub), Settled())
@@ -82,7 +84,7 @@ Public Class EditTests
     Public Sub TitleIsBuiltFromBaseDateAndNumberWrittenAndTheNumberAdvancesInWindowAndGrid()
         Dim sPhoto As String = ScanAndSelect("a.jpg", 64, 32, Tag(36867, "2020:01:02 03:04:05"))
 
-        RunModal(Sub() ClickOn(fMain.picTitle), OnForm(Of picManager.fNewTitleSetup)(AddressOf TripTitle), Settled())
+        RunModal(Sub() ClickOn(fMain.picTitle), Answer(Of picManager.fNewTitleSetup)(AddressOf TripTitle), Settled())
         Assert.Equal("Trip 2020 #001", Exif(sPhoto, ExifTag.ImageTitle))
         Assert.Equal("Trip 2020 #001", fMain.lbPicTitle.Text)
 
@@ -90,7 +92,7 @@ Public Class EditTests
                    SelectRow(g, sPhoto)
                    ClickOn(g.picTitle)
                End Sub,
-               OnForm(Of picManager.fNewTitleSetup)(Sub(f)
+               Answer(Of picManager.fNewTitleSetup)(Sub(f)
                                                         Assert.Equal("Trip", f.txTitleBase.Text)
                                                         ClickOn(f.picOK)
                                                     End Sub))
@@ -197,17 +199,28 @@ Public Class EditTests
         RunModal(Sub() ClickOn(c), Settled())
     End Sub
 
-    ''' <summary>
-    ''' A step that waits until no dialog but the grid is open; an open message box fails the test
-    ''' with its text.
-    ''' </summary>
+    ''' <summary>A step that waits until no dialog but the grid is open.</summary>
     Private Shared Function Settled() As Func(Of Boolean)
         Return Function()
-                   Dim fMsg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible)
-                   If fMsg IsNot Nothing Then Throw New Exception(CStr(fMsg.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fMsg)))
+                   FailOnMessage()
                    Return Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible AndAlso f.Modal AndAlso TypeOf f IsNot picManager.fGridView)
                End Function
     End Function
+
+    ''' <summary>A step that answers the dialog T as OnForm does.</summary>
+    Private Shared Function Answer(Of T As Form)(oAct As Action(Of T)) As Func(Of Boolean)
+        Dim oStep As Func(Of Boolean) = OnForm(Of T)(oAct)
+        Return Function()
+                   FailOnMessage()
+                   Return oStep()
+               End Function
+    End Function
+
+    ''' <summary>An open message box fails the test with its text.</summary>
+    Private Shared Sub FailOnMessage()
+        Dim fMsg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible)
+        If fMsg IsNot Nothing Then Throw New Exception(CStr(fMsg.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(fMsg)))
+    End Sub
 
     ''' <summary>Opens the grid, acts in it (aSteps answer the dialogs it opens) and closes it.</summary>
     Private Sub InGrid(oAct As Action(Of picManager.fGridView), ParamArray aSteps() As Func(Of Boolean))
@@ -229,7 +242,7 @@ Public Class EditTests
 
     Private Sub SetDate(oChoose As Action(Of picManager.fTakenDateSet))
         RunModal(Sub() ClickOn(fMain.picDateTaken),
-                 OnForm(Of picManager.fTakenDateSet)(Sub(f)
+                 Answer(Of picManager.fTakenDateSet)(Sub(f)
                                                          oChoose(f)
                                                          ClickOn(f.picOK)
                                                      End Sub), Settled())
@@ -245,7 +258,7 @@ Public Class EditTests
 
     Private Sub SetAuthor(sName As String)
         RunModal(Sub() ClickOn(fMain.picAuthor),
-                 OnForm(Of picManager.fAuthor)(Sub(f)
+                 Answer(Of picManager.fAuthor)(Sub(f)
                                                    f.txNewAuthor.Text = sName
                                                    ClickOn(f.picOK)
                                                End Sub), Settled())
