@@ -97,6 +97,7 @@ Public Class EditTests
                                                         ClickOn(f.picOK)
                                                     End Sub))
         Assert.Equal("Trip 2020 #002", Exif(sPhoto, ExifTag.ImageTitle))
+        Assert.Equal(2, fMain.ConfigOptions.EXIFOptions.TitleLastPicNumber)
     End Sub
 
     <Fact>
