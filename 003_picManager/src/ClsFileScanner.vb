@@ -98,7 +98,7 @@ Public Class clsFileScanner
                                 ' A file matching two patterns is kept once, since cNFiles is a
                                 ' set.
                                 For Each sExt As String In Me.oSrchOpt.Extensions
-                                    cFiles = System.IO.Directory.GetFiles(oNext.FolderPath, sExt)
+                                    cFiles = Array.FindAll(System.IO.Directory.GetFiles(oNext.FolderPath), Function(f) IO.Path.GetFileName(f).ToLower Like sExt.ToLower)
                                     For i As Integer = 0 To cFiles.Length - 1
                                         oFile = New IO.FileInfo(cFiles(i))
                                         If (oFile.Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then

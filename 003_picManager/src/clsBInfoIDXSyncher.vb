@@ -7,6 +7,7 @@ Public Class clsBInfoIDXSyncher
     Private SynchCompleted As _SynchCompleted
     Private iResult As Integer = 0
     Private cBInfoIDX As List(Of String)
+    Private cBInfoPaths As Dictionary(Of String, String)
 
     ''' <summary>
     ''' Delegate method signature to handle asynchrounous SynchCompleted event
@@ -30,7 +31,7 @@ Public Class clsBInfoIDXSyncher
             ' caller should remove.
             Dim cRemainingIndex As List(Of String) = New List(Of String)
             For Each sFilePath As String In cBInfoIDX
-                If Not IO.File.Exists(sFilePath) Then
+                If Not IO.File.Exists(cBInfoPaths(sFilePath)) Then
                     cRemainingIndex.Add(sFilePath)
                 End If
             Next
@@ -46,6 +47,7 @@ Public Class clsBInfoIDXSyncher
             ' The keys are copied into a new list, so later changes to the dictionary do not
             ' affect this scan. A Nothing dictionary throws here.
             cBInfoIDX = New List(Of String)(cCurBInfoLookup.Keys)
+            cBInfoPaths = cCurBInfoLookup.ToDictionary(Function(p) p.Key, Function(p) p.Value.FullPath)
             SynchCompleted = cbSynchCompleted
         Catch ex As Exception
             Throw ex

@@ -36,7 +36,7 @@ Public Class clsDirScanner
                 For Each sExt As String In oSrchOptions.Extensions
                     ' A file matching two patterns is listed twice, which does not matter because
                     ' the first hit returns.
-                    cFiles.AddRange(New List(Of String)(Directory.GetFiles(sPath, sExt)))
+                    cFiles.AddRange(Array.FindAll(Directory.GetFiles(sPath), Function(f) Path.GetFileName(f).ToLower Like sExt.ToLower))
                 Next
             End If
 

@@ -227,9 +227,8 @@ Public Class fGridView
 
                     End Try
                 Next
-            Else
-                bSuspendCheckSynch = False
             End If
+            bSuspendCheckSynch = False
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

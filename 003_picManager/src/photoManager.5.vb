@@ -100,7 +100,7 @@ Partial Public Class photoManager
                         Dim sSysFilePath As String = System.Environment.SystemDirectory
                         ' A case-insensitive substring test. Any saved folder whose path contains
                         ' the system directory path is dropped and never auto-selected.
-                        If sStartFolder.ToLower.IndexOf(sSysFilePath.ToLower) > -1 Then
+                        If sSysFilePath.Length > 0 AndAlso sStartFolder.ToLower.IndexOf(sSysFilePath.ToLower) > -1 Then
                             sStartFolder = ""
                         End If
                     End If

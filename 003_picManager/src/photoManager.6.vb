@@ -284,7 +284,7 @@ Partial Public Class photoManager
                 ndLoop = New TreeNode
                 ndLoop.Tag = New clsTrvTag(101, 2)
                 ndLoop.Name = sFolder.ToLower
-                ndLoop.Text = sFolder.Split("\").Last
+                ndLoop.Text = Path.GetFileName(sFolder)
                 ndLoop.ImageIndex = 0
                 ndLoop.SelectedImageIndex = 0
                 cFirstLevelSubNDs.Add(sFolder.ToLower, ndLoop)
@@ -380,6 +380,7 @@ Partial Public Class photoManager
                     ' hive folder itself last. Example: hive A with subs B (containing C) and D
                     ' pushes A, B, C, D and pops D, C, B, A.
                     qImgSearch.Push(sImgCurrentFolder)
+                    iFolders += 1
 
                     ' A first-level folder reuses the node built in SetRootFld_Local. Any other
                     ' folder gets a new node.
@@ -637,11 +638,11 @@ Partial Public Class photoManager
             ' split into "", "b", "c". Empty parts are skipped. A missing segment leaves the
             ' deepest node found so far.
             sSubKey = sFolder.ToLower.Substring(sSrchHiveKey.Length)
-            sRelPath = sSubKey.Split("\")
+            sRelPath = sSubKey.Split(Path.DirectorySeparatorChar)
             ndTarget = ndCurr
             For n As Integer = 0 To sRelPath.Length - 1
                 If sRelPath(n).Length > 0 Then
-                    sSub = ndTarget.Name & "\" & sRelPath(n)
+                    sSub = ndTarget.Name & Path.DirectorySeparatorChar & sRelPath(n)
                     sSub = sSub.ToLower
                     If ndTarget.Nodes.ContainsKey(sSub) Then ndTarget = ndTarget.Nodes(sSub)
                 End If
@@ -681,9 +682,9 @@ Partial Public Class photoManager
                 ' check.
                 If Not trvSourceFiles.Nodes(0).Nodes.ContainsKey(sFle.ToLower) Then
                     ndNewFle = New TreeNode
-                    ndNewFle.Name = sFle.ToLower
+                    ndNewFle.Name = sFle
                     ndNewFle.Tag = New clsTrvTag(102, 2)
-                    ndNewFle.Text = sFle.Split("\").Last
+                    ndNewFle.Text = Path.GetFileName(sFle)
                     ndNewFle.ImageIndex = 2
                     ndNewFle.SelectedImageIndex = 3
                     trvSourceFiles.Nodes(0).Nodes.Add(ndNewFle)
@@ -702,8 +703,8 @@ Partial Public Class photoManager
             For Each sFle As String In tLFiles
                 ndNewFle = New TreeNode
                 ndNewFle.Tag = New clsTrvTag(102, 2)
-                ndNewFle.Name = sFle.ToLower
-                ndNewFle.Text = sFle.Split("\").Last
+                ndNewFle.Name = sFle
+                ndNewFle.Text = Path.GetFileName(sFle)
                 ndNewFle.ImageIndex = 2
                 ndNewFle.SelectedImageIndex = 3
                 tRNode.Nodes.Add(ndNewFle)
@@ -738,7 +739,7 @@ Partial Public Class photoManager
             picCancel.Image = My.Resources.StopHand_INACTIVE
             sbarWait.Visible = False
             sbarStatus.Text = "Ready"
-            If iResult = 3 Then
+            If iResult = clsFileScanner.STATUS_CANCELED Then
                 lbTrvFolderFile01.ForeColor = Color.FromArgb(252, 46, 46)
                 lbTrvFolderFile01.Text = "Search Canceled"
             Else

@@ -298,7 +298,7 @@ Partial Public Class photoManager
     Friend Sub SynchDisplay(ByVal iSupport As Integer, ByVal sPath As String, ByVal iImageType As Integer)
         Try
             ' When browsed photos are not shown, support code 2 is handled as 1.
-            If Not ProcessingOptions.ShowBorwsedPhoto AndAlso iSupport = 2 Then iSupport = 1
+            If Not ConfigOptions.ShowBorwsedPhoto AndAlso iSupport = 2 Then iSupport = 1
 
             Select Case iSupport
                 ' No preview bitmap is loaded in this branch, so rotating and full screen stay off
@@ -680,9 +680,10 @@ Partial Public Class photoManager
                 picPhoto.Image = bmpPhoto.Clone
 
                 Try
-                    ' GPS lookup works on a clone. A failure here is swallowed so the preview
+                    ' GPS lookup works on a clone, or on the temp file when the stream gave no
+                    ' EXIF properties (Mono). A failure here is swallowed so the preview
                     ' still shows, and the geo button then keeps its previous image.
-                    Dim sGeoData As String = GetGPSLocation(bmpPhoto.Clone)
+                    Dim sGeoData As String = GetGPSLocation(If(bmpPhoto.PropertyItems.Length > 0, bmpPhoto.Clone, Image.FromFile(sTempFile)))
                     picGeoLocation.Tag = sGeoData
 
                     If sGeoData.Length > 0 Then
