@@ -119,4 +119,32 @@ Public Module UiAid
         Raise(c, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>Raises an event of a control's own type (OnColumnClick, OnScroll, OnCloseUp...) as the user's action does.</summary>
+    Public Sub Fire(c As Object, sOn As String, Optional e As EventArgs = Nothing)
+        If e Is Nothing Then e = EventArgs.Empty
+        c.GetType.GetMethod(sOn, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {e.GetType}, Nothing).Invoke(c, New Object() {e})
+    End Sub
+
+    ''' <summary>
+    ''' A step that answers Mono's window of the open common dialog T (folder, file, font, colour) with what
+    ''' oAct sets, as a user fills it and presses OK.
+    ''' </summary>
+    Public Function OnDialog(Of T As CommonDialog)(oAct As Action(Of T)) As Func(Of Boolean)
+        Return Function()
+                   Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) o.GetType.Name = "DialogForm" AndAlso o.Visible)
+                   If f Is Nothing Then Return False
+                   Dim oDlg As Object = f.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                   If Not TypeOf oDlg Is T Then Return False
+                   oAct(CType(oDlg, T))
+                   If TypeOf oDlg Is FileDialog Then
+                       ' Mono's file dialog takes the name from its box when its own button is pressed.
+                       CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(oDlg), ComboBox).Text = CType(oDlg, FileDialog).FileName
+                       GetType(FileDialog).GetMethod("OnClickOpenSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oDlg, New Object() {Nothing, EventArgs.Empty})
+                   Else
+                       f.DialogResult = DialogResult.OK
+                   End If
+                   Return True
+               End Function
+    End Function
+
 End Module

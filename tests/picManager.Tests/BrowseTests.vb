@@ -331,11 +331,6 @@ Public Class BrowseTests
                            Select(Function(i) If(i.Checked, "x", "") & "|" & String.Join("|", i.SubItems(1).Text, i.SubItems(2).Text, i.SubItems(3).Text, i.SubItems(4).Text, i.SubItems(6).Text)))
     End Function
 
-    ''' <summary>Raises an event of a control's own type (UiAid.Raise reaches Control's only).</summary>
-    Private Shared Sub Fire(c As Object, sOn As String, e As EventArgs)
-        c.GetType.GetMethod(sOn, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType}, Nothing).Invoke(c, {e})
-    End Sub
-
     ' ---- Job 6: the photo index -------------------------------------------------------------
 
     <Fact>

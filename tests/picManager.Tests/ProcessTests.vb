@@ -56,7 +56,7 @@ Public Class ProcessTests
         Assert.True(o.FixRotation And o.ReduceImageSize And Not fMain.txMaxPicWidth.ReadOnly)
         Assert.Equal(800, o.MaxLongEdge)
 
-        RunModal(Sub() ClickOn(fMain.txTargetRoot), AnswerDialog(Of FolderBrowserDialog)(Sub(d) d.SelectedPath = sWork))
+        RunModal(Sub() ClickOn(fMain.txTargetRoot), OnDialog(Of FolderBrowserDialog)(Sub(d) d.SelectedPath = sWork))
         Assert.Equal(sWork, o.TargetFolder)
         Assert.Equal(sWork, fMain.txTargetRoot.Text)
     End Sub
@@ -124,9 +124,9 @@ Public Class ProcessTests
         Assert.Equal("(c) [^A][^Y]", o.CustomText)
         Assert.Equal("(c) [^A][^Y]", fMain.txWMText.Text)
 
-        RunModal(Sub() ClickOn(fMain.picWMFontSelect), AnswerDialog(Of FontDialog)(Sub(d) d.Font = oFont))
-        RunModal(Sub() ClickOn(fMain.lbFontColor), AnswerDialog(Of ColorDialog)(Sub(d) d.Color = Color.Red))
-        RunModal(Sub() ClickOn(fMain.lbGlowColor), AnswerDialog(Of ColorDialog)(Sub(d) d.Color = Color.Blue))
+        RunModal(Sub() ClickOn(fMain.picWMFontSelect), OnDialog(Of FontDialog)(Sub(d) d.Font = oFont))
+        RunModal(Sub() ClickOn(fMain.lbFontColor), OnDialog(Of ColorDialog)(Sub(d) d.Color = Color.Red))
+        RunModal(Sub() ClickOn(fMain.lbGlowColor), OnDialog(Of ColorDialog)(Sub(d) d.Color = Color.Blue))
         Assert.Equal(oFont.Name, o.fntFont.Name)
         Assert.StartsWith(oFont.Name & " Italic", fMain.lbWMFont.Text)
         Assert.Equal(Color.Red, fMain.panWMFontColor.BackColor)
@@ -145,7 +145,7 @@ Public Class ProcessTests
         Assert.Equal(0.8F, o.Opacity)
         Assert.Equal("(Current: 80%)", fMain.lbWMOpacity.Text)
 
-        RunModal(Sub() ClickOn(fMain.picWMUseGraphic), AnswerDialog(Of OpenFileDialog)(Sub(d) d.FileName = sLogo))
+        RunModal(Sub() ClickOn(fMain.picWMUseGraphic), OnDialog(Of OpenFileDialog)(Sub(d) d.FileName = sLogo))
         Assert.True(o.UseGraphicsFile)
         Assert.Equal(sLogo, o.GraphicsFilePath)
         Assert.Equal(sLogo, fMain.txWMGraphicPath.Text)
@@ -376,7 +376,7 @@ Public Class ProcessTests
                                                       sRefused = f.lbMsg01.Text
                                                       f.Close()
                                                   End Sub),
-                 AnswerDialog(Of FolderBrowserDialog)(Sub(d) d.SelectedPath = sShare),
+                 OnDialog(Of FolderBrowserDialog)(Sub(d) d.SelectedPath = sShare),
                  OnForm(Of picManager.fUploadSetPrep)(Sub(f) Later(f, Sub() ClickOn(f.picOK))),
                  RunEnded(),
                  Act(Sub()
@@ -515,31 +515,6 @@ Public Class ProcessTests
             Next
         Next
         Return False
-    End Function
-
-    ''' <summary>Raises an event of the control's own class (OnScroll, OnCloseUp) as the user's action does.</summary>
-    Private Shared Sub Fire(c As Control, sOn As String)
-        c.GetType.GetMethod(sOn, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>
-    ''' A step that answers the open common dialog T (folder, file, font, colour) with what oAct sets.
-    ''' </summary>
-    Private Shared Function AnswerDialog(Of T As CommonDialog)(oAct As Action(Of T)) As Func(Of Boolean)
-        Return Function()
-                   Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) o.GetType.Name = "DialogForm" AndAlso o.Visible)
-                   If f Is Nothing Then Return False
-                   Dim oDlg As T = CType(f.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), T)
-                   oAct(oDlg)
-                   If TypeOf oDlg Is FileDialog Then
-                       ' Mono's file dialog takes the name from its box when its own button is pressed.
-                       CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(oDlg), ComboBox).Text = CType(CObj(oDlg), FileDialog).FileName
-                       GetType(FileDialog).GetMethod("OnClickOpenSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oDlg, New Object() {Nothing, EventArgs.Empty})
-                   Else
-                       f.DialogResult = DialogResult.OK
-                   End If
-                   Return True
-               End Function
     End Function
 
 #End Region

@@ -197,7 +197,7 @@ Public Class SettingsTests
                                          End Sub),
                  Act(Sub() Assert.Equal({"(c) [^A]", "(c) [^A]"}, {fD.oDefaults.WatermarkOptions.CustomText, fD.txWMText.Text})),
                  Press(Function() fD.picWMGetGraphic),
-                 OnFileDialog(sMark),
+                 OnDialog(Of OpenFileDialog)(Sub(d) d.FileName = sMark),
                  Act(Sub()
                          Assert.Equal(sMark, fD.oDefaults.WatermarkOptions.GraphicsFilePath)
                          Assert.Equal(sMark, fD.txWMGraphicPath.Text)
@@ -491,34 +491,6 @@ Public Class SettingsTests
     ''' <summary>The resource name of the image a picture box shows.</summary>
     Private Shared Function Img(p As PictureBox) As String
         Return If(p.Image Is Nothing, "", CStr(p.Image.Tag))
-    End Function
-
-    ''' <summary>A step that waits for Mono's window of a common dialog T, fills it as a user does and answers OK.</summary>
-    Private Shared Function OnDialog(Of T As CommonDialog)(oAct As Action(Of T)) As Func(Of Boolean)
-        Return Function()
-                   For Each f As Form In Application.OpenForms
-                       If Not f.Visible OrElse f.GetType.Name <> "DialogForm" Then Continue For
-                       Dim d As Object = f.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
-                       If TypeOf d Is T Then
-                           oAct(CType(d, T))
-                           If f.Visible Then f.DialogResult = DialogResult.OK
-                           Return True
-                       End If
-                   Next
-                   Return False
-               End Function
-    End Function
-
-    ''' <summary>A step that types sPath into Mono's open-file window and presses its Open button.</summary>
-    Private Shared Function OnFileDialog(sPath As String) As Func(Of Boolean)
-        Return OnDialog(Of OpenFileDialog)(Sub(d)
-                                               CType(FileDialogPart(d, "fileNameComboBox"), ComboBox).Text = sPath
-                                               CType(FileDialogPart(d, "openSaveButton"), Button).PerformClick()
-                                           End Sub)
-    End Function
-
-    Private Shared Function FileDialogPart(d As FileDialog, sName As String) As Control
-        Return CType(GetType(FileDialog).GetField(sName, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d), Control)
     End Function
 
 #End Region
