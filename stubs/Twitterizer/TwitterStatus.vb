@@ -11,7 +11,6 @@ End Class
 
 Public Class TwitterStatus
     Private Const MAX_TEXT As Integer = 140
-    Private Const MAX_MEDIA As Integer = 3145728
 
     Public Property Id As Decimal = 0
     Public Property Text As String = ""
@@ -47,9 +46,6 @@ Public Class TwitterStatus
                 If bWithMedia Then
                     If IsNothing(bData) OrElse bData.Length = 0 Then
                         Return TwitterResponse(Of TwitterStatus).Refused(RequestResult.BadRequest, "Picture is missing (8116)", oLimit)
-                    End If
-                    If bData.Length > MAX_MEDIA Then
-                        Return TwitterResponse(Of TwitterStatus).Refused(RequestResult.BadRequest, "Picture is over 3 MB (8117)", oLimit)
                     End If
                     sExt = PictureType(bData)
                     If sExt.Length = 0 Then

@@ -40,30 +40,57 @@ Public Module UiAid
         Dim oFault As Exception = Nothing
         Dim swRun As Stopwatch = Stopwatch.StartNew
         Dim oTimer As New Timer With {.Interval = 40}
+        Dim bInStep As Boolean = False
         AddHandler oTimer.Tick,
             Sub()
+                bInStep = True
                 Try
-                    If iStep < aSteps.Length AndAlso swRun.Elapsed.TotalSeconds > 60 Then Throw New TimeoutException("Step " & iStep & " never happened")
+                    If iStep < aSteps.Length AndAlso swRun.Elapsed.TotalSeconds > 60 Then Throw New TimeoutException("Step " & iStep & " never happened; open: " & OpenWindows())
                     If iStep < aSteps.Length AndAlso aSteps(iStep)() Then iStep += 1
                 Catch ex As Exception
                     If oFault Is Nothing Then oFault = ex
                     iStep = aSteps.Length
-                    For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)).AsEnumerable.Reverse
-                        If f.Modal Then f.DialogResult = DialogResult.Cancel
-                    Next
+                    CancelModal()
+                Finally
+                    bInStep = False
                 End Try
             End Sub
+        ' Mono's timer does not tick again while its own tick runs, so a second one watches a step that
+        ' waits in a window it opened itself (a message box, say): past the time limit that window is
+        ' named in the fault and closed, so the step returns.
+        Dim oWatch As New Timer With {.Interval = 1000}
+        AddHandler oWatch.Tick,
+            Sub()
+                If bInStep AndAlso swRun.Elapsed.TotalSeconds > 60 AndAlso oFault Is Nothing Then
+                    oFault = New TimeoutException("Step " & iStep & " stayed in: " & OpenWindows())
+                    CancelModal()
+                End If
+            End Sub
         oTimer.Start()
+        oWatch.Start()
         Try
             oStart()
             ' Steps left after a modeless start run while the loop turns here.
             WaitFor(Function() iStep >= aSteps.Length)
         Finally
             oTimer.Dispose()
+            oWatch.Dispose()
         End Try
         If oFault IsNot Nothing Then Throw New Exception(oFault.Message, oFault)
         Assert.Equal(aSteps.Length, iStep)
     End Sub
+
+    Private Sub CancelModal()
+        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)).AsEnumerable.Reverse
+            If f.Modal OrElse f.GetType.Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Cancel
+        Next
+    End Sub
+
+    ''' <summary>The open windows, by type and text (a message box with its message).</summary>
+    Private Function OpenWindows() As String
+        Return String.Join("; ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(
+            Function(f) f.GetType.Name & " " & If(f.GetType.Name = "MessageBoxForm", CStr(f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)), f.Text)))
+    End Function
 
     ''' <summary>Turns the message loop until bDone says so; fails after iSeconds.</summary>
     Public Sub WaitFor(bDone As Func(Of Boolean), Optional iSeconds As Integer = 60)
@@ -138,8 +165,15 @@ Public Module UiAid
                    oAct(CType(oDlg, T))
                    If TypeOf oDlg Is FileDialog Then
                        ' Mono's file dialog takes the name from its box when its own button is pressed.
-                       CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(oDlg), ComboBox).Text = CType(oDlg, FileDialog).FileName
-                       GetType(FileDialog).GetMethod("OnClickOpenSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oDlg, New Object() {Nothing, EventArgs.Empty})
+                       ' Its start folder (the desktop) may not exist, so it is first taken to the root folder,
+                       ' which holds no pictures: in a folder of pictures a thread of its own draws thumbnails
+                       ' and fails once the window has closed.
+                       Dim cmbName As ComboBox = CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(oDlg), ComboBox)
+                       Dim sFile As String = CType(oDlg, FileDialog).FileName
+                       For Each sTyped As String In {IO.Path.GetPathRoot(sFile), sFile}
+                           cmbName.Text = sTyped
+                           GetType(FileDialog).GetMethod("OnClickOpenSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oDlg, New Object() {Nothing, EventArgs.Empty})
+                       Next
                    Else
                        f.DialogResult = DialogResult.OK
                    End If
