@@ -28,9 +28,7 @@ Partial Class fExifInfo
         Me.hdTag = New System.Windows.Forms.ColumnHeader()
         Me.hdValue = New System.Windows.Forms.ColumnHeader()
         Me.txValue = New System.Windows.Forms.TextBox()
-        Me.picSave = New System.Windows.Forms.PictureBox()
         CType(Me.picClose, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picSave, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'lbDragBar
@@ -95,19 +93,6 @@ Partial Class fExifInfo
         Me.txValue.Size = New System.Drawing.Size(464, 55)
         Me.txValue.TabIndex = 5
         '
-        'picSave
-        '
-        Me.picSave.BackColor = System.Drawing.Color.Transparent
-        Me.picSave.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.picSave.Image = My.Resources.Resources.btnSave29
-        Me.picSave.Location = New System.Drawing.Point(490, 395)
-        Me.picSave.Name = "picSave"
-        Me.picSave.Size = New System.Drawing.Size(29, 29)
-        Me.picSave.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.picSave.TabIndex = 6
-        Me.picSave.TabStop = False
-        Me.picSave.Visible = False
-        '
         'fExifInfo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -116,7 +101,6 @@ Partial Class fExifInfo
         Me.BackgroundImage = My.Resources.Resources.fExifInfo
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.ClientSize = New System.Drawing.Size(540, 470)
-        Me.Controls.Add(Me.picSave)
         Me.Controls.Add(Me.txValue)
         Me.Controls.Add(Me.lstExif)
         Me.Controls.Add(Me.picClose)
@@ -128,7 +112,6 @@ Partial Class fExifInfo
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "fExifInfo"
         CType(Me.picClose, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picSave, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -139,5 +122,4 @@ Partial Class fExifInfo
     Friend WithEvents hdTag As System.Windows.Forms.ColumnHeader
     Friend WithEvents hdValue As System.Windows.Forms.ColumnHeader
     Friend WithEvents txValue As System.Windows.Forms.TextBox
-    Friend WithEvents picSave As System.Windows.Forms.PictureBox
 End Class

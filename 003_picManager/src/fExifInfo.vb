@@ -5,7 +5,7 @@ Public Class fExifInfo
     ''' </summary>
     Friend sImgPath As String = ""
     ''' <summary>
-    ''' True: the tags are only shown. False: a text tag's value can be changed and saved.
+    ''' Set by callers that only show the tags; the list never changes them.
     ''' </summary>
     Friend bViewOnly As Boolean = False
 
@@ -14,7 +14,6 @@ Public Class fExifInfo
     Private Sub fExifInfo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             lbDragBar.Text = "EXIF - " & System.IO.Path.GetFileName(sImgPath)
-            picSave.Visible = Not bViewOnly
             LoadTags()
         Catch ex As Exception
             txValue.Text = ex.Message
@@ -45,22 +44,8 @@ Public Class fExifInfo
             If lstExif.SelectedItems.Count = 1 Then
                 Dim tProp As ExifUtils.Exif.ExifProperty = CType(lstExif.SelectedItems(0).Tag, ExifUtils.Exif.ExifProperty)
                 txValue.Text = tProp.DisplayValue
-                ' Only text values can be changed, and only when the caller allows it.
-                txValue.ReadOnly = bViewOnly OrElse tProp.Type <> ExifUtils.Exif.ExifType.Ascii
             End If
         Catch ex As Exception
-        End Try
-    End Sub
-
-    Private Sub picSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picSave.Click
-        Try
-            If txValue.ReadOnly OrElse lstExif.SelectedItems.Count <> 1 Then Exit Sub
-            Dim tProp As ExifUtils.Exif.ExifProperty = CType(lstExif.SelectedItems(0).Tag, ExifUtils.Exif.ExifProperty)
-            ' The main form's writer rewrites the file with this one text tag replaced.
-            If Not photoManager.SaveEXIFAsciiProperty(sImgPath, tProp.ID, txValue.Text) Then Throw New ApplicationException("EXIF Save Failure (8203)")
-            LoadTags()
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "EXIF INFO - ERROR")
         End Try
     End Sub
 
