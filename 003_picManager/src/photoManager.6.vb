@@ -379,7 +379,7 @@ Partial Public Class photoManager
                     ' depth-first, so Pop returns the deepest, last-listed folder first and the
                     ' hive folder itself last. Example: hive A with subs B (containing C) and D
                     ' pushes A, B, C, D and pops D, C, B, A.
-                    qImgSearch.Push(sImgCurrentFolder)
+                    qImgSearch.Push(oParentFolder.FolderPath)
                     iFolders += 1
 
                     ' A first-level folder reuses the node built in SetRootFld_Local. Any other

@@ -11,7 +11,7 @@ Public Class BrowseTests
 
     ''' <summary>
     ''' Lake.JPG (landscape, details, GPS), b.jpg (portrait), tiny.jpg (below the minimum size),
-    ''' notes.txt, sub\c.jpg (orientation 6: mismatch), sub\deeper\D.JPG and an empty folder.
+    ''' notes.txt, Sub\c.jpg (orientation 6: mismatch), Sub\deeper\D.JPG and an empty folder.
     ''' </summary>
     Private Sub MakeFolder()
         MakePhoto("Lake.JPG", 480, 320, Tag(36867, "2015:06:01 10:20:30"), Tag(315, "Ann Author"), Tag(800, "Lake Title"),
@@ -22,8 +22,8 @@ Public Class BrowseTests
         MakePhoto("b.jpg", 320, 480, Tag(36867, "2019:01:02 03:04:05"), Tag(315, "Bob"), Tag(274, CUShort(1)))
         MakePhoto("tiny.jpg", 8, 8)
         File.WriteAllText(Path.Combine(sWork, "notes.txt"), New String("x"c, 5000))
-        MakePhoto(Path.Combine("sub", "c.jpg"), 480, 320, Tag(36867, "2010:03:04 05:06:07"), Tag(274, CUShort(6)))
-        MakePhoto(Path.Combine("sub", "deeper", "D.JPG"), 480, 320, Tag(36867, "2016:07:08 09:10:11"), Tag(274, CUShort(1)))
+        MakePhoto(Path.Combine("Sub", "c.jpg"), 480, 320, Tag(36867, "2010:03:04 05:06:07"), Tag(274, CUShort(6)))
+        MakePhoto(Path.Combine("Sub", "deeper", "D.JPG"), 480, 320, Tag(36867, "2016:07:08 09:10:11"), Tag(274, CUShort(1)))
         Directory.CreateDirectory(Path.Combine(sWork, "empty"))
     End Sub
 
@@ -54,7 +54,7 @@ Public Class BrowseTests
     Public Sub ScanShowsFoldersAndMatchingPhotosWithCounts()
         StartAndScan(True)
 
-        Assert.Equal("ROOT[sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG]", TreeText())
+        Assert.Equal("ROOT[Sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG]", TreeText())
         Assert.Equal(sWork, fMain.trvSourceFiles.Nodes(0).Text)
         Assert.Equal("4 FILES IN 3 FOLDERS", fMain.lbTrvFolderFile01.Text)
         Assert.Equal("Ready", fMain.sbarStatus.Text)
@@ -77,7 +77,7 @@ Public Class BrowseTests
 
         ClickOn(fMain.lbSubFoldersInclude)
         WaitFor(Function() fMain.lbTrvTitle.Text = "FOLDER / FILE COUNT:" AndAlso Not fMain.sbarWait.Visible)
-        Assert.Equal("ROOT[sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG]", TreeText())
+        Assert.Equal("ROOT[Sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG]", TreeText())
 
         ' Search options: no size limit brings in the tiny photo.
         RunModal(Sub() ClickOn(fMain.picSrchOptions),
@@ -86,7 +86,7 @@ Public Class BrowseTests
                                                        ClickOn(f.picSave)
                                                    End Sub))
         WaitFor(Function() fMain.lbTrvTitle.Text = "FOLDER / FILE COUNT:" AndAlso Not fMain.sbarWait.Visible)
-        Assert.Equal("ROOT[sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG tiny.jpg]", TreeText())
+        Assert.Equal("ROOT[Sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG tiny.jpg]", TreeText())
     End Sub
 
     <Fact>
@@ -119,7 +119,7 @@ Public Class BrowseTests
         WaitFor(Function() fMain.sbarStatus.Text = "Ready" AndAlso Not fMain.sbarWait.Visible)
 
         Assert.Equal("Search Canceled", fMain.lbTrvFolderFile01.Text)
-        Assert.DoesNotContain("sub", TreeText())
+        Assert.DoesNotContain("Sub", TreeText())
     End Sub
 
     ''' <summary>Also changing the search options while a scan runs cancels it and scans again.</summary>
@@ -136,9 +136,9 @@ Public Class BrowseTests
                                                      End If
                                                  End Sub
         ScanFolder(sWork)
-        WaitFor(Function() TreeText().Contains("sub") AndAlso fMain.lbTrvTitle.Text = "FOLDER / FILE COUNT:" AndAlso Not fMain.sbarWait.Visible)
+        WaitFor(Function() TreeText().Contains("Sub") AndAlso fMain.lbTrvTitle.Text = "FOLDER / FILE COUNT:" AndAlso Not fMain.sbarWait.Visible)
 
-        Assert.Equal("ROOT[sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG]", TreeText())
+        Assert.Equal("ROOT[Sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG]", TreeText())
     End Sub
 
     ''' <summary>The saved start folder of the defaults is typed in at start.</summary>
@@ -160,10 +160,10 @@ Public Class BrowseTests
     Public Sub CheckingAFolderChecksItsPhotosAndCounts()
         StartAndScan(True)
 
-        Node("sub").Checked = True
+        Node("Sub").Checked = True
 
-        Assert.True(Node(Path.Combine("sub", "deeper", "D.JPG")).Checked)
-        Assert.True(Node(Path.Combine("sub", "c.jpg")).Checked)
+        Assert.True(Node(Path.Combine("Sub", "deeper", "D.JPG")).Checked)
+        Assert.True(Node(Path.Combine("Sub", "c.jpg")).Checked)
         Assert.Equal(clsTrvTag.STATE_INTERMEDIATE, CType(fMain.trvSourceFiles.Nodes(0).Tag, clsTrvTag).NodeState)
         Assert.Equal("Selected File Count: 2", fMain.lbCheckedCount.Text)
         Assert.True(fMain.picProcessChecked.Enabled)
@@ -230,6 +230,31 @@ Public Class BrowseTests
         Assert.Equal("https://maps.google.com/maps?q=48.5, -2.25", Opened().Trim)
     End Sub
 
+    ''' <summary>
+    ''' The geo button on photos whose EXIF is big-endian and little-endian, in a first-level folder
+    ''' with capitals: 43°44'18.24" N, 7°25'28.56" E.
+    ''' </summary>
+    <Fact>
+    Public Sub GeoReadsBigEndianExif()
+        StartApp()
+        MakeBigEndianGpsPhoto(Path.Combine("Trip", "Motorola.jpg"), "N", {43, 1, 44, 1, 456, 25}, "E", {7, 1, 25, 1, 714, 25})
+        MakePhoto(Path.Combine("Trip", "intel.jpg"), 480, 320,
+                  Tag(1, "N"), Tag(2, {New Rational(Of UInteger)(43, 1), New Rational(Of UInteger)(44, 1), New Rational(Of UInteger)(456, 25)}),
+                  Tag(3, "E"), Tag(4, {New Rational(Of UInteger)(7, 1), New Rational(Of UInteger)(25, 1), New Rational(Of UInteger)(714, 25)}))
+        fMain.ConfigOptions.FileSearchOptions.MinimumSize = 1000
+        fMain.ConfigOptions.FileSearchOptions.IncludeSubFolders = True
+        ScanFolder(sWork)
+
+        For Each sName In {"Motorola.jpg", "intel.jpg"}
+            RecordOpened()
+            fMain.trvSourceFiles.SelectedNode = Node(Path.Combine("Trip", sName))
+            ClickOn(fMain.picGeoLocation)
+            WaitFor(Function() Opened().Length > 0)
+            Dim aPos() As Decimal = Opened().Trim.Split("="c).Last.Split(","c).Select(Function(s) Math.Round(CDec(Val(s)), 4)).ToArray
+            Assert.Equal({43.7384D, 7.4246D}, aPos)
+        Next
+    End Sub
+
     Private Shared Function ExifRows(f As picManager.fExifInfo) As String
         Return String.Join(";", f.lstExif.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text))
     End Function
@@ -273,7 +298,7 @@ Public Class BrowseTests
     <Fact>
     Public Sub GridListsSortsAndSynchsChecks()
         StartAndScan(True)
-        Node("sub").Checked = True
+        Node("Sub").Checked = True
         WaitFor(Function() fMain.fGrid IsNot Nothing AndAlso fMain.fGrid.lstPicList.Items.Count = 4)
 
         Dim sRows As String = "", sSorted As String = "", sMenu As String = "", sShown As String = ""
@@ -293,15 +318,15 @@ Public Class BrowseTests
         Dim sRoot As String = ".." & Path.DirectorySeparatorChar
         Assert.Equal(String.Join(vbLf,
             "|b.jpg|..|Portrait|" & New Date(2019, 1, 2, 3, 4, 5).ToString & "|Bob",
-            "x|c.jpg|" & sRoot & "sub|Mismatch|" & New Date(2010, 3, 4, 5, 6, 7).ToString & "|",
-            "x|D.JPG|" & sRoot & Path.Combine("sub", "deeper") & "|Landscape|" & New Date(2016, 7, 8, 9, 10, 11).ToString & "|",
+            "x|c.jpg|" & sRoot & "Sub|Mismatch|" & New Date(2010, 3, 4, 5, 6, 7).ToString & "|",
+            "x|D.JPG|" & sRoot & Path.Combine("Sub", "deeper") & "|Landscape|" & New Date(2016, 7, 8, 9, 10, 11).ToString & "|",
             "|Lake.JPG|..|Landscape|" & New Date(2015, 6, 1, 10, 20, 30).ToString & "|Ann Author"), sRows)
         Assert.Equal("c.jpg Lake.JPG D.JPG b.jpg", sSorted)
         Assert.Equal("Check All 'Portrait' (1)|Check All 'Mismatch' (1)|Check All 'Landscape' (2)", sMenu)
         Assert.Equal("Lake Title", sShown)
         Assert.True(Node("b.jpg").Checked)
-        Assert.False(Node(Path.Combine("sub", "c.jpg")).Checked)
-        Assert.True(Node(Path.Combine("sub", "deeper", "D.JPG")).Checked)
+        Assert.False(Node(Path.Combine("Sub", "c.jpg")).Checked)
+        Assert.True(Node(Path.Combine("Sub", "deeper", "D.JPG")).Checked)
         Assert.True(Node("Lake.JPG").Checked)
         Assert.Equal("Selected File Count: 3", fMain.lbCheckedCount.Text)
     End Sub

@@ -26,10 +26,15 @@ Namespace ExifUtils.Exif.IO
         ''' </summary>
         Public Shared Function GetExifData(ByVal oImage As Image, ByVal aTags() As ExifTag) As ExifPropertyCollection
             Dim cProps As New ExifPropertyCollection
-            For Each oItem In oImage.PropertyItems
+            Dim aItems() As Imaging.PropertyItem = oImage.PropertyItems
+            ' Mono's libgdiplus hands the values over in the file's own byte order.
+            Dim bBig As Boolean = Not IsNothing(Type.GetType("Mono.Runtime")) AndAlso ExifSegment.IsBigEndian(aItems)
+            For Each oItem In aItems
                 If Array.IndexOf(aTags, CType(oItem.Id, ExifTag)) < 0 Then Continue For
                 Dim oProp As New ExifProperty With {.Tag = CType(oItem.Id, ExifTag), .Type = CType(oItem.Type, ExifType)}
-                oProp.Value = ExifSegment.Decode(oItem.Type, If(oItem.Value, New Byte() {}))
+                Dim aVal() As Byte = If(oItem.Value, New Byte() {})
+                If bBig Then ExifSegment.SwapUnits(aVal, oItem.Type)
+                oProp.Value = ExifSegment.Decode(oItem.Type, aVal)
                 cProps.Add(oProp)
             Next
             Return cProps

@@ -127,7 +127,7 @@ Namespace ExifUtils.Exif.IO
                 If iLen > Integer.MaxValue OrElse iBase + iAt + iLen > aData.Length Then Continue For
                 Dim aVal(CInt(iLen) - 1) As Byte
                 Array.Copy(aData, iBase + iAt, aVal, 0, iLen)
-                If Not bLittle Then SwapUnits(aVal, aUnit(iType))
+                If Not bLittle Then SwapUnits(aVal, iType)
                 Dim oProp As New ExifProperty With {.Tag = CType(U16(iEntry), ExifTag), .Type = CType(iType, ExifType)}
                 oProp.Value = Decode(iType, aVal)
                 cTarget(oProp.Tag) = oProp
@@ -148,12 +148,32 @@ Namespace ExifUtils.Exif.IO
             Return (CLng(aData(p)) << 24) Or (CLng(aData(p + 1)) << 16) Or (CLng(aData(p + 2)) << 8) Or aData(p + 3)
         End Function
 
-        Private Shared Sub SwapUnits(ByVal aVal() As Byte, ByVal iUnit As Integer)
+        Friend Shared Sub SwapUnits(ByVal aVal() As Byte, ByVal iType As Integer)
+            If iType < 1 OrElse iType > 12 Then Exit Sub
+            Dim iUnit As Integer = aUnit(iType)
             If iUnit < 2 Then Exit Sub
             For i As Integer = 0 To aVal.Length - iUnit Step iUnit
                 Array.Reverse(aVal, i, iUnit)
             Next
         End Sub
+
+        ''' <summary>
+        ''' True when the multi-byte values of the items read as small numbers more often in
+        ''' big-endian order (high byte first) than in little-endian order.
+        ''' </summary>
+        Friend Shared Function IsBigEndian(ByVal aItems() As Drawing.Imaging.PropertyItem) As Boolean
+            Dim iVotes As Integer = 0
+            For Each oItem In aItems
+                If oItem.Type < 1 OrElse oItem.Type > 12 OrElse IsNothing(oItem.Value) Then Continue For
+                Dim iUnit As Integer = aUnit(oItem.Type)
+                If iUnit < 2 Then Continue For
+                For i As Integer = 0 To oItem.Value.Length - iUnit Step iUnit
+                    If oItem.Value(i) = 0 AndAlso oItem.Value(i + iUnit - 1) <> 0 Then iVotes += 1
+                    If oItem.Value(i) <> 0 AndAlso oItem.Value(i + iUnit - 1) = 0 Then iVotes -= 1
+                Next
+            Next
+            Return iVotes > 0
+        End Function
 
         ''' <summary>
         ''' A value from its little-endian bytes: one item, or an array when the count is above 1.
