@@ -642,7 +642,12 @@ Partial Public Class fDefaults
     Private Sub txTitle_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txTitle.TextChanged
         ' Every keystroke stores the title macro and resyncs the form.
         oDefaults.EXIFOptions.SetTitleMacro = txTitle.Text
+        Dim lDif As Integer = txTitle.Text.Length - txTitle.SelectionStart
         SynchFormToDefaults()
+        ' The caret and focus are taken back from the resync as in txAuthor.
+        txTitle.SelectionStart = txTitle.Text.Length() - lDif
+        txTitle.SelectionLength = 0
+        txTitle.Focus()
         ' The tooltip is refreshed only when the title contains '^'. Otherwise the earlier tooltip
         ' text stays.
         If txTitle.Text.Length > 0 AndAlso txTitle.Text.IndexOf("^") > -1 Then Me.ToolTip1.SetToolTip(Me.txTitle, oDefaults.EXIFOptions.ExplainTitleMacro)

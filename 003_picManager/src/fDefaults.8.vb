@@ -148,7 +148,12 @@ Partial Public Class fDefaults
             ' again.
             If oDefaults.WatermarkOptions.CustomText = txWMText.Text Then Exit Sub
             oDefaults.WatermarkOptions.CustomText = txWMText.Text
+            Dim lDif As Integer = txWMText.Text.Length - txWMText.SelectionStart
             SynchFormToDefaults()
+            ' The caret and focus are taken back from the resync as in txAuthor.
+            txWMText.SelectionStart = txWMText.Text.Length() - lDif
+            txWMText.SelectionLength = 0
+            txWMText.Focus()
         Catch ex As Exception
 
         End Try

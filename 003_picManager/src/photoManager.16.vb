@@ -169,6 +169,7 @@ Partial Public Class photoManager
         Try
             ProcessingOptions.FilterStartDate = Now : ProcessingOptions.FilterEndDate = Now
             SynchProcOptions()
+            UpdateCheckedCount()
         Catch ex As Exception
         End Try
     End Sub
@@ -177,6 +178,7 @@ Partial Public Class photoManager
             ' This covers the last seven days up to now, time of day included.
             ProcessingOptions.FilterStartDate = Now.AddDays(-7) : ProcessingOptions.FilterEndDate = Now
             SynchProcOptions()
+            UpdateCheckedCount()
         Catch ex As Exception
         End Try
     End Sub
@@ -186,6 +188,7 @@ Partial Public Class photoManager
             ' day of February.
             ProcessingOptions.FilterStartDate = Now.AddMonths(-1) : ProcessingOptions.FilterEndDate = Now
             SynchProcOptions()
+            UpdateCheckedCount()
         Catch ex As Exception
         End Try
     End Sub

@@ -690,6 +690,10 @@ Partial Public Class photoManager
 
             Me.Region = New Region(rgnCorner)
             AdjustFonts(Me)
+            ' Under Mono the drag bar's window ends above the menu icon, and a text box shows its own
+            ' edit menu unless its ContextMenu is set.
+            picMenu.BringToFront()
+            txStartDate.ContextMenu = Nothing : txEndDate.ContextMenu = Nothing
 
             StartOver()
 

@@ -146,6 +146,35 @@ Public Module UiAid
         Raise(c, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>
+    ''' A real X mouse click (xdotool) on the control, at its centre unless pAt is given; button 3 is the
+    ''' right one. It reaches whatever window lies on top there.
+    ''' </summary>
+    Public Sub XClick(c As Control, Optional iButton As Integer = 1, Optional pAt As Point? = Nothing)
+        Dim pt As Point = c.PointToScreen(If(pAt, New Point(c.Width \ 2, c.Height \ 2)))
+        XInput("mousemove " & pt.X & " " & pt.Y & " click " & iButton)
+    End Sub
+
+    ''' <summary>Real X keystrokes (xdotool) to the window that has the focus.</summary>
+    Public Sub XType(sText As String)
+        XInput("type --delay 30 """ & sText & """")
+    End Sub
+
+    ''' <summary>
+    ''' Plays the xdotool command, then runs the message loop while its events come in. A menu that
+    ''' keeps a loop of its own open past 10 s (Mono's edit menu of a text box) is closed with Escape.
+    ''' </summary>
+    Private Sub XInput(sArgs As String)
+        Process.Start("xdotool", sArgs).WaitForExit()
+        Dim swRun As Stopwatch = Stopwatch.StartNew
+        Using oEscape As New Threading.Timer(Sub(o) Process.Start("xdotool", "key Escape"), Nothing, 10000, Threading.Timeout.Infinite)
+            Do While swRun.ElapsedMilliseconds < 400
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            Loop
+        End Using
+    End Sub
+
     ''' <summary>Raises an event of a control's own type (OnColumnClick, OnScroll, OnCloseUp...) as the user's action does.</summary>
     Public Sub Fire(c As Object, sOn As String, Optional e As EventArgs = Nothing)
         If e Is Nothing Then e = EventArgs.Empty

@@ -47,6 +47,20 @@ Partial Public MustInherit Class AppTestBase
         fMain = Nothing
     End Sub
 
+    ''' <summary>
+    ''' Start Over with the real mouse: the menu icon, then the File menu's item; answers the licence
+    ''' message that follows.
+    ''' </summary>
+    Protected Sub StartOverFromMenu()
+        Dim rItem As Rectangle = fMain.StartOverToolStripMenuItem.Bounds
+        RunModal(Sub()
+                     XClick(fMain.picMenu)
+                     Assert.True(fMain.ctmnuFile.Visible)
+                     XClick(fMain.ctmnuFile, 1, New Point(rItem.X + rItem.Width \ 2, rItem.Y + rItem.Height \ 2))
+                 End Sub,
+                 OnForm(Of picManager.fCustomMsg)(Sub(f) f.Close()))
+    End Sub
+
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
             If f IsNot fMain Then f.Dispose()

@@ -180,6 +180,25 @@ Public Class BrowseTests
         Assert.False(fMain.picProcessChecked.Enabled)
     End Sub
 
+    ''' <summary>A right-click on a date box opens the presets; a preset sets the range and counts again.</summary>
+    <Fact>
+    Public Sub DateBoxPresetsSetTheRangeAndCount()
+        StartAndScan(True)
+        Node("Sub").Checked = True
+        ClickOn(fMain.lbFilterByDate)
+        Assert.Equal("Selected File Count: 2", fMain.lbCheckedCount.Text)
+
+        For Each oBox In {fMain.txStartDate, fMain.txEndDate}
+            XClick(oBox, 3)
+            Assert.True(fMain.mnuDRangeContext.Visible, oBox.Name)
+            Dim rItem As Rectangle = fMain.mnuThisMonth.Bounds
+            XClick(fMain.mnuDRangeContext, 1, New Point(rItem.X + rItem.Width \ 2, rItem.Y + rItem.Height \ 2))
+        Next
+
+        Assert.Equal(Now.AddMonths(-1).ToShortDateString, fMain.txStartDate.Text)
+        Assert.Equal("Selected File Count: 0", fMain.lbCheckedCount.Text)
+    End Sub
+
     ' ---- Job 3: show a photo, More Info, EXIF, geo -------------------------------------------
 
     <Fact>

@@ -231,10 +231,20 @@ Public Class SettingsTests
                          ClickOn(fD.lbFixRotation)
                          fD.txAuthor.Text = "Ann Lee"
                          ClickOn(fD.lbWMMax)
-                         ClickOn(fD.picSave)
+                         ' Typed and clicked with the real keyboard and mouse.
+                         ClickOn(fD.lbStab02)
+                         XClick(fD.txWMText)
+                         XType("(c) Jane")
+                         XClick(fD.txTitle)
+                         XType("Trip")
+                         Assert.Equal({"(c) Jane", "Trip"}, {fD.oDefaults.WatermarkOptions.CustomText, fD.oDefaults.EXIFOptions.SetTitleMacro})
+                         XClick(fD.picSave)
+                         Assert.Equal(DialogResult.OK, fD.DialogResult)
                      End Sub))
         Assert.True(File.Exists(AppFile("datDefaults.bin")))
         Assert.True(fMain.Visible)
+        StartOverFromMenu()
+        Assert.Equal({"(c) Jane", "Trip"}, {fMain.ConfigOptions.WatermarkOptions.CustomText, fMain.ConfigOptions.EXIFOptions.SetTitleMacro})
 
         CloseApp()
         StartApp()

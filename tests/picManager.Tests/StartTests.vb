@@ -50,8 +50,7 @@ Public Class StartTests
     Public Sub StartOverResetsTheWindow()
         StartApp()
         fMain.txSourcePath.Text = sWork
-        RunModal(Sub() fMain.StartOverToolStripMenuItem.PerformClick(),
-                 OnForm(Of picManager.fCustomMsg)(Sub(f) f.Close()))
+        StartOverFromMenu()
 
         Assert.Equal("[ Please make a folder selection ]", fMain.txSourcePath.Text)
         Assert.Equal("", fMain.sbarExMsg.Text)
