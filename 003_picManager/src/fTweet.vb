@@ -1093,8 +1093,10 @@ Public Class fTweet
                 iHeight = iNewSize
             End If
 
-            bmpResized = New Bitmap(iWidth, iHeight, bmpOriginal.PixelFormat)
-            bmpResized.SetResolution(bmpOriginal.HorizontalResolution, bmpOriginal.VerticalResolution)
+            ' An indexed photo (an 8-bit grey JPEG) is drawn into a 24-bit one: Graphics cannot draw
+            ' into an indexed bitmap. A photo with no resolution unit reads 0, which SetResolution refuses.
+            bmpResized = New Bitmap(iWidth, iHeight, If((bmpOriginal.PixelFormat And Imaging.PixelFormat.Indexed) <> 0, Imaging.PixelFormat.Format24bppRgb, bmpOriginal.PixelFormat))
+            If bmpOriginal.HorizontalResolution > 0 AndAlso bmpOriginal.VerticalResolution > 0 Then bmpResized.SetResolution(bmpOriginal.HorizontalResolution, bmpOriginal.VerticalResolution)
             oGr = Graphics.FromImage(bmpResized)
             oGr.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
 
@@ -1113,7 +1115,12 @@ Public Class fTweet
             ' All property items are copied so that orientation and other EXIF tags survive the
             ' resize. The two pixel-dimension tags are then rewritten with the new size.
             For Each tPrp In bmpOriginal.PropertyItems()
-                bmpResized.SetPropertyItem(tPrp)
+                ' Mono's libgdiplus refuses property items on a new bitmap: the photo is then sent without them.
+                Try
+                    bmpResized.SetPropertyItem(tPrp)
+                Catch exPrp As Exception
+                    Continue For
+                End Try
                 If tPrp.Id = &HA002 Then
                     'PHOTO_DIMENSION_X
                     'Update photo's dimensions

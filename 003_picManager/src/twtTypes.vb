@@ -264,21 +264,21 @@ Public Class twtTweetWord
         Try
             Dim sPrev As String = ""
             Dim iX As Integer = 0
-            Dim sTmp As String = sWord.ToLower.Trim
+            Dim sTmp As String = sWord.Trim
 
             'validate the pass word
-            If sTmp.StartsWith("http://") = False AndAlso sTmp.StartsWith("https://") = False Then
+            If sTmp.ToLower.StartsWith("http://") = False AndAlso sTmp.ToLower.StartsWith("https://") = False Then
                 Return False
             End If
 
-            Select Case sTmp
+            Select Case sTmp.ToLower
                 Case "http://", "https://", "http://w", "http://ww", "http://www", "http://www.", "https://w", "https://ww", "https://www", "https://www."
                     Return False
             End Select
 
             sPrev = ""
             For iX = 0 To 2
-                sPrev = GetLongURL(sTmp).ToLower.Trim
+                sPrev = GetLongURL(sTmp).Trim
                 If sPrev = "" Then
                     Return False
                 Else
@@ -338,14 +338,14 @@ Public Class twtTweetWord
     ''' <remarks></remarks>
     Public Shared Function getShortURL(ByVal sBaseURL As String) As String
         Try
-            Dim sLink As String = sBaseURL.ToLower.Trim
-            If sLink.StartsWith("http://") = False AndAlso sLink.StartsWith("https://") = False Then
+            Dim sLink As String = sBaseURL.Trim
+            If sLink.ToLower.StartsWith("http://") = False AndAlso sLink.ToLower.StartsWith("https://") = False Then
                 Return sBaseURL
             Else
                 Dim iURL As String
                 Dim oWClient As New System.Net.WebClient
                 Dim sTmpl As String = ""
-                iURL = System.Configuration.ConfigurationManager.AppSettings("BitlyApiAddress") & "shorten?version=2.0.1&longUrl=" & sLink & "&login=YOUR_BITLY_LOGIN&apiKey=YOUR_BITLY_API_KEY"
+                iURL = System.Configuration.ConfigurationManager.AppSettings("BitlyApiAddress") & "shorten?version=2.0.1&longUrl=" & Uri.EscapeDataString(sLink) & "&login=YOUR_BITLY_LOGIN&apiKey=YOUR_BITLY_API_KEY"
                 sTmpl = oWClient.DownloadString(iURL)
                 Dim oBRsp As New bitlyResponse(CObj(sTmpl))
 

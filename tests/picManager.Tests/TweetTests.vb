@@ -97,7 +97,7 @@ Public Class TweetTests
                                                End Try
                                            End Sub) With {.IsBackground = True}
         oServe.Start()
-        Return sRoot & "2024/trip/page.html"
+        Return sRoot & "2024/Trip/Page.html?a=1&b=2"
     End Function
 
     Private Function StartBitly() As String
@@ -243,38 +243,46 @@ Public Class TweetTests
         Assert.Equal(".jpg", Path.GetExtension(sCopy))
     End Sub
 
+    ''' <summary>
+    ''' Photos over 3,000,000 bytes are shrunk before they are sent: a photo with camera EXIF, and a grey
+    ''' JPEG (an indexed bitmap with no resolution unit). Comments make each big enough.
+    ''' </summary>
     <Fact>
-    Public Sub APhotoThatCannotBeShrunkIsRefused()
-        ' A grey JPEG decodes to an indexed bitmap, on which no resize can draw; comments make it over 3,000,000 bytes.
-        Dim aGrey() As Byte = Convert.FromBase64String(GREY_JPEG)
-        Dim sPhoto As String = Path.Combine(sWork, "photos", "big.jpg")
-        Directory.CreateDirectory(Path.GetDirectoryName(sPhoto))
-        Using fs As New FileStream(sPhoto, FileMode.Create)
-            fs.Write(aGrey, 0, 2)
-            For i As Integer = 1 To 50
-                fs.Write({&HFF, &HFE, &HFF, &HFF}, 0, 4)
-                fs.Write(New Byte(65532) {}, 0, 65533)
-            Next
-            fs.Write(aGrey, 2, aGrey.Length - 2)
-        End Using
-        SelectPhoto(sPhoto)
-        Dim sCopy As String = ""
-        ' Should the resize loop never end, the copy it works on is taken away after 30 s, which ends it.
-        Using tStop As New Threading.Timer(Sub()
-                                               Try
-                                                   File.Delete(sCopy)
-                                               Catch
-                                               End Try
-                                           End Sub, Nothing, 30000, -1)
+    Public Sub BigPhotosWithExifOrInGreyArePostedResized()
+        Dim sCamera As String = MakePhoto("photos/camera.jpg", 800, 600, Tag(271, "Canon"), Tag(272, "EOS 5D"), Tag(36867, "2019:07:01 10:11:12"))
+        Dim sGrey As String = Path.Combine(sWork, "photos", "grey.jpg")
+        File.WriteAllBytes(sGrey, Convert.FromBase64String(GREY_JPEG))
+        For Each sPhoto In {sCamera, sGrey}
+            Dim aPhoto() As Byte = File.ReadAllBytes(sPhoto)
+            Using fs As New FileStream(sPhoto, FileMode.Create)
+                fs.Write(aPhoto, 0, 2)
+                For i As Integer = 1 To 50
+                    fs.Write({&HFF, &HFE, &HFF, &HFF}, 0, 4)
+                    fs.Write(New Byte(65532) {}, 0, 65533)
+                Next
+                fs.Write(aPhoto, 2, aPhoto.Length - 2)
+            End Using
+        Next
+        SelectPhoto(sCamera)
+
+        For Each sPhoto In {sCamera, sGrey}
+            fMain.trvSourceFiles.SelectedNode = fMain.trvSourceFiles.Nodes.Find(sPhoto.ToLower, True)(0)
             RunModal(Sub() ClickOn(fMain.picTweet),
+                     OnForm(Of picManager.fTweet)(Sub(f) If f.cmbTUsers.Items.Count = 0 Then Later(f, Sub() ClickOn(f.picAuthenticate))),
+                     Function() sPhoto = sGrey OrElse Authorize()(),
                      OnForm(Of picManager.fTweet)(Sub(f)
-                                                      sCopy = f.sTwtTemp
-                                                      f.txTwtText.Text = "Too big"
+                                                      f.txTwtText.Text = Path.GetFileName(sPhoto)
                                                       Later(f, Sub() ClickOn(f.cmdTweet))
                                                   End Sub),
-                     OnMsgBox("Photo Resize - Failure (754)", DialogResult.OK),
-                     OnForm(Of picManager.fTweet)(Sub(f) ClickOn(f.picClose)))
-        End Using
+                     Gone(Of picManager.fTweet)())
+        Next
+
+        For Each iStatus In {1, 2}
+            Using bmp As New Bitmap(Path.Combine(sTwitter, "media", iStatus & ".jpg"))
+                Assert.InRange(bmp.Width, 1, {799, 15}(iStatus - 1))
+            End Using
+        Next
+        Assert.Equal("grey.jpg", JObject.Parse(File.ReadAllText(Path.Combine(sTwitter, "statuses", "2.json")))("text").ToString)
     End Sub
 
     <Fact>
