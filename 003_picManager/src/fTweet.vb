@@ -919,9 +919,9 @@ Public Class fTweet
             While fPhotoToUpload.Length > 3000000
                 sFinalPhoto = ResizeTweetPhoto(sPhotoToUpload, 3000000 / fPhotoToUpload.Length)
                 If sPhotoToUpload.ToLower = sFinalPhoto.ToLower Then Throw New ApplicationException("Photo Resize - Failure (754)")
-                ' When a new file was written, the file it was made from is deleted. The
-                ' comparison ignores case because Windows paths are case-insensitive.
-                If sPhotoToUpload.ToLower <> sFinalPhoto.ToLower Then File.Delete(sPhotoToUpload)
+                ' When a new file was written, the file it was made from is deleted, unless it is
+                ' the dialog's own copy sTwtTemp, which a second Tweet and the other buttons read.
+                If sPhotoToUpload.ToLower <> sTwtTemp.ToLower Then File.Delete(sPhotoToUpload)
                 sPhotoToUpload = sFinalPhoto
                 fPhotoToUpload = New FileInfo(sPhotoToUpload)
             End While

@@ -143,9 +143,10 @@ Partial Public Class photoManager
                                 dt = exifBasic.FileDate
                             End If
 
-                            ' Both ends of the date range are inclusive.
-                            If dt >= ProcessingOptions.FilterStartDate AndAlso _
-                                dt <= ProcessingOptions.FilterEndDate Then
+                            ' The same comparison as the processing queue (one day wider at
+                            ' each end), so the count is the number of files Process queues.
+                            If dt > ProcessingOptions.FilterStartDate.AddDays(-1) AndAlso _
+                                dt <= ProcessingOptions.FilterEndDate.AddDays(+1) Then
                                 iCount += 1
                             End If
                         Else
@@ -247,6 +248,7 @@ Partial Public Class photoManager
             trvSourceFiles.Focus()
 
             bSuspendDraw = False
+            trvSourceFiles.Invalidate()
 
         Catch ex As Exception
             trvSourceFiles.Enabled = True

@@ -204,9 +204,14 @@ Public Class BrowseTests
     <Fact>
     Public Sub SelectingAPhotoShowsItWithItsDetails()
         StartAndScan(False)
+        Dim sDrawn As New List(Of String)
+        AddHandler fMain.trvSourceFiles.AfterSelect, Sub() sDrawn.Clear()
+        AddHandler fMain.trvSourceFiles.DrawNode, Sub(s, e) sDrawn.Add(e.Node.Text)
 
         fMain.trvSourceFiles.SelectedNode = Node("Lake.JPG")
 
+        ' Once the photo shows, the whole tree is drawn again, not only the selected row.
+        WaitFor(Function() sDrawn.Contains("b.jpg"), 5)
         Assert.NotNull(fMain.picPhoto.Image)
         Assert.Equal("Lake Title", fMain.lbPicTitle.Text)
         Assert.Equal("Author: Ann Author | Camera/Lens: Canon EOS 5D/EF 50mm" & vbCrLf & "Date Taken: " & New Date(2015, 6, 1).ToShortDateString &

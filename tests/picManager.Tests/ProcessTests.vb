@@ -207,6 +207,22 @@ Public Class ProcessTests
         End Using
     End Sub
 
+    ''' <summary>The Today preset counts the photos taken today, and Process queues as many as it counts.</summary>
+    <Fact>
+    Public Sub TodayPresetCountsWhatProcessQueues()
+        For Each dTaken In {Now.AddHours(-3), Now.AddDays(-3), New Date(2019, 5, 6)}
+            MakePhoto("src/p" & dTaken.Ticks & ".jpg", 40, 20, Tag(36867, dTaken.ToString("yyyy\:MM\:dd HH\:mm\:ss")))
+        Next
+        StartAndCheck()
+        fMain.ProcessingOptions.TargetFolder = Path.Combine(sWork, "out")
+        ClickOn(fMain.lbFilterByDate)
+        fMain.mnuToday.PerformClick()
+
+        Assert.Equal("Selected File Count: 1", fMain.lbCheckedCount.Text)
+        RunModal(Sub() ClickOn(fMain.picProcessChecked), RunEnded(), CloseReview())
+        Assert.Equal("Processing Completed - 1 Files Processed", sStats)
+    End Sub
+
     <Fact>
     Public Sub StopEndsTheRun()
         StartAndCheckPhotos(6, 40, 20)

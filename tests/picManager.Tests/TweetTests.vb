@@ -109,6 +109,19 @@ Public Class TweetTests
         Assert.StartsWith("bit.ly stand-in on", oBitly.StandardOutput.ReadLine())
         Return Path.Combine(sHome, "links.tsv")
     End Function
+
+    ''' <summary>Makes a JPEG bigger than 3,000,000 bytes with comment segments, the picture unchanged.</summary>
+    Private Sub MakeBig(sPhoto As String)
+        Dim aPhoto() As Byte = File.ReadAllBytes(sPhoto)
+        Using fs As New FileStream(sPhoto, FileMode.Create)
+            fs.Write(aPhoto, 0, 2)
+            For i As Integer = 1 To 50
+                fs.Write({&HFF, &HFE, &HFF, &HFF}, 0, 4)
+                fs.Write(New Byte(65532) {}, 0, 65533)
+            Next
+            fs.Write(aPhoto, 2, aPhoto.Length - 2)
+        End Using
+    End Sub
 #End Region
 
     <Fact>
@@ -202,27 +215,43 @@ Public Class TweetTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A refused tweet shows the service's message and keeps the dialog open; Tweet again sends the big
+    ''' photo resized, and the closing dialog removes its copy.
+    ''' </summary>
     <Fact>
-    Public Sub ARefusedTweetShowsItsMessageAndClosingRemovesTheCopy()
-        SelectPhoto(MakePhoto("photos/a.jpg", 400, 300))
-        Dim sCopy As String = ""
+    Public Sub ARefusedTweetShowsItsMessageAndCanBeSentAgain()
+        Dim sPhoto As String = MakePhoto("photos/a.jpg", 400, 300)
+        MakeBig(sPhoto)
+        SelectPhoto(sPhoto)
+        Dim sCopy As String = "", jTokens As JToken = Nothing
         RunModal(Sub() ClickOn(fMain.picTweet),
                  OnForm(Of picManager.fTweet)(Sub(f) Later(f, Sub() ClickOn(f.picAuthenticate))),
                  Authorize(),
                  OnForm(Of picManager.fTweet)(Sub(f)
                                                   sCopy = f.sTwtTemp
                                                   ' The account's access was withdrawn at the service.
-                                                  EditState(Sub(o) o("AccessTokens") = New JArray)
-                                                  f.txTwtText.Text = "Refused"
+                                                  EditState(Sub(o)
+                                                                jTokens = o("AccessTokens")
+                                                                o("AccessTokens") = New JArray
+                                                            End Sub)
+                                                  f.txTwtText.Text = "Again"
                                                   Later(f, Sub() ClickOn(f.cmdTweet))
                                               End Sub),
                  OnMsgBox("Invalid or expired token (8111)", DialogResult.OK),
                  OnForm(Of picManager.fTweet)(Sub(f)
                                                   Assert.True(File.Exists(sCopy))
-                                                  ClickOn(f.picClose)
-                                              End Sub))
+                                                  Assert.False(Directory.Exists(Path.Combine(sTwitter, "statuses")))
+                                                  EditState(Sub(o) o("AccessTokens") = jTokens)
+                                                  Later(f, Sub() ClickOn(f.cmdTweet))
+                                              End Sub),
+                 Gone(Of picManager.fTweet)())
+
         Assert.False(File.Exists(sCopy))
-        Assert.False(Directory.Exists(Path.Combine(sTwitter, "statuses")))
+        Assert.Equal("Again", JObject.Parse(File.ReadAllText(Path.Combine(sTwitter, "statuses", "1.json")))("text").ToString)
+        Using bmp As New Bitmap(Path.Combine(sTwitter, "media", "1.jpg"))
+            Assert.InRange(bmp.Width, 1, 399)
+        End Using
     End Sub
 
     <Fact>
@@ -245,24 +274,15 @@ Public Class TweetTests
 
     ''' <summary>
     ''' Photos over 3,000,000 bytes are shrunk before they are sent: a photo with camera EXIF, and a grey
-    ''' JPEG (an indexed bitmap with no resolution unit). Comments make each big enough.
+    ''' JPEG (an indexed bitmap with no resolution unit).
     ''' </summary>
     <Fact>
     Public Sub BigPhotosWithExifOrInGreyArePostedResized()
         Dim sCamera As String = MakePhoto("photos/camera.jpg", 800, 600, Tag(271, "Canon"), Tag(272, "EOS 5D"), Tag(36867, "2019:07:01 10:11:12"))
         Dim sGrey As String = Path.Combine(sWork, "photos", "grey.jpg")
         File.WriteAllBytes(sGrey, Convert.FromBase64String(GREY_JPEG))
-        For Each sPhoto In {sCamera, sGrey}
-            Dim aPhoto() As Byte = File.ReadAllBytes(sPhoto)
-            Using fs As New FileStream(sPhoto, FileMode.Create)
-                fs.Write(aPhoto, 0, 2)
-                For i As Integer = 1 To 50
-                    fs.Write({&HFF, &HFE, &HFF, &HFF}, 0, 4)
-                    fs.Write(New Byte(65532) {}, 0, 65533)
-                Next
-                fs.Write(aPhoto, 2, aPhoto.Length - 2)
-            End Using
-        Next
+        MakeBig(sCamera)
+        MakeBig(sGrey)
         SelectPhoto(sCamera)
 
         For Each sPhoto In {sCamera, sGrey}
