@@ -102,8 +102,8 @@ Public Class commLib
         Try
             Dim oKey As Microsoft.Win32.RegistryKey = OpenKeyRoot(bIs64, iHive)
             If IsNothing(oKey) Then Throw New ApplicationException("Unable to open registry key (107)")
-            ' The sub-key is opened writable, so a key the caller can only read also returns "".
-            oKey = oKey.OpenSubKey(sKeyPath, True)
+            ' The sub-key is opened read-only, so a key the caller can only read is still read.
+            oKey = oKey.OpenSubKey(sKeyPath)
             If IsNothing(oKey) Then Throw New ApplicationException("Unable to open registry sub-key (109)")
             ' For a missing value GetValue returns Nothing and ToString throws, so a missing
             ' value, a missing key or an unknown hive all return "", the same as a stored empty
@@ -162,7 +162,7 @@ Public Class commLib
     Public Shared Function NextFileName(ByVal sFolder As String, ByVal sBaseName As String, ByVal sExt As String, ByVal iStartSuffix As Integer) As String
         Try
             Dim l_RetVal As String = ""
-            Dim iNumberSuffix As Integer = 0
+            Dim iNumberSuffix As Integer = iStartSuffix
             ' The suffix is written with at least three digits and no dot is added, so sExt must
             ' carry its own dot. For example, folder "C:\out", base "img" and ext ".jpg" give
             ' "C:\out\img000.jpg", then "img001.jpg", and suffix 1000 gives "img1000.jpg".
@@ -174,6 +174,7 @@ Public Class commLib
                 ' through 10000 exists the method throws instead of returning suffix 10001.
                 If iNumberSuffix > 10000 Then Throw New ApplicationException("File Name Suffix Exeeded 10,000 (506)")
             End While
+            If l_RetVal.StartsWith("\\") Then Return "\" & l_RetVal.Substring(1).Replace("\\", "\")
             Return l_RetVal.Replace("\\", "\")
         Catch ex As Exception
             Throw ex
@@ -221,6 +222,7 @@ Public Class commLib
             Return BytesToString(bytes).ToLower
 
         Catch ex As Exception
+            If Not IsNothing(oStream) Then oStream.Close()
             oStream = Nothing
             oMD5 = Nothing
             Return ""
@@ -246,11 +248,11 @@ Public Class commLib
 
     Public Shared Function SaveAsJPEG(ByVal sSource As String, ByVal sTarget As String, Optional ByVal iQuality As Integer = 100) As String
         Try
-            Dim loBMP As FileStream = File.Open(sSource, FileMode.Open, IO.FileAccess.Read)
+            Using loBMP As FileStream = File.Open(sSource, FileMode.Open, IO.FileAccess.Read)
 
             ' GDI+ reads the image from the stream, so the stream must stay open while the bitmap
             ' is in use. The flags turn off embedded colour management and image data validation.
-            Dim bm As Bitmap = System.Drawing.Image.FromStream(loBMP, False, False)
+            Using bm As Bitmap = System.Drawing.Image.FromStream(loBMP, False, False)
 
             Dim codecs() As ImageCodecInfo = ImageCodecInfo.GetImageEncoders()
 
@@ -262,6 +264,8 @@ Public Class commLib
             bm.Save(sTarget, ci, ep)
 
             Return sTarget
+            End Using
+            End Using
         Catch ex As Exception
             Return ""
         End Try
@@ -271,7 +275,7 @@ Public Class commLib
             If sTarget.Length = 0 Then Throw New ApplicationException("Invalid Target Path Passed (332)")
             ' The clone is the copy that gets saved and disposed, so the caller's image is left as
             ' it was and is not disposed.
-            Dim bm As Bitmap = imgSource.Clone
+            Using bm As Bitmap = imgSource.Clone
             If File.Exists(sTarget) Then
                 If bReplace Then
                     ' The old file is deleted before saving, so a failed save leaves no file at
@@ -288,17 +292,19 @@ Public Class commLib
             bm.Save(sTarget, ci, ep)
             bm.Dispose()
             Return sTarget
+            End Using
         Catch ex As Exception
             Return ""
         End Try
     End Function
     Public Shared Function SaveAsPNG(ByVal imgSource As Image, ByVal sTarget As String) As String
         Try
-            Dim bm As Bitmap = imgSource.Clone
+            Using bm As Bitmap = imgSource.Clone
             ' This overload has no existence check; Image.Save overwrites an existing file.
             bm.Save(sTarget, Imaging.ImageFormat.Png)
             bm.Dispose()
             Return sTarget
+            End Using
         Catch ex As Exception
             Return ""
         End Try
@@ -392,17 +398,17 @@ Public Class commLib
             uri = EmailAddress
 
             '-- make sure the mailto is there
-            If uri.Substring(0, 7).ToLower <> "mailto:" Then uri = "mailto:" & uri
+            If Not uri.ToLower.StartsWith("mailto:") Then uri = "mailto:" & uri
 
             '-- add the subject
-            If Subject <> "" Then uri = uri & "?subject=" & Subject
+            If Subject <> "" Then uri = uri & "?subject=" & System.Uri.EscapeDataString(Subject)
 
             '-- add the body
             If Body <> "" Then
                 ' The body is the first query parameter only when there is no subject, so it takes
                 ' "?" then and "&" after a subject.
                 uri = uri & CStr(IIf(Subject = "", "?", "&"))
-                uri = uri & "body=" & Body
+                uri = uri & "body=" & System.Uri.EscapeDataString(Body)
             End If
 
             '-- load in default email client

@@ -141,8 +141,11 @@ Public Class CommLibTests
     ' --- e-mail ---
 
     <Fact>
-    Public Sub OpenEmailRefusesAddressShorterThanMailto()
-        Assert.False(commLib.OpenEmail("a@b", "Subject", "Body"))
+    Public Sub OpenEmailHandsOnAShortAddressWithItsTextEncoded()
+        RecordOpened()
+        commLib.OpenEmail("a@b.cz", "Q&A?", "Line 1" & vbCrLf & "#2")
+        WaitFor(Function() Opened().EndsWith(vbLf))
+        Assert.Equal("mailto:a@b.cz?subject=Q%26A%3F&body=Line%201%0D%0A%232" & vbLf, Opened())
     End Sub
 
 End Class
