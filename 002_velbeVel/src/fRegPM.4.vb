@@ -401,7 +401,7 @@ Partial Public Class fRegPM
             Dim EmailURL As String = ""
             EmailURL = EmailAddress
             ' *** Mailto: has to be at start of the URL + email address
-            If EmailURL.Substring(0, 7).ToLower() <> "mailto:" Then
+            If Not EmailURL.ToLower().StartsWith("mailto:") Then
                 EmailURL = "mailto:" & EmailURL
             End If
             ' *** Add on subject

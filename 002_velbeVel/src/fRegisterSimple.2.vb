@@ -130,7 +130,7 @@ Partial Public Class fRegisterSimple
     End Sub
     Friend Sub AdjustFonts(ByVal oCtrl As System.Windows.Forms.Control)
         Try
-            Dim g As Graphics = Me.CreateGraphics
+            Using g As Graphics = Me.CreateGraphics
             ' The font reduction applies only at exactly 120 DPI. Every other DPI leaves fonts
             ' untouched.
             If g.DpiX = 120 Then
@@ -175,12 +175,11 @@ Partial Public Class fRegisterSimple
                         End If
                         If oLstCtrl.Name.ToLower.StartsWith("sbarstri") Then
                             Try
-                                ' The strip's own font drops one point for each item, so three
-                                ' status labels mean three points. A non-label item throws a cast
-                                ' error, which the surrounding Catch absorbs.
+                                ' Each status label's own font drops one point. A non-label item
+                                ' throws a cast error, which the surrounding Catch absorbs.
                                 For Each oItem As ToolStripStatusLabel In DirectCast(oLstCtrl, StatusStrip).Items
                                     Try
-                                        oLstCtrl.Font = New Font(oLstCtrl.Font.Name, oLstCtrl.Font.Size - 1, oLstCtrl.Font.Style)
+                                        oItem.Font = New Font(oItem.Font.Name, oItem.Font.Size - 1, oItem.Font.Style)
                                     Catch ex2 As Exception
                                     End Try
                                 Next
@@ -192,6 +191,7 @@ Partial Public Class fRegisterSimple
                     End Try
                 Next
             End If
+            End Using
         Catch ex As Exception
             sbarExMsg.Text = ex.Message & " (464)"
         End Try
@@ -222,9 +222,8 @@ Partial Public Class fRegisterSimple
             Dim emailstring As String = ""
 
             emailstring = EmailAddress
-            ' An address shorter than seven characters makes Substring throw, and the outer Catch
-            ' then returns False.
-            If emailstring.Substring(0, 7).ToLower <> "mailto:" Then emailstring = "mailto:" + emailstring
+            ' An address without the mailto: prefix, in any case, has it added.
+            If Not emailstring.ToLower.StartsWith("mailto:") Then emailstring = "mailto:" + emailstring
 
             If Subject <> "" Then
                 emailstring = emailstring + "?subject=" + Subject
