@@ -45,6 +45,7 @@ Public Class clsFileScanner
     End Sub
 
     Public Sub FetchFiles()
+        Dim bCompleted As Boolean = False
         Try
 
             Dim oNext As clsNextFolder
@@ -131,12 +132,26 @@ Public Class clsFileScanner
                 oNext = Me.SearchUpdate.Invoke(oCurScan, cNFiles)
                 oCurScan = New clsScanFolder(oNext)
             End While
-            If Me.CancelScan Then
-                oNext.ScanStatus = RESULT_CANCELED
+            Dim iResult As Integer
+            If Me.CancelScan OrElse oNext.ScanStatus = STATUS_CANCELED Then
+                iResult = RESULT_CANCELED
+            ElseIf Me.cExMsgs.Count > 0 Then
+                iResult = RESULT_WITH_ERRORS
+            Else
+                iResult = RESULT_SUCCESS
             End If
-            Me.SearchCompleted.Invoke(oNext.ScanStatus, Me.cExMsgs)
+            bCompleted = True
+            Me.SearchCompleted.Invoke(iResult, Me.cExMsgs)
         Catch ex As Exception
+            If Not bCompleted Then
+                bCompleted = True
+                Try
+                    Me.cExMsgs.Add(ex.Message)
+                    Me.SearchCompleted.Invoke(RESULT_FAILED, Me.cExMsgs)
+                Catch ex2 As Exception
 
+                End Try
+            End If
         End Try
     End Sub
 End Class

@@ -739,7 +739,7 @@ Partial Public Class photoManager
             picCancel.Image = My.Resources.StopHand_INACTIVE
             sbarWait.Visible = False
             sbarStatus.Text = "Ready"
-            If iResult = clsFileScanner.STATUS_CANCELED Then
+            If iResult = clsFileScanner.RESULT_CANCELED Then
                 lbTrvFolderFile01.ForeColor = Color.FromArgb(252, 46, 46)
                 lbTrvFolderFile01.Text = "Search Canceled"
             Else
