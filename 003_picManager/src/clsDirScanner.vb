@@ -325,9 +325,9 @@ Public Class FileFolder
         Try
             Me.ParentPath = ""
             Me.FolderPath = sNPath
-            ' Takes the last path part with any extension cut off, so a folder named "trip.old"
-            ' gets Name "trip".
-            Me.Name = System.IO.Path.GetFileNameWithoutExtension(Me.FolderPath)
+            ' Takes the whole last path part, so a folder named "trip.old"
+            ' gets Name "trip.old".
+            Me.Name = System.IO.Path.GetFileName(Me.FolderPath)
             Me.Extensions = cNExtentions
         Catch ex As Exception
 
@@ -338,7 +338,7 @@ Public Class FileFolder
         Try
             Me.ParentPath = oNParent.FolderPath
             Me.FolderPath = sNPath
-            Me.Name = System.IO.Path.GetFileNameWithoutExtension(Me.FolderPath)
+            Me.Name = System.IO.Path.GetFileName(Me.FolderPath)
             ' The parent's list instance is shared, not copied.
             Me.Extensions = oNParent.Extensions
         Catch ex As Exception

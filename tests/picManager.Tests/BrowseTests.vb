@@ -74,10 +74,11 @@ Public Class BrowseTests
     Public Sub SubFoldersOptionAndSearchOptionsRescan()
         StartAndScan(False)
         Assert.Equal("ROOT[b.jpg Lake.JPG]", TreeText())
+        MakePhoto(Path.Combine("Sub", "v1.5", "e.jpg"), 480, 320)
 
         ClickOn(fMain.lbSubFoldersInclude)
         WaitFor(Function() fMain.lbTrvTitle.Text = "FOLDER / FILE COUNT:" AndAlso Not fMain.sbarWait.Visible)
-        Assert.Equal("ROOT[Sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG]", TreeText())
+        Assert.Equal("ROOT[Sub[deeper[D.JPG] v1.5[e.jpg] c.jpg] b.jpg Lake.JPG]", TreeText())
 
         ' Search options: no size limit brings in the tiny photo.
         RunModal(Sub() ClickOn(fMain.picSrchOptions),
@@ -86,7 +87,7 @@ Public Class BrowseTests
                                                        ClickOn(f.picSave)
                                                    End Sub))
         WaitFor(Function() fMain.lbTrvTitle.Text = "FOLDER / FILE COUNT:" AndAlso Not fMain.sbarWait.Visible)
-        Assert.Equal("ROOT[Sub[deeper[D.JPG] c.jpg] b.jpg Lake.JPG tiny.jpg]", TreeText())
+        Assert.Equal("ROOT[Sub[deeper[D.JPG] v1.5[e.jpg] c.jpg] b.jpg Lake.JPG tiny.jpg]", TreeText())
     End Sub
 
     <Fact>
