@@ -597,6 +597,7 @@ Partial Public Class fDefaults
     If e.KeyCode = Keys.Enter Then
       e.Handled = True 'consume the key
       ProcessNewExt() 'trigger the processnewext
+      txAddExtension.Focus()
     Else
       e.Handled = False
     End If
