@@ -52,6 +52,7 @@ Partial Public Class fDefaults
                 ' drawn plain on white.
                 Dim mybrush As Brush = New LinearGradientBrush(e.Bounds, sColor, eColor, LinearGradientMode.Vertical)
                 e.Graphics.FillRectangle(mybrush, e.Bounds)
+                mybrush.Dispose()
                 e.Graphics.DrawString(lst.Items(e.Index).ToString, lst.Font, _
                                       Brushes.PaleTurquoise, e.Bounds.Left, e.Bounds.Top)
 
@@ -574,6 +575,7 @@ Partial Public Class fDefaults
                     Me.ToolTip1.SetToolTip(Me.txTitle, oDefaults.EXIFOptions.ExplainTitleMacro)
                 End With
             End If
+            oFrmTitleSetup.Dispose()
             Me.Opacity = 1
             SynchFormToDefaults()
         Catch ex As Exception
