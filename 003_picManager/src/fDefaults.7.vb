@@ -234,16 +234,17 @@ Partial Public Class fDefaults
                     ' The file is decoded as a bitmap only to prove it loads. The path is stored
                     ' only after the decode succeeds. On failure the message is shown and the
                     ' previous path stays.
-                    Dim io As System.IO.FileStream = System.IO.File.Open(fs.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                    Using io As System.IO.FileStream = System.IO.File.Open(fs.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                     ' The two False arguments turn off embedded color management and image-data
                     ' validation for this test load.
-                    Dim bitmap As Bitmap = System.Drawing.Bitmap.FromStream(io, False, False)
+                    Dim bitmap As System.Drawing.Image = System.Drawing.Image.FromStream(io, False, False)
 
                     ' The bitmap and stream are released at once so the chosen file is not held
                     ' open once the test load is done.
                     bitmap.Dispose()
                     io.Close()
                     io.Dispose()
+                    End Using
 
                     oDefaults.WatermarkOptions.GraphicsFilePath = fs.FileName
                 Catch ex As Exception
@@ -533,13 +534,14 @@ Partial Public Class fDefaults
 
             If fs.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 ' Only numeric results are copied back. Setting a combo's text raises its
-                ' TextChanged handler, which stores the days, hours and minutes into EXIFOptions.
+                ' TextChanged handler, which stores the days, hours, minutes and seconds into EXIFOptions.
                 ' Non-numeric fields keep their previous text.
                 If (IsNumeric(fs.txDays.Text)) Then cmbDays.Text = fs.txDays.Text
                 If (IsNumeric(fs.txHours.Text)) Then cmbHours.Text = fs.txHours.Text
                 If (IsNumeric(fs.txMinutes.Text)) Then cmbMinutes.Text = fs.txMinutes.Text
                 If (IsNumeric(fs.txSeconds.Text)) Then cmbSeconds.Text = fs.txSeconds.Text
             End If
+            fs.Dispose()
 
         Catch ex As Exception
 
