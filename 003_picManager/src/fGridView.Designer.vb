@@ -462,6 +462,7 @@ Partial Class fGridView
         '
         Me.sbarStripGrid.BackgroundImage = My.Resources.Resources.BlackGlossy40
         Me.sbarStripGrid.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.sbarStripGrid.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.sbarStatus, Me.sbarExMsg})
         Me.sbarStripGrid.Location = New System.Drawing.Point(0, 438)
         Me.sbarStripGrid.Name = "sbarStripGrid"
         Me.sbarStripGrid.Size = New System.Drawing.Size(1014, 22)

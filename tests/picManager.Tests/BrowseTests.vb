@@ -327,8 +327,10 @@ Public Class BrowseTests
         WaitFor(Function() fMain.fGrid IsNot Nothing AndAlso fMain.fGrid.lstPicList.Items.Count = 4)
 
         Dim sRows As String = "", sSorted As String = "", sMenu As String = "", sShown As String = ""
+        Dim bStatusBar As Boolean = False
         OpenGrid(Sub(f)
                      sRows = GridRows(f)
+                     bStatusBar = f.sbarStatus.Visible
                      Fire(f.lstPicList, "OnColumnClick", New ColumnClickEventArgs(4))
                      sSorted = String.Join(" ", f.lstPicList.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
                      f.lstPicList.Items(Path.Combine(sWork, "b.jpg").ToLower).Checked = True
@@ -346,6 +348,7 @@ Public Class BrowseTests
             "x|c.jpg|" & sRoot & "Sub|Mismatch|" & New Date(2010, 3, 4, 5, 6, 7).ToString & "|",
             "x|D.JPG|" & sRoot & Path.Combine("Sub", "deeper") & "|Landscape|" & New Date(2016, 7, 8, 9, 10, 11).ToString & "|",
             "|Lake.JPG|..|Landscape|" & New Date(2015, 6, 1, 10, 20, 30).ToString & "|Ann Author"), sRows)
+        Assert.True(bStatusBar)
         Assert.Equal("c.jpg Lake.JPG D.JPG b.jpg", sSorted)
         Assert.Equal("Check All 'Portrait' (1)|Check All 'Mismatch' (1)|Check All 'Landscape' (2)", sMenu)
         Assert.Equal("Lake Title", sShown)
