@@ -465,6 +465,7 @@ Public Class fGridView
             centerFT.LineAlignment = StringAlignment.Center
             e.DrawBackground()
             e.Graphics.DrawString(e.Header.Text, fntColHeader, brColHeadBrush, e.Bounds, centerFT)
+            centerFT.Dispose()
             If Not IsNothing(clmnItemSortColumn) Then
                 ' The sort column is found by header text. The arrow is drawn in a square at the
                 ' left edge, with a side two pixels less than the header height.
@@ -493,6 +494,7 @@ Public Class fGridView
         Try
 
             If e.Item.Selected Then
+                If Not IsNothing(tSTBrush) Then tSTBrush.Dispose()
                 tSTBrush = New LinearGradientBrush(e.Bounds, oLstSelectStartColor, _
                         oLstSelectEndColor, LinearGradientMode.Vertical)
                 e.Graphics.FillRectangle(tSTBrush, e.Bounds)

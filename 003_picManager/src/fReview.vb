@@ -1161,6 +1161,7 @@ Public Class fReview
     Try
 
       If e.Item.Selected Then
+        If Not IsNothing(tSTBrush) Then tSTBrush.Dispose()
         tSTBrush = New Drawing2D.LinearGradientBrush(e.Bounds, oLstSelectStartColor, oLstSelectEndColor, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(tSTBrush, e.Bounds)
         If e.ColumnIndex = 2 Then
@@ -1514,7 +1515,7 @@ Public Class fReview
       lstPicList.Enabled = True
 
     Catch ex As Exception
-      tCntl.Enabled = lstPicList.SelectedItems.Count = 0
+      tCntl.Enabled = lstPicList.SelectedItems.Count = 1
       lstPicList.Enabled = True
     End Try
   End Sub
@@ -1606,6 +1607,7 @@ Public Class fReview
           SynchFilterFlags()
         End If
         Opacity = 1.0
+        tDlg.Dispose()
       End If
 
     Catch ex As Exception
