@@ -142,6 +142,7 @@ Partial Public Class fRegPM
 
             ' Clicks and painting outside this region never reach the form.
             Me.Region = New Region(interestRegionPath)
+            interestRegionPath.Dispose()
 
         Catch
         End Try

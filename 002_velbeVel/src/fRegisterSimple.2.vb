@@ -111,6 +111,7 @@ Partial Public Class fRegisterSimple
             ' The region is built from Width and Height at load time and is not rebuilt if the
             ' form is resized later.
             Me.Region = New Region(path)
+            path.Dispose()
             Me.BackColor = Color.WhiteSmoke
 
         Catch ex As Exception

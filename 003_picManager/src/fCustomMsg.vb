@@ -43,6 +43,7 @@ Public Class fCustomMsg
         ' The region is built once from the size at load and is not rebuilt if the form is
         ' resized.
         Me.Region = New System.Drawing.Region(path)
+        path.Dispose()
 
     End Sub
 

@@ -81,6 +81,7 @@ Partial Public Class fDefaults
             ' The shape uses Width and Height as they are at Load, so later size changes do not
             ' reshape it.
             Me.Region = oRegion
+            oPath.Dispose()
 
             Me.panDefaults02.Visible = False
 

@@ -195,6 +195,7 @@ Public Class fGridView
             rPath.CloseFigure()
 
             Me.Region = New Region(rPath)
+            rPath.Dispose()
 
             ' Copies the tree's current checks into the list once the rows exist.
             SynchChecked()

@@ -177,6 +177,7 @@ Public Class fMoreInfo
             ' The region is built once from the size at load, so a later resize keeps the old
             ' outline.
             Me.Region = New Region(realRegion)
+            realRegion.Dispose()
         Catch ex As Exception
             ' If the region cannot be built, the form closes instead of showing without its shape.
             Me.Close()

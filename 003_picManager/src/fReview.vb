@@ -930,6 +930,7 @@ Public Class fReview
       path.AddLine(Me.Width, Me.Height, 0, Me.Height)
       path.CloseFigure()
       Me.Region = New Region(path)
+      path.Dispose()
 
       'Set Central Alignment
       sfCenter.Alignment = StringAlignment.Center

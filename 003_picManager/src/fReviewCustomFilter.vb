@@ -404,7 +404,7 @@ Public Class fReviewCustomFilter
         Try
             ' 40 is the diameter of the corner arcs, so each rounded corner has a radius of 20.
             Dim intCurve As Integer = 40
-            Dim gpPath As New GraphicsPath()
+            Using gpPath As New GraphicsPath()
             gpPath.StartFigure()
             ' Top-left quarter circle from (0,20) to (20,0).
             gpPath.AddArc(New Rectangle(0, 0, intCurve, intCurve), 180, 90)
@@ -420,6 +420,7 @@ Public Class fReviewCustomFilter
             ' is resized. The form is borderless, so Width and Height match the 500x400 client
             ' size.
             Me.Region = New Region(gpPath)
+            End Using
 
             ' This runs after the region code in the same Try block, so if building the region
             ' throws, the checkboxes are not synced.

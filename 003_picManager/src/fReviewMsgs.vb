@@ -30,6 +30,7 @@ Public Class fReviewMsgs
             gp.CloseFigure()
             ' The outline uses the size at load time, so a later resize keeps the old shape.
             Me.Region = New Region(gp)
+            gp.Dispose()
 
             With txMessages
                 ' The caret goes to the end with nothing selected, so the text is not shown

@@ -476,6 +476,7 @@ Public Class fTweet
             Path.AddLine(Width, Height, 0, Height)
             Path.CloseFigure()
             Region = New Region(Path)
+            Path.Dispose()
 
             ' The account list is filled before the photo is loaded and the option icons are
             ' synced.

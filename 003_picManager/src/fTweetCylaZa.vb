@@ -212,6 +212,7 @@ Public Class fTweetCylaZa
             p.CloseFigure()
             ' The shape is computed once from the size at load.
             Me.Region = New Region(p)
+            p.Dispose()
             UpdateUserCombo()
             SyncOptions()
         Catch ex As Exception

@@ -149,6 +149,7 @@ Public Class fUploadSetPrep
             ' The region clips both painting and mouse hits. It is built from the size at Load, so
             ' a later resize is not reflected.
             Me.Region = New Region(MyPath)
+            MyPath.Dispose()
 
             ' When help is off, the short tooltips are used.
             SetToolTips(Not photoManager.DefaultOptions.ShowHelp)

@@ -689,6 +689,7 @@ Partial Public Class photoManager
             End With
 
             Me.Region = New Region(rgnCorner)
+            rgnCorner.Dispose()
             AdjustFonts(Me)
             ' Under Mono the drag bar's window ends above the menu icon, and a text box shows its own
             ' edit menu unless its ContextMenu is set.

@@ -167,6 +167,7 @@ Public Class srchOptions
             gp.CloseFigure()
             ' The region is built from the size at Load. A later resize does not reshape it.
             Me.Region = New Region(gp)
+            gp.Dispose()
         Catch ex As Exception
             'THIS IS ONLY INJECTING GRACE INTO THE APP FORM (HAS NOTHING TO DO WITH DATA CONSISTENCY)
             Exit Sub

@@ -64,6 +64,7 @@ Public Class twtAuthorize
 
             ' The shape uses the size at load time.
             Region = New Region(VW)
+            VW.Dispose()
             sbarExMsg.Text = ""
 
             photoManager.AdjustFonts(Me)
