@@ -802,6 +802,7 @@ Public Class fTweet
                                 ' The text is rebuilt around the short link with single spaces and
                                 ' a trailing space. This raises TextChanged again.
                                 txTwtText.Text = txTwtText.Text.Substring(0, oTwtWord.StartIDX).Trim & " " & sLnk.Trim & " " & txTwtText.Text.Substring(oTwtWord.StartIDX + oTwtWord.Word.Trim.Length).Trim & " "
+                                Exit For
                             End If
                         End If
                     End If

@@ -386,6 +386,9 @@ Public Class fTweetCylaZa
                                 ' Assigning Text raises TextChanged again, so this handler
                                 ' re-enters and re-runs the cleanup on the rebuilt text.
                                 txTwtText.Text = txTwtText.Text.Substring(0, t.StartIDX).Trim & " " & sShort.Trim & " " & txTwtText.Text.Substring(t.StartIDX + t.Word.Trim.Length).Trim & " "
+                                ' The re-entered call handles any remaining links with fresh
+                                ' word offsets, so this pass stops here.
+                                Exit For
                             End If
                         End If
                     End If

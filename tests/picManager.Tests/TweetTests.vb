@@ -349,6 +349,16 @@ Public Class TweetTests
     End Sub
 
     <Fact>
+    Public Sub TwoLinksInOnePasteAreEachShortenedWhereTheyStand()
+        Dim sLinks As String = StartBitly()
+        Dim sLong As String = ServeLink(100)
+        Dim sTail As String = String.Join(" ", Enumerable.Repeat("a", 60))
+        Dim sText As String = TypeLink(sLong & " and " & sLong.Replace("Trip", "Tour") & " " & sTail)
+        Dim aShort() As String = File.ReadAllLines(sLinks).Select(Function(s) "http://bit.ly/" & s.Split(ControlChars.Tab)(0)).ToArray
+        Assert.Equal("see " & aShort(0) & " and " & aShort(1) & " " & sTail & " ", sText)
+    End Sub
+
+    <Fact>
     Public Sub ALinkStaysWhenBitlyCannotBeReached()
         ' The page stops answering after 20 requests, so shortening that never ends still stops.
         Dim sLong As String = ServeLink(20)
