@@ -456,11 +456,7 @@ Public Class fUploadSetPrep
 
     Private Sub txSharePath_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txSharePath.Click
         Try
-            If oSharProcOptions.Sharing.TargetFolder.Length > 0 AndAlso Not Directory.Exists(oSharProcOptions.Sharing.TargetFolder) Then
-                Exit Sub
-            Else
-                GetTargetPath()
-            End If
+            GetTargetPath()
 
         Catch ex As Exception
         End Try
@@ -539,6 +535,9 @@ Public Class fUploadSetPrep
     ''' </summary>
     Private Sub txMaxPicWidth_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txMaxPicWidth.TextChanged
         Try
+            ' The caret is saved because the sync may replace the text, which would move it to the
+            ' start.
+            Dim lActionStart As Integer = txMaxPicWidth.SelectionStart
             If txMaxPicWidth.Text.Length > 0 AndAlso IsNumeric(txMaxPicWidth.Text) Then
                 ' CInt throws for digits beyond Integer range. The empty Catch then leaves
                 ' MaxLongEdge at its previous value.
@@ -549,9 +548,6 @@ Public Class fUploadSetPrep
                 ' then writes "0" into the box.
                 oSharProcOptions.MaxLongEdge = 0
             End If
-            ' The caret is saved because the sync may replace the text, which would move it to the
-            ' start.
-            Dim lActionStart As Integer = txMaxPicWidth.SelectionStart
             SynchProcOptions()
             txMaxPicWidth.SelectionStart = lActionStart
             txMaxPicWidth.Focus()
