@@ -875,6 +875,7 @@ Public Class fGridView
                     Me.Cursor = Cursors.Default
                 End If
                 Me.Opacity = 1
+                fSetDate.Dispose()
             End If
         Catch ex As Exception
             Me.Opacity = 1
@@ -956,6 +957,7 @@ Public Class fGridView
 
                 End If
                 Me.Opacity = 1
+                fNewTitle.Dispose()
             End If
 
         Catch ex As Exception
@@ -1184,6 +1186,7 @@ Public Class fGridView
 
                 End If
                 Me.Opacity = 1
+                fAuth.Dispose()
             End If
         Catch ex As Exception
             Me.Cursor = Cursors.Default

@@ -121,10 +121,14 @@ Partial Public Class photoManager
 
             Dim tfnt As System.Drawing.Font = New System.Drawing.Font("Seqoe UI", 8, FontStyle.Regular)
             If tfnt.Name = "Segoe" Then
+                tfont.Dispose()
                 tfont = New Font("Seqoe", tlv.Font.Size, FontStyle.Bold)
             End If
 
             e.Graphics.DrawString(e.Header.Text, tfont, Brushes.LightSlateGray, e.Bounds, tsf)
+            tfont.Dispose()
+            tfnt.Dispose()
+            tsf.Dispose()
 
         Catch ex As Exception
 
@@ -169,16 +173,22 @@ Partial Public Class photoManager
                 Dim tmyBrush As System.Drawing.Drawing2D.LinearGradientBrush = _
                 New System.Drawing.Drawing2D.LinearGradientBrush(tRect, tcolorStart, tcolorEnd, Drawing2D.LinearGradientMode.Vertical)
                 e.Graphics.FillRectangle(tmyBrush, tRect)
+                tmyBrush.Dispose()
 
-                e.Graphics.DrawString(e.SubItem.Text, New System.Drawing.Font(tlv.Font.Name, tlv.Font.Size, FontStyle.Regular), Brushes.PaleTurquoise, tRect)
+                Using tFnt As New System.Drawing.Font(tlv.Font.Name, tlv.Font.Size, FontStyle.Regular)
+                    e.Graphics.DrawString(e.SubItem.Text, tFnt, Brushes.PaleTurquoise, tRect)
+                End Using
             Else
                 tcolorStart = Color.White
 
                 Dim myBrush As New SolidBrush(tcolorStart)
                 e.Graphics.FillRectangle(myBrush, tRect)
+                myBrush.Dispose()
 
 
-                e.Graphics.DrawString(e.SubItem.Text, New System.Drawing.Font(tlv.Font.Name, tlv.Font.Size, FontStyle.Regular), Brushes.DarkSlateGray, tRect)
+                Using tFnt As New System.Drawing.Font(tlv.Font.Name, tlv.Font.Size, FontStyle.Regular)
+                    e.Graphics.DrawString(e.SubItem.Text, tFnt, Brushes.DarkSlateGray, tRect)
+                End Using
             End If
 
             ' Draw checkbox
@@ -890,6 +900,7 @@ Partial Public Class photoManager
             End If
 
             Me.Opacity = 1.0
+            fTitleCreate.Dispose()
 
         Catch ex As Exception
 

@@ -396,6 +396,7 @@ Partial Public Class photoManager
                             End If
                         End If
                         Me.Opacity = 1
+                        dlg.Dispose()
                         Me.Cursor = Cursors.Default
                     End If
                 End If 'Image item!
@@ -478,6 +479,7 @@ Partial Public Class photoManager
                         End If
                         Me.Cursor = Cursors.Default
                         Me.Opacity = 1
+                        dlgStp.Dispose()
                     End If
                 End If 'Image item!
             End If
