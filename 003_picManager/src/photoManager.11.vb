@@ -68,15 +68,16 @@ Partial Public Class photoManager
                     Dim istartIndex As Integer = sMacro.IndexOf("[^N#")
                     ' The +2 keeps the closing "0]" inside the extracted option text.
                     Dim iEndIndex As Integer = sMacro.IndexOf("0]", istartIndex) + 2
+                    If iEndIndex < 2 Then iEndIndex = istartIndex
                     If iEndIndex > istartIndex Then
                         sCntOpt = sMacro.Substring(istartIndex, iEndIndex - istartIndex)
                     End If
                     ' The pad width is the option length minus the five fixed characters "[^N#"
                     ' and "]", so "[^N#000]" (8 chars) gives a sample of " #001".
-                    sDigitSample = " #" & 1.ToString.PadLeft(sCntOpt.Length - 5, "0"c)
+                    sDigitSample = " #" & 1.ToString.PadLeft(Math.Max(sCntOpt.Length - 5, 0), "0"c)
                 End If
 
-                sSample = sSample.Replace(sCntOpt, sDigitSample)
+                If sCntOpt.Length > 0 Then sSample = sSample.Replace(sCntOpt, sDigitSample)
             End If
 
             Return sbTooltip.Append(vbCrLf & "SAMPLE: " & sSample).ToString
@@ -140,6 +141,7 @@ Partial Public Class photoManager
                 If IsNumeric(fDate.txMinutes.Text) Then Me.cmbMinutes.Text = fDate.txMinutes.Text
                 If IsNumeric(fDate.txSeconds.Text) Then Me.cmbSeconds.Text = fDate.txSeconds.Text
             End If
+            fDate.Dispose()
 
         Catch ex As Exception
         End Try
@@ -273,6 +275,7 @@ Partial Public Class photoManager
 
             End If
 
+            fAuthorForm.Dispose()
             Me.Opacity = 1
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -368,6 +371,7 @@ Partial Public Class photoManager
             Dim sOutFile As String = commLib.NextFileName(System.IO.Path.GetTempPath, "~PHM", System.IO.Path.GetExtension(sSourcePath), 0).Replace("\\", "\")
 
             ExifUtils.Exif.IO.ExifWriter.AddExifData(sTempFile, sOutFile, tExifProp)
+            System.IO.File.Delete(sTempFile)
             If Not System.IO.File.Exists(sOutFile) Then Return False
             ' File.Move throws if the destination exists, so the original must be deleted before
             ' the rewritten file takes its name.
