@@ -46,17 +46,18 @@ Partial Public Class photoManager
 
             If myDialog.ShowDialog() = DialogResult.OK Then
                 Try
-                    Dim stmTest As IO.FileStream = IO.File.Open(myDialog.FileName, IO.FileMode.Open, IO.FileAccess.Read)
+                    Using stmTest As IO.FileStream = IO.File.Open(myDialog.FileName, IO.FileMode.Open, IO.FileAccess.Read)
 
                     ' The image is decoded once only to prove the file loads. The path is stored
                     ' only after that succeeds.
-                    Dim bxTest As Bitmap = System.Drawing.Image.FromStream(stmTest, False, False)
+                    Dim bxTest As System.Drawing.Image = System.Drawing.Image.FromStream(stmTest, False, False)
 
                     ' The test bitmap and stream are released right away, so the file is not held
                     ' open while it is the chosen watermark.
                     bxTest.Dispose()
                     stmTest.Close()
                     stmTest.Dispose()
+                    End Using
 
                     ProcessingOptions.WatermarkOptions.GraphicsFilePath = myDialog.FileName
 
@@ -97,8 +98,12 @@ Partial Public Class photoManager
 
                 ' Turning the graphic on with no usable path opens the file picker. Otherwise the
                 ' stored path is reused.
-                If (ProcessingOptions.WatermarkOptions.GraphicsFilePath.Length = 0) OrElse (Not IO.File.Exists(ProcessingOptions.WatermarkOptions.GraphicsFilePath)) Then
+                If String.IsNullOrEmpty(ProcessingOptions.WatermarkOptions.GraphicsFilePath) OrElse (Not IO.File.Exists(ProcessingOptions.WatermarkOptions.GraphicsFilePath)) Then
                     GetGraphicFile()
+                    If String.IsNullOrEmpty(ProcessingOptions.WatermarkOptions.GraphicsFilePath) OrElse (Not IO.File.Exists(ProcessingOptions.WatermarkOptions.GraphicsFilePath)) Then
+                        ProcessingOptions.WatermarkOptions.UseGraphicsFile = False
+                        SynchProcOptions()
+                    End If
                 Else
                     SynchProcOptions()
                 End If
@@ -569,11 +574,13 @@ Partial Public Class photoManager
         Try
             Dim myRes As Rectangle = Screen.PrimaryScreen.WorkingArea
             Dim myGrx As Graphics = Me.CreateGraphics()
+            Dim sngDpiX As Single = myGrx.DpiX
+            myGrx.Dispose()
 
             If myRes.Height < 700 Then Throw New ApplicationException("225")
 
             ' Shrinking happens only above 96 DPI, or when the working area is exactly 800 wide.
-            If (myGrx.DpiX > 96) Or (myRes.Width = 800) Then 'Compensate for small display on high resolution monitors
+            If (sngDpiX > 96) Or (myRes.Width = 800) Then 'Compensate for small display on high resolution monitors
                 ' These instances only supply type names for comparison. Types are matched
                 ' exactly, so a control derived from Label or Button is left alone.
                 Dim lbX As New Label
@@ -633,8 +640,8 @@ Partial Public Class photoManager
 
                         If ctl.Name.ToLower.StartsWith("sbarstri") Then
                             Try
-                                For Each obj As Object In CType(ctl, StatusStrip).Items
-                                    ctl.Font = New Font(ctl.Font.Name, ctl.Font.Size - 1, ctl.Font.Style)
+                                For Each obj As ToolStripItem In CType(ctl, StatusStrip).Items
+                                    obj.Font = New Font(obj.Font.Name, obj.Font.Size - 1, obj.Font.Style)
                                 Next
 
                             Catch exS As Exception
