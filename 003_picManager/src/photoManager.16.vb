@@ -141,6 +141,7 @@ Partial Public Class photoManager
             fReview.Dispose()
             Me.Show()
         Catch ex As Exception
+            sbarExMsg.Text = ex.Message
             Me.Show()
         End Try
     End Sub
@@ -497,7 +498,9 @@ Partial Public Class photoManager
                         End If
                     Catch ex As Exception
                         ' Errors here are caught locally and never reach the outer catch, so the
-                        ' status bar shows nothing for them.
+                        ' button image and status bar are handled here.
+                        pCmd.Image = My.Resources.btnTweet30
+                        sbarExMsg.Text = ex.Message
                         Me.Show()
                     End Try
                 Case picExifScrub.Name
@@ -514,6 +517,7 @@ Partial Public Class photoManager
                                     ' The original is deleted first and then replaced by the
                                     ' scrubbed copy under the same name.
                                     File.Delete(sFName) : File.Copy(sNewName, sFName)
+                                    Try : File.Delete(sNewName) : Catch dex As Exception : End Try
                                     sbarExMsg.Text = "EXIF Information for: " & sFName & " Had Been Removed." : ShowPhoto()
                                 Else
                                     sbarExMsg.Text = "EXIF Removal Failed (7531)."

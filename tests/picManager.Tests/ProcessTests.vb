@@ -166,6 +166,10 @@ Public Class ProcessTests
             bmp.Save(sPng, ImageFormat.Png)
         End Using
         StartAndCheck()
+        ' With no target folder chosen yet, Process says why nothing happens.
+        fMain.sbarExMsg.Text = ""
+        ClickOn(fMain.picProcessChecked)
+        Assert.NotEqual("", fMain.sbarExMsg.Text)
         Dim sTarget As String = Path.Combine(sWork, "out")
         With fMain.ProcessingOptions
             .TargetFolder = sTarget
