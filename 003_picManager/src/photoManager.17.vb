@@ -61,7 +61,9 @@ Partial Public Class photoManager
                 .AppAuthorizationToken = OAuthUtility.GetRequestToken(.AppAccessKey, .AppAccessSecret, "oob")
 
                 authPess.webBrowse.Navigate(OAuthUtility.BuildAuthorizationUri(.AppAuthorizationToken.Token))
-                If authPess.ShowDialog() = DialogResult.OK Then
+                Dim authResult As DialogResult = authPess.ShowDialog()
+                authPess.Dispose()
+                If authResult = DialogResult.OK Then
                     Me.sbarExMsg.Text = "Authentication PIN: " & .AccessPIN
                 Else
                     ' Cancel or any non-OK close jumps to the Catch, which shows this message and
