@@ -669,8 +669,8 @@ Partial Public Class photoManager
             With Screen.PrimaryScreen.WorkingArea
                 ' Place the form in the top-right of the primary working area, 5 px from the
                 ' edges.
-                Me.Left = .Width - Me.Width - 5
-                Me.Top = 5
+                Me.Left = .Right - Me.Width - 5
+                Me.Top = .Top + 5
             End With
 
             ' Only the top corners are rounded. Each arc sits in a 40 px square, giving a 20 px
