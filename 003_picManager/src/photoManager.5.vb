@@ -234,6 +234,9 @@ Partial Public Class photoManager
                     End If
                 Next
                 lstProcExt.Sort()
+                For Each s As String In rExtList
+                    .ProcessingExtensionList.Remove(s)
+                Next
 
 
             End With
@@ -474,9 +477,11 @@ Partial Public Class photoManager
                 Dim r2 As Rectangle = New Rectangle(r.X, (r.Y - 2), r.Width, (r.Height + 4))
                 Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(r2, c1, c2, LinearGradientMode.Vertical)
                 e.Graphics.FillRectangle(b, r)
+                b.Dispose()
                 Dim f As Font = New Drawing.Font(tagFont.Name, 8, FontStyle.Bold)
                 ' The 7 px and 2 px offsets place the bold text inside the widened highlight.
                 e.Graphics.DrawString(e.Node.Text, f, Brushes.PaleTurquoise, e.Bounds.Left + 7, e.Bounds.Top + 2)
+                f.Dispose()
 
             Else
                 e.DrawDefault = True
