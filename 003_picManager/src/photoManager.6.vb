@@ -158,14 +158,24 @@ Partial Public Class photoManager
             ' The placeholder text is styled as a hint. It is not a directory, so no search
             ' starts.
             If txSourcePath.Text = "[ Please make a folder selection ]" Then
-                txSourcePath.Font = New Font("Segoe UI", 8.25, FontStyle.Italic)
+                If txSourcePath.Font.Size <> 8.25F OrElse txSourcePath.Font.Style <> FontStyle.Italic Then
+                    txSourcePath.Font = New Font("Segoe UI", 8.25, FontStyle.Italic)
+                End If
                 txSourcePath.ForeColor = Color.SlateGray
             Else
-                txSourcePath.Font = New Font("Segoe UI", 8.25, FontStyle.Regular)
+                If txSourcePath.Font.Size <> 8.25F OrElse txSourcePath.Font.Style <> FontStyle.Regular Then
+                    txSourcePath.Font = New Font("Segoe UI", 8.25, FontStyle.Regular)
+                End If
                 txSourcePath.ForeColor = Color.Navy
-                ' Any edit that yields an existing directory starts a folder search straight away.
+                ' Any edit that yields an existing directory starts a folder search, straight away
+                ' when idle, or through the completion handlers once a running search has stopped.
                 If txSourcePath.Text.Trim.Length > 0 AndAlso Directory.Exists(txSourcePath.Text.Trim) Then
-                    StartFolderSearch()
+                    If bRunningFileSearch OrElse bRunningFolderSearch Then
+                        CancelSearch = True
+                        StartNewSearch = True
+                    Else
+                        StartFolderSearch()
+                    End If
                 Else
                     If bRunningFileSearch OrElse bRunningFolderSearch Then
                         ' A running search is cancelled and restarted only when the search options
