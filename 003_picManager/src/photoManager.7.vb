@@ -291,6 +291,7 @@ Partial Public Class photoManager
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             sbarExMsg.Text = ex.Message
         Finally
 
@@ -411,7 +412,7 @@ Partial Public Class photoManager
                             .picFixExifMismatch.Enabled = False
 
 
-                            If iImageType = EXIF_Helper.clsExtendedInfo.ImageTypes.CSHarpen Then
+                            If Not Me.picDateTaken.Enabled Then
                                 .picDateTaken.Enabled = False
                             Else
                                 .picDateTaken.Enabled = True
@@ -425,7 +426,7 @@ Partial Public Class photoManager
                                 .picAuthor.Image = My.Resources.btnAuthor30
                             End If
 
-                            If iImageType = EXIF_Helper.clsExtendedInfo.ImageTypes.CSHarpen Then
+                            If Not Me.picTitle.Enabled Then
                                 .picTitle.Enabled = False
                                 .picTitle.Image = My.Resources.btnTitle30_Disabled
                             Else
