@@ -29,6 +29,7 @@ Partial Public Class photoManager
                     Dim rect As New Rectangle(e.Bounds.X, e.Bounds.Y - 2, e.Bounds.Width, e.Bounds.Height + 4)
                     Dim francisBrush As Brush = New Drawing2D.LinearGradientBrush(rect, HighColor, LowColor, Drawing2D.LinearGradientMode.Vertical)
                     e.Graphics.FillRectangle(francisBrush, e.Bounds)
+                    francisBrush.Dispose()
                     ' Each tree level indents 16 px. The expander or photo icon starts at 16 *
                     ' Level and the check box sits 16 px to its right. For example, at level 2 the
                     ' icon is at x = 32 and the box at x = 48.
@@ -63,6 +64,7 @@ Partial Public Class photoManager
 
                     Dim fnt As Font = New Font(tagFont.Name, 8, FontStyle.Regular)
                     e.Graphics.DrawString(e.Node.Text, fnt, Brushes.PaleTurquoise, nodeBound.Left + 7, nodeBound.Top + 1)
+                    fnt.Dispose()
 
                 Else
                     Dim francBrush As Brush = Brushes.White
@@ -316,12 +318,12 @@ Partial Public Class photoManager
     Private Sub picGridView_Click(sender As Object, e As EventArgs) Handles picGridView.Click
         Try
             'clear Photo Stuff
-            Me.Cursor = Cursors.WaitCursor
-            sbarWait.Visible = True
-            sbarStats.Text = "Loading Grid View - Please Wait ..."
             Dim bpicVis As Boolean
             ' The grid opens only when fGrid exists and is not still loading.
             If Not IsNothing(fGrid) AndAlso bLoadingGrid = False Then
+                Me.Cursor = Cursors.WaitCursor
+                sbarWait.Visible = True
+                sbarStats.Text = "Loading Grid View - Please Wait ..."
                 ' Selection and preview are cleared first so the grid opens with no photo chosen.
                 trvSourceFiles.SelectedNode = Nothing
                 ClearPhoto()
@@ -485,6 +487,7 @@ Partial Public Class photoManager
             df.Dispose()
             Me.Show()
         Catch ex As Exception
+            Me.Show()
 
         End Try
     End Sub
