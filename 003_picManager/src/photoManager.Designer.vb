@@ -1804,7 +1804,7 @@ Partial Class photoManager
         Me.txMaxPicWidth.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txMaxPicWidth.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txMaxPicWidth.ContextMenuStrip = Me.mnuDRangeContext
+        Me.txMaxPicWidth.ContextMenuStrip = Nothing
         Me.txMaxPicWidth.Location = New System.Drawing.Point(280, 261)
         Me.txMaxPicWidth.Name = "txMaxPicWidth"
         Me.txMaxPicWidth.Size = New System.Drawing.Size(121, 15)
