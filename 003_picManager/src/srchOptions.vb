@@ -336,25 +336,29 @@ Public Class srchOptions
                     Dim clrEnd As Color = Color.FromArgb(255, 104, 135, 146)
                     Dim rct2 As New Rectangle(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 
-                    Dim bk As System.Drawing.Brush = New Drawing2D.LinearGradientBrush(rct2, clrStart, clrEnd, Drawing2D.LinearGradientMode.Vertical)
-                    e.Graphics.FillRectangle(bk, e.Bounds)
-                    Dim fnt As New Font("Segoe UI Semibold", 8.25, FontStyle.Bold)
-                    e.Graphics.DrawString(lstExts.Items(e.Index), fnt, System.Drawing.Brushes.PaleTurquoise, rct.Left + 2, rct.Top)
+                    Using bk As System.Drawing.Brush = New Drawing2D.LinearGradientBrush(rct2, clrStart, clrEnd, Drawing2D.LinearGradientMode.Vertical)
+                        e.Graphics.FillRectangle(bk, e.Bounds)
+                    End Using
+                    Using fnt As New Font("Segoe UI Semibold", 8.25, FontStyle.Bold)
+                        e.Graphics.DrawString(lstExts.Items(e.Index), fnt, System.Drawing.Brushes.PaleTurquoise, rct.Left + 2, rct.Top)
+                    End Using
 
                 Else
                     Dim bk As System.Drawing.Brush = System.Drawing.Brushes.White
                     e.Graphics.FillRectangle(bk, e.Bounds)
 
-                    Dim fnt As New Font("Segoe UI", 8.25, FontStyle.Regular)
-                    e.Graphics.DrawString(lstExts.Items(e.Index), fnt, System.Drawing.Brushes.DarkSlateGray, rct.Left, rct.Top)
+                    Using fnt As New Font("Segoe UI", 8.25, FontStyle.Regular)
+                        e.Graphics.DrawString(lstExts.Items(e.Index), fnt, System.Drawing.Brushes.DarkSlateGray, rct.Left, rct.Top)
+                    End Using
 
                 End If
             Else
                 Dim bk As System.Drawing.Brush = System.Drawing.Brushes.White
                 e.Graphics.FillRectangle(bk, e.Bounds)
 
-                Dim fnt As New Font("Segoe UI", 8.25, FontStyle.Regular)
-                e.Graphics.DrawString(lstExts.Items(e.Index), fnt, System.Drawing.Brushes.DarkSlateGray, rct.Left, rct.Top)
+                Using fnt As New Font("Segoe UI", 8.25, FontStyle.Regular)
+                    e.Graphics.DrawString(lstExts.Items(e.Index), fnt, System.Drawing.Brushes.DarkSlateGray, rct.Left, rct.Top)
+                End Using
 
             End If
         Catch ex As Exception
