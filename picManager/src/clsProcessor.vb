@@ -84,12 +84,12 @@ Public Sub ProcessPhotos()
                         End If
                     End If
                     If (ProcessingOptions.WatermarkOptions.WatermarkImage = True) Then
-                        Dim cNin As New EXIF_Helper.clsExtendedInfo(oCurrentInfo.EXIF_BasicInfo.FullPath, True, cJQualityTable)
-                        sCurSource = WatermarkPhoto(sCurSource, cNin.ImageQuality)
+                        Dim oExtInfo As New EXIF_Helper.clsExtendedInfo(oCurrentInfo.EXIF_BasicInfo.FullPath, True, cJQualityTable)
+                        sCurSource = WatermarkPhoto(sCurSource, oExtInfo.ImageQuality)
                     End If
 
-                    Dim bNewPath As String = IO.Path.GetDirectoryName(sDestName)
-                    If (IO.Directory.Exists(bNewPath) = False) Then IO.Directory.CreateDirectory(bNewPath)
+                    Dim sNewFolder As String = IO.Path.GetDirectoryName(sDestName)
+                    If (IO.Directory.Exists(sNewFolder) = False) Then IO.Directory.CreateDirectory(sNewFolder)
                     If (ProcessingOptions.ForceOverwrite = True) Or (ProcessingOptions.ProcessInPlace = True) Then
                         If (IO.File.Exists(sDestName) = True) Then IO.File.Delete(sDestName)
                     End If
@@ -131,11 +131,11 @@ Public Sub ProcessShareSet()
         Do Until (oCurrentInfo.ProcessingFlag = 2 Or oCurrentInfo.ProcessingFlag = 3)
             Try
                 bSkipResize = False
-                Dim bTargetName As String = IO.Path.Combine(ProcessingOptions.Sharing.TargetFolder, IO.Path.GetFileName(oCurrentInfo.EXIF_BasicInfo.FullPath))
-                If ((IO.File.Exists(bTargetName) = True) AndAlso (ProcessingOptions.ForceOverwrite = False) AndAlso (ProcessingOptions.ProcessInPlace = False)) Then
+                Dim sTargetName As String = IO.Path.Combine(ProcessingOptions.Sharing.TargetFolder, IO.Path.GetFileName(oCurrentInfo.EXIF_BasicInfo.FullPath))
+                If ((IO.File.Exists(sTargetName) = True) AndAlso (ProcessingOptions.ForceOverwrite = False) AndAlso (ProcessingOptions.ProcessInPlace = False)) Then
                     oCurrentInfo.ProcessingResults.Add(4)
                     oCurrentInfo.ProcessingMessages.Add("File with the same name already exists.")
-                    oCurrentInfo.TargetPath = bTargetName
+                    oCurrentInfo.TargetPath = sTargetName
                     bSkipResize = True
                 End If
 
@@ -163,8 +163,8 @@ Public Sub ProcessShareSet()
                         End If
                     End If
                     If (ProcessingOptions.Sharing.Watermark = True) Then
-                        Dim cNin As New EXIF_Helper.clsExtendedInfo(oCurrentInfo.EXIF_BasicInfo.FullPath, True, cJQualityTable)
-                        sCurSource = WatermarkPhoto(sCurSource, cNin.ImageQuality)
+                        Dim oExtInfo As New EXIF_Helper.clsExtendedInfo(oCurrentInfo.EXIF_BasicInfo.FullPath, True, cJQualityTable)
+                        sCurSource = WatermarkPhoto(sCurSource, oExtInfo.ImageQuality)
                     End If
 
                     If (ProcessingOptions.EXIFOptions.RemoveAllEXIF = True) Then
@@ -181,11 +181,11 @@ Public Sub ProcessShareSet()
                         End If
                     End If
                     If (ProcessingOptions.ForceOverwrite = True) Or (ProcessingOptions.ProcessInPlace = True) Then
-                        If (IO.File.Exists(bTargetName) = True) Then IO.File.Delete(bTargetName)
+                        If (IO.File.Exists(sTargetName) = True) Then IO.File.Delete(sTargetName)
                     End If
 
-                    IO.File.Copy(sCurSource, bTargetName)
-                    oCurrentInfo.TargetPath = bTargetName
+                    IO.File.Copy(sCurSource, sTargetName)
+                    oCurrentInfo.TargetPath = sTargetName
                     System.Threading.Thread.Sleep(100)
                     oCurrentInfo.ProcessingResults.Add(1)
                 End If
@@ -237,7 +237,7 @@ End Function
 
 Public Function RotatePhoto(ByVal iRotation As System.Drawing.Imaging.EncoderValue, ByVal sSource As String, ByVal cRProps As ExifUtils.Exif.ExifPropertyCollection) As String
 
-    Dim targetStream As IO.FileStream = Nothing
+    Dim sourceStream As IO.FileStream = Nothing
     Dim CImg As System.Drawing.Bitmap = Nothing
     Try
         Dim sTmp As String = ""
@@ -267,8 +267,8 @@ Public Function RotatePhoto(ByVal iRotation As System.Drawing.Imaging.EncoderVal
                 Return sSource
         End Select
 
-        targetStream = IO.File.Open(sSource, IO.FileMode.Open, IO.FileAccess.Read)
-        CImg = CType(Drawing.Bitmap.FromStream(targetStream, False, False), Drawing.Bitmap)
+        sourceStream = IO.File.Open(sSource, IO.FileMode.Open, IO.FileAccess.Read)
+        CImg = CType(Drawing.Bitmap.FromStream(sourceStream, False, False), Drawing.Bitmap)
 
         If tmpPath.Length = 0 Then Throw New ApplicationException("Invalid target path (60)")
         If (IO.File.Exists(tmpPath)) Then IO.File.Delete(tmpPath)
@@ -293,8 +293,8 @@ Public Function RotatePhoto(ByVal iRotation As System.Drawing.Imaging.EncoderVal
             End If
         End If
         CImg.Dispose()
-        targetStream.Close()
-        targetStream.Dispose()
+        sourceStream.Close()
+        sourceStream.Dispose()
         ' The helper turns the pixels and writes the EXIF back (orientation 1, turned size): a save
         ' with Encoder.Transformation neither turns nor keeps the EXIF under Mono.
         If Not EXIF_Helper.clsEXIFHelper.RotateSynchJPEG(sSource, tmpPath, iRotation, True) Then Throw New ApplicationException("Photo Rotate - Failure (116)")
@@ -302,7 +302,7 @@ Public Function RotatePhoto(ByVal iRotation As System.Drawing.Imaging.EncoderVal
         Return tmpPath
     Catch ex As Exception
         If IsNothing(CImg) = False Then CImg.Dispose()
-        If IsNothing(targetStream) = False Then targetStream.Dispose()
+        If IsNothing(sourceStream) = False Then sourceStream.Dispose()
         oCurrentInfo.ProcessingMessages.Add(ex.Message & " - while rotating an image (114)")
         oCurrentInfo.ProcessingResults.Add(3)
         Return sSource
@@ -312,7 +312,7 @@ End Function
 
 
 Public Function ResizePhoto(ByVal sSource As String) As String
-    Dim targetStream As IO.FileStream = Nothing
+    Dim sourceStream As IO.FileStream = Nothing
     Dim CImg As System.Drawing.Bitmap = Nothing
     Try
         Dim sTmp As String = ""
@@ -342,51 +342,51 @@ Public Function ResizePhoto(ByVal sSource As String) As String
 
         Dim tmpPath As String = helperClasses.commLib.NextFileName(IO.Path.GetTempPath, sTmpBase, IO.Path.GetExtension(sSource), 0).Replace("\\", "\")
 
-        targetStream = IO.File.Open(sSource, IO.FileMode.Open, IO.FileAccess.Read)
-        CImg = CType(Drawing.Bitmap.FromStream(targetStream, False, False), Drawing.Bitmap)
+        sourceStream = IO.File.Open(sSource, IO.FileMode.Open, IO.FileAccess.Read)
+        CImg = CType(Drawing.Bitmap.FromStream(sourceStream, False, False), Drawing.Bitmap)
 
         If (CImg.Width <= ProcessingOptions.MaxLongEdge) And (CImg.Height <= ProcessingOptions.MaxLongEdge) Then
             CImg.Dispose()
-            targetStream.Close()
-            targetStream.Dispose()
+            sourceStream.Close()
+            sourceStream.Dispose()
             oCurrentInfo.ProcessingMessages.Add("No resizing required")
             Return sSource
         End If
 
-        Dim CTxm As System.Drawing.Bitmap
+        Dim bmpResized As System.Drawing.Bitmap
         Dim oG As System.Drawing.Graphics
 
-        Dim [iN], iX As Integer
-        iX = CImg.Width
-        [iN] = CImg.Height
+        Dim iNewHeight, iNewWidth As Integer
+        iNewWidth = CImg.Width
+        iNewHeight = CImg.Height
         If CImg.Width >= CImg.Height Then
-            [iN] = (CImg.Height * ProcessingOptions.MaxLongEdge) \ CImg.Width
-            iX = ProcessingOptions.MaxLongEdge
+            iNewHeight = (CImg.Height * ProcessingOptions.MaxLongEdge) \ CImg.Width
+            iNewWidth = ProcessingOptions.MaxLongEdge
         Else
-            iX = (CImg.Width * ProcessingOptions.MaxLongEdge) \ CImg.Height
-            [iN] = ProcessingOptions.MaxLongEdge
+            iNewWidth = (CImg.Width * ProcessingOptions.MaxLongEdge) \ CImg.Height
+            iNewHeight = ProcessingOptions.MaxLongEdge
         End If
 
-        CTxm = New System.Drawing.Bitmap(iX, [iN], CImg.PixelFormat)
-        If CImg.HorizontalResolution > 0 AndAlso CImg.VerticalResolution > 0 Then CTxm.SetResolution(CImg.HorizontalResolution, CImg.VerticalResolution)
-        oG = Graphics.FromImage(CTxm)
+        bmpResized = New System.Drawing.Bitmap(iNewWidth, iNewHeight, CImg.PixelFormat)
+        If CImg.HorizontalResolution > 0 AndAlso CImg.VerticalResolution > 0 Then bmpResized.SetResolution(CImg.HorizontalResolution, CImg.VerticalResolution)
+        oG = Graphics.FromImage(bmpResized)
         oG.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
 
         Dim rctSource As New Rectangle(0, 0, CImg.Width, CImg.Height)
-        Dim rctDest As New Rectangle(0, 0, iX, [iN])
+        Dim rctDest As New Rectangle(0, 0, iNewWidth, iNewHeight)
         oG.DrawImage(CImg, rctDest, rctSource, GraphicsUnit.Pixel)
 
         For Each pItem As System.Drawing.Imaging.PropertyItem In CImg.PropertyItems
             ' libgdiplus refuses property items on a new bitmap; the EXIF is put back by KeepEXIF.
-            Try : CTxm.SetPropertyItem(pItem) : Catch exProp As Exception : End Try
+            Try : bmpResized.SetPropertyItem(pItem) : Catch exProp As Exception : End Try
             If pItem.Id = 40962 Then
-                If Not EXIF_Helper.clsEXIFHelper.SetPropValue(CTxm, 40962, CShort(3), CTxm.Width, "") Then
+                If Not EXIF_Helper.clsEXIFHelper.SetPropValue(bmpResized, 40962, CShort(3), bmpResized.Width, "") Then
                     oCurrentInfo.ProcessingMessages.Add("Setting EXIF Image Width failed (179)")
                 End If
 
             End If
             If pItem.Id = 40963 Then
-                If Not EXIF_Helper.clsEXIFHelper.SetPropValue(CTxm, 40963, CShort(3), CTxm.Height, "") Then
+                If Not EXIF_Helper.clsEXIFHelper.SetPropValue(bmpResized, 40963, CShort(3), bmpResized.Height, "") Then
                     oCurrentInfo.ProcessingMessages.Add("Setting EXIF Image Height failed (184)")
                 End If
             End If
@@ -394,20 +394,20 @@ Public Function ResizePhoto(ByVal sSource As String) As String
         Next
 
         CImg.Dispose()
-        targetStream.Close()
-        targetStream.Dispose()
+        sourceStream.Close()
+        sourceStream.Dispose()
         If tmpPath.Length = 0 Then Throw New ApplicationException("Invalid target path (215)")
         If (IO.File.Exists(tmpPath)) Then IO.File.Delete(tmpPath)
         Dim codecParams As New Imaging.EncoderParameters(1)
         codecParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(100))
-        CTxm.Save(tmpPath, cInfo, codecParams)
-        KeepEXIF(sSource, tmpPath, CTxm.Width, CTxm.Height)
-        CTxm.Dispose()
+        bmpResized.Save(tmpPath, cInfo, codecParams)
+        KeepEXIF(sSource, tmpPath, bmpResized.Width, bmpResized.Height)
+        bmpResized.Dispose()
         oCurrentInfo.ProcessingResults.Add(7)
         Return tmpPath
     Catch ex As Exception
         If IsNothing(CImg) = False Then CImg.Dispose()
-        If IsNothing(targetStream) = False Then targetStream.Dispose()
+        If IsNothing(sourceStream) = False Then sourceStream.Dispose()
         oCurrentInfo.ProcessingMessages.Add(ex.Message & " - while resizing an image (229)")
         oCurrentInfo.ProcessingResults.Add(8)
         Return sSource
