@@ -22,7 +22,7 @@ Partial Class fDefaults
     Friend WithEvents picPlusMinus As System.Windows.Forms.PictureBox
     Friend WithEvents lstExtensions As System.Windows.Forms.ListBox
     Friend WithEvents txAddExtension As System.Windows.Forms.TextBox
-    Friend WithEvents picHelpFixRatation As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelpFixRotation As System.Windows.Forms.PictureBox
     Friend WithEvents picFixRotation As System.Windows.Forms.PictureBox
     Friend WithEvents picFilterByDate As System.Windows.Forms.PictureBox
     Friend WithEvents lbFixRotation As System.Windows.Forms.Label

@@ -139,7 +139,7 @@ Partial Public Class fDefaults
         End Try
     End Sub
 
-    Private Sub picHelpSource_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picHelpSource.MouseDown, picHelpFSize.MouseDown, picHelpDateFilter.MouseDown, picHelpWMark.MouseDown, picHelpTitle.MouseDown, picHelpTDate.MouseDown, picHelpGPS.MouseDown, picHelpFixRatation.MouseDown, picHelpDescription.MouseDown, picHelpAuthor.MouseDown
+    Private Sub picHelpSource_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picHelpSource.MouseDown, picHelpFSize.MouseDown, picHelpDateFilter.MouseDown, picHelpWMark.MouseDown, picHelpTitle.MouseDown, picHelpTDate.MouseDown, picHelpGPS.MouseDown, picHelpFixRotation.MouseDown, picHelpDescription.MouseDown, picHelpAuthor.MouseDown
         Try
             Dim oPicture As PictureBox = CType(sender, PictureBox)
             oPicture.Image = My.Resources.btnHelp19_MClick
@@ -148,7 +148,7 @@ Partial Public Class fDefaults
         End Try
     End Sub
 
-    Private Sub picHelpAuthor_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpSource.MouseEnter, picHelpFSize.MouseEnter, picHelpDateFilter.MouseEnter, picHelpWMark.MouseEnter, picHelpTitle.MouseEnter, picHelpTDate.MouseEnter, picHelpGPS.MouseEnter, picHelpFixRatation.MouseEnter, picHelpDescription.MouseEnter, picHelpAuthor.MouseEnter
+    Private Sub picHelpAuthor_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpSource.MouseEnter, picHelpFSize.MouseEnter, picHelpDateFilter.MouseEnter, picHelpWMark.MouseEnter, picHelpTitle.MouseEnter, picHelpTDate.MouseEnter, picHelpGPS.MouseEnter, picHelpFixRotation.MouseEnter, picHelpDescription.MouseEnter, picHelpAuthor.MouseEnter
         Try
             Dim oPicture As PictureBox = CType(sender, PictureBox)
             oPicture.Image = My.Resources.btnHelp19_MOver
@@ -158,7 +158,7 @@ Partial Public Class fDefaults
 
     End Sub
 
-    Private Sub picHelpAuthor_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpSource.MouseLeave, picHelpFSize.MouseLeave, picHelpDateFilter.MouseLeave, picHelpWMark.MouseLeave, picHelpTitle.MouseLeave, picHelpTDate.MouseLeave, picHelpGPS.MouseLeave, picHelpFixRatation.MouseLeave, picHelpDescription.MouseLeave, picHelpAuthor.MouseLeave
+    Private Sub picHelpAuthor_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpSource.MouseLeave, picHelpFSize.MouseLeave, picHelpDateFilter.MouseLeave, picHelpWMark.MouseLeave, picHelpTitle.MouseLeave, picHelpTDate.MouseLeave, picHelpGPS.MouseLeave, picHelpFixRotation.MouseLeave, picHelpDescription.MouseLeave, picHelpAuthor.MouseLeave
         Try
             Dim oPicture As PictureBox = CType(sender, PictureBox)
             oPicture.Image = My.Resources.btnHelp19

@@ -32,7 +32,7 @@ Partial Class fDefaults
         Me.picSourcePath = New System.Windows.Forms.PictureBox()
         Me.picSizeCustom = New System.Windows.Forms.PictureBox()
         Me.picSizeMid = New System.Windows.Forms.PictureBox()
-        Me.picHelpFixRatation = New System.Windows.Forms.PictureBox()
+        Me.picHelpFixRotation = New System.Windows.Forms.PictureBox()
         Me.picSizeSmall = New System.Windows.Forms.PictureBox()
         Me.picSubFoldersCheck = New System.Windows.Forms.PictureBox()
         Me.picFixRotation = New System.Windows.Forms.PictureBox()
@@ -160,7 +160,7 @@ Partial Class fDefaults
         CType(Me.picSourcePath, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picSizeCustom, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picSizeMid, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picHelpFixRatation, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picHelpFixRotation, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picSizeSmall, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picSubFoldersCheck, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picFixRotation, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -379,7 +379,7 @@ Partial Class fDefaults
         Me.panDefaults01.Controls.Add(Me.picSizeMid)
         Me.panDefaults01.Controls.Add(Me.lbSubFoldersInclude)
         Me.panDefaults01.Controls.Add(Me.lbSizeMid)
-        Me.panDefaults01.Controls.Add(Me.picHelpFixRatation)
+        Me.panDefaults01.Controls.Add(Me.picHelpFixRotation)
         Me.panDefaults01.Controls.Add(Me.picSizeSmall)
         Me.panDefaults01.Controls.Add(Me.picSubFoldersCheck)
         Me.panDefaults01.Controls.Add(Me.lbSizeSmall)
@@ -542,16 +542,16 @@ Partial Class fDefaults
         Me.picSizeMid.TabIndex = 138
         Me.picSizeMid.TabStop = False
         '
-        'picHelpFixRatation
+        'picHelpFixRotation
         '
-        Me.picHelpFixRatation.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
-        Me.picHelpFixRatation.Image = Global.picManager.My.Resources.Resources.btnHelp19
-        Me.picHelpFixRatation.Location = New System.Drawing.Point(153, 194)
-        Me.picHelpFixRatation.Name = "picHelpFixRatation"
-        Me.picHelpFixRatation.Size = New System.Drawing.Size(19, 19)
-        Me.picHelpFixRatation.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.picHelpFixRatation.TabIndex = 126
-        Me.picHelpFixRatation.TabStop = False
+        Me.picHelpFixRotation.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.picHelpFixRotation.Image = Global.picManager.My.Resources.Resources.btnHelp19
+        Me.picHelpFixRotation.Location = New System.Drawing.Point(153, 194)
+        Me.picHelpFixRotation.Name = "picHelpFixRotation"
+        Me.picHelpFixRotation.Size = New System.Drawing.Size(19, 19)
+        Me.picHelpFixRotation.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.picHelpFixRotation.TabIndex = 126
+        Me.picHelpFixRotation.TabStop = False
         '
         'picSizeSmall
         '
@@ -2006,7 +2006,7 @@ Partial Class fDefaults
         CType(Me.picSourcePath, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picSizeCustom, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picSizeMid, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picHelpFixRatation, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picHelpFixRotation, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picSizeSmall, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picSubFoldersCheck, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picFixRotation, System.ComponentModel.ISupportInitialize).EndInit()

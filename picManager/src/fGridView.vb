@@ -1045,8 +1045,8 @@ Public Class fGridView
                     picBox.Image = My.Resources.brnGeoHasData30
                     ' The geo tag text is added as the map query and opened through the shell's
                     ' default handler.
-                    Dim strGeoLocatioURL As String = "https://maps.google.com/maps?q=" & picBox.Tag.ToString
-                    commLib.ShellOpen(strGeoLocatioURL)
+                    Dim sGeoLocationURL As String = "https://maps.google.com/maps?q=" & picBox.Tag.ToString
+                    commLib.ShellOpen(sGeoLocationURL)
                 Else
 
                     picBox.Image = My.Resources.brnGeoNoData30

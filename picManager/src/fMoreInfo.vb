@@ -165,19 +165,19 @@ Public Class fMoreInfo
             ' The 40-pixel box gives a 20-pixel radius. Only the two top corners are rounded; the
             ' bottom edge is closed square.
             Dim intRoundness As Integer = 40
-            Dim realRegion As New Drawing2D.GraphicsPath()
+            Dim formPath As New Drawing2D.GraphicsPath()
 
-            realRegion.StartFigure()
-            realRegion.AddArc(New Rectangle(0, 0, intRoundness, intRoundness), 180, 90)
-            realRegion.AddLine(intRoundness \ 2, 0, Me.Width - intRoundness, 0)
-            realRegion.AddArc(New Rectangle(Me.Width - intRoundness, 0, intRoundness, intRoundness), -90, 90)
-            realRegion.AddLine(Me.Width, intRoundness \ 2, Me.Width, Me.Height)
-            realRegion.AddLine(Me.Width, Me.Height, 0, Me.Height)
-            realRegion.CloseFigure()
+            formPath.StartFigure()
+            formPath.AddArc(New Rectangle(0, 0, intRoundness, intRoundness), 180, 90)
+            formPath.AddLine(intRoundness \ 2, 0, Me.Width - intRoundness, 0)
+            formPath.AddArc(New Rectangle(Me.Width - intRoundness, 0, intRoundness, intRoundness), -90, 90)
+            formPath.AddLine(Me.Width, intRoundness \ 2, Me.Width, Me.Height)
+            formPath.AddLine(Me.Width, Me.Height, 0, Me.Height)
+            formPath.CloseFigure()
             ' The region is built once from the size at load, so a later resize keeps the old
             ' outline.
-            Me.Region = New Region(realRegion)
-            realRegion.Dispose()
+            Me.Region = New Region(formPath)
+            formPath.Dispose()
         Catch ex As Exception
             ' If the region cannot be built, the form closes instead of showing without its shape.
             Me.Close()

@@ -38,7 +38,7 @@ Public Class fReview
   Private oLstSelectEndColor As Color = Color.DarkSlateGray
 
   'Files marked for delete
-  Friend cDelets As List(Of String)
+  Friend cDeletes As List(Of String)
   Friend oProcOptions As clsConfigOptions
   ''' <summary>
   ''' Emptied by StartProcessing into qProcessQueue.
@@ -377,7 +377,7 @@ Public Class fReview
 
       'Define Processor
       Dim oProc As New clsProcessor(oProcOptions, New clsProcessor._UpdateGetNext(AddressOf ProcessUpdate_Remote), _
-                                 New clsProcessor._Finished(AddressOf ProcessFinish_Remote), cDelets, "~phPROCC")
+                                 New clsProcessor._Finished(AddressOf ProcessFinish_Remote), cDeletes, "~phPROCC")
 
       'Setting Thread - USES SINGLE THREAD DUE TO LACK OF MULTY TREAD SAFETY OF D2010 LIBS
       If oProcOptions.Sharing.CreateShareSet Then
@@ -637,7 +637,7 @@ Public Class fReview
         oConfig.ForceOverwrite = True
 
         Dim oProc As New clsProcessor(oConfig, New clsProcessor._UpdateGetNext(AddressOf SingleUpdate_Remote), _
-                                   New clsProcessor._Finished(AddressOf SingleFinish_Remote), cDelets, "~phSPROCC")
+                                   New clsProcessor._Finished(AddressOf SingleFinish_Remote), cDeletes, "~phSPROCC")
 
         'Setting Thread - USES SINGLE THREAD DUE TO LACK OF MULTY TREAD SAFETY OF D2010 LIBS
         If oProcOptions.Sharing.CreateShareSet Then
@@ -918,15 +918,15 @@ Public Class fReview
   Private Sub fReview_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Try
       'Get Rounded Corners
-      Dim lRdm As Integer = 40
+      Dim iCornerDiameter As Integer = 40
       ' Only the two top corners are rounded, using arcs in 40 px squares. The bottom corners stay
       ' square.
       Dim path As New System.Drawing.Drawing2D.GraphicsPath
       path.StartFigure()
-      path.AddArc(New Rectangle(0, 0, lRdm, lRdm), 180, 90)
-      path.AddLine(lRdm \ 2, 0, Me.Width - lRdm, 0)
-      path.AddArc(New Rectangle(Me.Width - lRdm, 0, lRdm, lRdm), -90, 90)
-      path.AddLine(Me.Width, lRdm \ 2, Me.Width, Me.Height)
+      path.AddArc(New Rectangle(0, 0, iCornerDiameter, iCornerDiameter), 180, 90)
+      path.AddLine(iCornerDiameter \ 2, 0, Me.Width - iCornerDiameter, 0)
+      path.AddArc(New Rectangle(Me.Width - iCornerDiameter, 0, iCornerDiameter, iCornerDiameter), -90, 90)
+      path.AddLine(Me.Width, iCornerDiameter \ 2, Me.Width, Me.Height)
       path.AddLine(Me.Width, Me.Height, 0, Me.Height)
       path.CloseFigure()
       Me.Region = New Region(path)
@@ -1629,10 +1629,10 @@ Public Class fReview
       Dim iRSZFail As Integer = 0, iWM As Integer = 0, iWMFail As Integer = 0
       Dim iFail As Integer = 0, iRev As Integer = 0
 
-      Dim tPrfle As clsProcessFile
-      For Each tPrfle In ProcessedFiles.Values
+      Dim oProcFile As clsProcessFile
+      For Each oProcFile In ProcessedFiles.Values
         'COUNT RESULT ITEMS
-        With tPrfle.ProcessingResults
+        With oProcFile.ProcessingResults
           If .Contains(1) Then iOK += 1
           If .Contains(2) Then iRot += 1
           If .Contains(3) Then iRotFail += 1
@@ -1748,7 +1748,7 @@ Public Class fReview
 
     End Try
   End Sub
-  Private Sub picFScreeSource_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picFScreenSource.Click, picFScreenTarget.Click
+  Private Sub picFScreenSource_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picFScreenSource.Click, picFScreenTarget.Click
     Try
       Dim tCntl As PictureBox = DirectCast(sender, PictureBox)
       tCntl.Image = My.Resources.bntFullScreen30MOver

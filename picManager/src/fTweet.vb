@@ -268,10 +268,10 @@ Public Class fTweet
 
             If fWMark.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Me.Cursor = Cursors.WaitCursor
-                Dim thisISource As Image = clsWMarkHelper.StampWatermark(oPhotoInfo.FullPath, fWMark.WatermarkOptions)
+                Dim imgStamped As Image = clsWMarkHelper.StampWatermark(oPhotoInfo.FullPath, fWMark.WatermarkOptions)
                 'Save Watermarked Photo to disk
 
-                SavePhoto(thisISource, oPhotoInfo.FullPath, oPhotoInfo)
+                SavePhoto(imgStamped, oPhotoInfo.FullPath, oPhotoInfo)
             End If
 
             Me.Cursor = Cursors.Default
@@ -1042,7 +1042,7 @@ Public Class fTweet
             Dim sExt As String = "", iNewSize As Integer
             Dim iWidth As Integer, iHeight As Integer, iImgType As Integer
             Dim oGr As Graphics
-            Dim jpgEncoder As Imaging.ImageCodecInfo
+            Dim oEncoder As Imaging.ImageCodecInfo
             Dim bmpResized As Bitmap
 
             'Let's make sure we have something to resize
@@ -1058,15 +1058,15 @@ Public Class fTweet
             ' path is returned.
             Select Case iImgType
                 Case 3
-                    jpgEncoder = oImagingEncoders(0)
+                    oEncoder = oImagingEncoders(0)
                 Case 4
-                    jpgEncoder = oImagingEncoders(2)
+                    oEncoder = oImagingEncoders(2)
                 Case 1
-                    jpgEncoder = oImagingEncoders(1)
+                    oEncoder = oImagingEncoders(1)
                 Case 5
-                    jpgEncoder = oImagingEncoders(3)
+                    oEncoder = oImagingEncoders(3)
                 Case 2
-                    jpgEncoder = oImagingEncoders(4)
+                    oEncoder = oImagingEncoders(4)
                 Case Else
                     Throw New ApplicationException("Image sizing not supported for this image format (760)")
             End Select
@@ -1152,7 +1152,7 @@ Public Class fTweet
             ' Set the quality.
             jEncoderParams.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, 100)
             ' Save the resized photo and clean up.
-            bmpResized.Save(sTargetPath, jpgEncoder, jEncoderParams)
+            bmpResized.Save(sTargetPath, oEncoder, jEncoderParams)
 
             bmpResized.Dispose()
 

@@ -47,7 +47,7 @@ Partial Class fUploadSetPrep
         Me.picRemoveEXIF = New System.Windows.Forms.PictureBox()
         Me.picHelpGPS = New System.Windows.Forms.PictureBox()
         Me.picRemoveGPS = New System.Windows.Forms.PictureBox()
-        Me.picHelpFixRatation = New System.Windows.Forms.PictureBox()
+        Me.picHelpFixRotation = New System.Windows.Forms.PictureBox()
         Me.picFixRotation = New System.Windows.Forms.PictureBox()
         Me.picReducePicSize = New System.Windows.Forms.PictureBox()
         Me.picWMTextWizard = New System.Windows.Forms.PictureBox()
@@ -67,7 +67,7 @@ Partial Class fUploadSetPrep
         CType(Me.picRemoveEXIF, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picHelpGPS, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picRemoveGPS, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picHelpFixRatation, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picHelpFixRotation, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picFixRotation, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picReducePicSize, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picWMTextWizard, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -309,17 +309,17 @@ Partial Class fUploadSetPrep
         Me.picRemoveGPS.TabIndex = 200
         Me.picRemoveGPS.TabStop = False
         '
-        'picHelpFixRatation
+        'picHelpFixRotation
         '
-        Me.picHelpFixRatation.BackColor = System.Drawing.Color.Transparent
-        Me.picHelpFixRatation.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
-        Me.picHelpFixRatation.Image = Global.picManager.My.Resources.Resources.btnHelp19
-        Me.picHelpFixRatation.Location = New System.Drawing.Point(158, 217)
-        Me.picHelpFixRatation.Name = "picHelpFixRatation"
-        Me.picHelpFixRatation.Size = New System.Drawing.Size(19, 19)
-        Me.picHelpFixRatation.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.picHelpFixRatation.TabIndex = 199
-        Me.picHelpFixRatation.TabStop = False
+        Me.picHelpFixRotation.BackColor = System.Drawing.Color.Transparent
+        Me.picHelpFixRotation.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.picHelpFixRotation.Image = Global.picManager.My.Resources.Resources.btnHelp19
+        Me.picHelpFixRotation.Location = New System.Drawing.Point(158, 217)
+        Me.picHelpFixRotation.Name = "picHelpFixRotation"
+        Me.picHelpFixRotation.Size = New System.Drawing.Size(19, 19)
+        Me.picHelpFixRotation.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.picHelpFixRotation.TabIndex = 199
+        Me.picHelpFixRotation.TabStop = False
         '
         'picFixRotation
         '
@@ -503,7 +503,7 @@ Partial Class fUploadSetPrep
         Me.Controls.Add(Me.picHelpGPS)
         Me.Controls.Add(Me.lbRemoveGPS)
         Me.Controls.Add(Me.picRemoveGPS)
-        Me.Controls.Add(Me.picHelpFixRatation)
+        Me.Controls.Add(Me.picHelpFixRotation)
         Me.Controls.Add(Me.picFixRotation)
         Me.Controls.Add(Me.lbFixRotation)
         Me.Controls.Add(Me.picReducePicSize)
@@ -531,7 +531,7 @@ Partial Class fUploadSetPrep
         CType(Me.picRemoveEXIF, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picHelpGPS, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picRemoveGPS, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picHelpFixRatation, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picHelpFixRotation, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picFixRotation, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picReducePicSize, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picWMTextWizard, System.ComponentModel.ISupportInitialize).EndInit()
@@ -555,7 +555,7 @@ Partial Class fUploadSetPrep
     Friend WithEvents picHelpWMark As System.Windows.Forms.PictureBox
     Friend WithEvents lbWMText As System.Windows.Forms.Label
     Friend WithEvents txWMText As System.Windows.Forms.TextBox
-    Friend WithEvents picHelpFixRatation As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelpFixRotation As System.Windows.Forms.PictureBox
     Friend WithEvents picFixRotation As System.Windows.Forms.PictureBox
     Friend WithEvents lbFixRotation As System.Windows.Forms.Label
     Friend WithEvents picReducePicSize As System.Windows.Forms.PictureBox

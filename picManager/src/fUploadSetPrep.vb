@@ -27,7 +27,7 @@ Public Class fUploadSetPrep
     ''' All three image handlers pick the image by control name. A button added to one Handles list
     ''' needs a case in all three, or it keeps the last image set.
     ''' </summary>
-    Private Sub picClose_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picClose.MouseDown, picOK.MouseDown, picCancel.MouseDown, picShareTarget.MouseDown, picHelpFixRatation.MouseDown, picHelpRemEXIF.MouseDown, picHelpWMark.MouseDown, picHelpGPS.MouseDown, picWMTextWizard.MouseDown
+    Private Sub picClose_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picClose.MouseDown, picOK.MouseDown, picCancel.MouseDown, picShareTarget.MouseDown, picHelpFixRotation.MouseDown, picHelpRemEXIF.MouseDown, picHelpWMark.MouseDown, picHelpGPS.MouseDown, picWMTextWizard.MouseDown
         Try
             Dim PBox As PictureBox = CType(sender, PictureBox)
             Select Case PBox.Name
@@ -39,7 +39,7 @@ Public Class fUploadSetPrep
                     PBox.Image = My.Resources.btnOK_CheckGreen30_MClick
                 Case Me.picShareTarget.Name
                     PBox.Image = My.Resources.btnGetFiles30MClick
-                Case Me.picHelpFixRatation.Name, Me.picHelpRemEXIF.Name, Me.picHelpWMark.Name, Me.picHelpGPS.Name
+                Case Me.picHelpFixRotation.Name, Me.picHelpRemEXIF.Name, Me.picHelpWMark.Name, Me.picHelpGPS.Name
                     PBox.Image = My.Resources.btnHelp19_MClick
                 Case Me.picWMTextWizard.Name
                     PBox.Image = My.Resources.btnSettings19_MClick
@@ -49,7 +49,7 @@ Public Class fUploadSetPrep
         End Try
     End Sub
 
-    Private Sub picClose_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picClose.MouseEnter, picOK.MouseEnter, picCancel.MouseEnter, picShareTarget.MouseEnter, picHelpFixRatation.MouseEnter, picHelpRemEXIF.MouseEnter, picHelpWMark.MouseEnter, picHelpGPS.MouseEnter, picWMTextWizard.MouseEnter
+    Private Sub picClose_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picClose.MouseEnter, picOK.MouseEnter, picCancel.MouseEnter, picShareTarget.MouseEnter, picHelpFixRotation.MouseEnter, picHelpRemEXIF.MouseEnter, picHelpWMark.MouseEnter, picHelpGPS.MouseEnter, picWMTextWizard.MouseEnter
         Try
             Dim PBox As PictureBox = CType(sender, PictureBox)
             Select Case PBox.Name
@@ -61,7 +61,7 @@ Public Class fUploadSetPrep
                     PBox.Image = My.Resources.btnOK_CheckGreen30_MOver
                 Case Me.picShareTarget.Name
                     PBox.Image = My.Resources.btnGetFiles30MOver
-                Case Me.picHelpFixRatation.Name, Me.picHelpGPS.Name, Me.picHelpRemEXIF.Name, Me.picHelpWMark.Name
+                Case Me.picHelpFixRotation.Name, Me.picHelpGPS.Name, Me.picHelpRemEXIF.Name, Me.picHelpWMark.Name
                     PBox.Image = My.Resources.btnHelp19_MOver
                 Case Me.picWMTextWizard.Name
                     PBox.Image = My.Resources.btnSettings19_MOver
@@ -71,7 +71,7 @@ Public Class fUploadSetPrep
     End Sub
 
 
-    Private Sub picClose_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picClose.MouseLeave, picOK.MouseLeave, picCancel.MouseLeave, picShareTarget.MouseLeave, picHelpFixRatation.MouseLeave, picHelpGPS.MouseLeave, picHelpRemEXIF.MouseLeave, picHelpWMark.MouseLeave, picWMTextWizard.MouseLeave
+    Private Sub picClose_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picClose.MouseLeave, picOK.MouseLeave, picCancel.MouseLeave, picShareTarget.MouseLeave, picHelpFixRotation.MouseLeave, picHelpGPS.MouseLeave, picHelpRemEXIF.MouseLeave, picHelpWMark.MouseLeave, picWMTextWizard.MouseLeave
         Try
             Dim PBox As PictureBox = CType(sender, PictureBox)
             Select Case PBox.Name
@@ -83,7 +83,7 @@ Public Class fUploadSetPrep
                     PBox.Image = My.Resources.btnOK_CheckGreen30
                 Case Me.picShareTarget.Name
                     PBox.Image = My.Resources.btnGetFiles30
-                Case Me.picHelpFixRatation.Name, Me.picHelpGPS.Name, Me.picHelpRemEXIF.Name, Me.picHelpWMark.Name
+                Case Me.picHelpFixRotation.Name, Me.picHelpGPS.Name, Me.picHelpRemEXIF.Name, Me.picHelpWMark.Name
                     PBox.Image = My.Resources.btnHelp19
                 Case Me.picWMTextWizard.Name
                     PBox.Image = My.Resources.btnSettings19
@@ -270,7 +270,7 @@ Public Class fUploadSetPrep
             ' directly.
             If oSharProcOptions.Sharing.TargetFolder.Length > 0 AndAlso Directory.Exists(oSharProcOptions.Sharing.TargetFolder) Then
                 Dim fReview As New fReview
-                fReview.cDelets = New List(Of String)
+                fReview.cDeletes = New List(Of String)
                 ' CreateShareSet is set before Clone so that the copy handed to the review window
                 ' carries it.
                 oSharProcOptions.Sharing.CreateShareSet = True
@@ -604,7 +604,7 @@ Public Class fUploadSetPrep
     Private Sub SetToolTips(ByVal bShort As Boolean)
         Try
             With ttipShareWiz
-                .SetToolTip(Me.picHelpFixRatation, "Show More Auto-Rotation Info")
+                .SetToolTip(Me.picHelpFixRotation, "Show More Auto-Rotation Info")
                 .SetToolTip(Me.picHelpGPS, "Show More GPS Info")
                 .SetToolTip(Me.picHelpRemEXIF, "Show More EXIF Info")
                 .SetToolTip(Me.picHelpWMark, "Show More Watermark Text Info")
@@ -694,7 +694,7 @@ Public Class fUploadSetPrep
         End Try
     End Sub
 
-    Private Sub picHelpFixRatation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpFixRatation.Click
+    Private Sub picHelpFixRatation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpFixRotation.Click
         Try
             Dim PBox As PictureBox = CType(sender, PictureBox)
             PBox.Image = My.Resources.btnHelp19

@@ -167,7 +167,7 @@ Partial Public Class photoManager
     ''' <summary>
     ''' One set of handlers serves all help icons, swapping the pressed, hover and normal images.
     ''' </summary>
-    Private Sub picTakenDateHelp_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picHelpTDate.MouseDown, picHelpWMark.MouseDown, picHelpProcExten.MouseDown, picHelpFixRatation.MouseDown, picHelpGPS.MouseDown, picHelpDescription.MouseDown, picHelpAuthor.MouseDown
+    Private Sub picTakenDateHelp_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picHelpTDate.MouseDown, picHelpWMark.MouseDown, picHelpProcExten.MouseDown, picHelpFixRotation.MouseDown, picHelpGPS.MouseDown, picHelpDescription.MouseDown, picHelpAuthor.MouseDown
         Try
             Dim PictureBox As PictureBox = CType(sender, PictureBox)
             PictureBox.Image = My.Resources.btnHelp19_MClick
@@ -175,7 +175,7 @@ Partial Public Class photoManager
 
         End Try
     End Sub
-    Private Sub picTakenDateHelp_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpTDate.MouseEnter, picHelpWMark.MouseEnter, picHelpProcExten.MouseEnter, picHelpFixRatation.MouseEnter, picHelpGPS.MouseEnter, picHelpDescription.MouseEnter, picHelpAuthor.MouseEnter
+    Private Sub picTakenDateHelp_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpTDate.MouseEnter, picHelpWMark.MouseEnter, picHelpProcExten.MouseEnter, picHelpFixRotation.MouseEnter, picHelpGPS.MouseEnter, picHelpDescription.MouseEnter, picHelpAuthor.MouseEnter
         Try
             Dim PictureBox As PictureBox = CType(sender, PictureBox)
             PictureBox.Image = My.Resources.btnHelp19_MOver
@@ -184,7 +184,7 @@ Partial Public Class photoManager
         End Try
     End Sub
 
-    Private Sub picTakenDateHelp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpTDate.MouseLeave, picHelpWMark.MouseLeave, picHelpProcExten.MouseLeave, picHelpFixRatation.MouseLeave, picHelpGPS.MouseLeave, picHelpDescription.MouseLeave, picHelpAuthor.MouseLeave
+    Private Sub picTakenDateHelp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpTDate.MouseLeave, picHelpWMark.MouseLeave, picHelpProcExten.MouseLeave, picHelpFixRotation.MouseLeave, picHelpGPS.MouseLeave, picHelpDescription.MouseLeave, picHelpAuthor.MouseLeave
         Try
             Dim PictureBox As PictureBox = CType(sender, PictureBox)
             PictureBox.Image = My.Resources.btnHelp19

@@ -64,25 +64,25 @@ Partial Public Class photoManager
 
     Friend Property MyRateLimit15() As twtRateLimit
         Get
-            If IsNothing(iRLimit15) Then
-                iRLimit15 = New twtRateLimit(15)
+            If IsNothing(oRLimit15) Then
+                oRLimit15 = New twtRateLimit(15)
             End If
-            Return iRLimit15
+            Return oRLimit15
         End Get
         Set(ByVal value As twtRateLimit)
-            iRLimit15 = value
+            oRLimit15 = value
         End Set
     End Property
 
     Friend Property MyRateLimit180() As twtRateLimit
         Get
-            If IsNothing(iRLimit180) Then
-                iRLimit180 = New twtRateLimit(180)
+            If IsNothing(oRLimit180) Then
+                oRLimit180 = New twtRateLimit(180)
             End If
-            Return iRLimit180
+            Return oRLimit180
         End Get
         Set(ByVal value As twtRateLimit)
-            iRLimit180 = value
+            oRLimit180 = value
         End Set
     End Property
 
@@ -369,7 +369,7 @@ Partial Public Class photoManager
         End Try
     End Function
 
-    Private Sub BInfoReadCompleted_Romote(ByVal iResult As Integer)
+    Private Sub BInfoReadCompleted_Remote(ByVal iResult As Integer)
         Try
             If Me.InvokeRequired Then
                 Dim rdelg As New clsBInfoReader._ReadCompleted(AddressOf BInfoReadCompleted_Local)
@@ -402,7 +402,7 @@ Partial Public Class photoManager
 
     Private Sub StartBInfoReader()
         Try
-            Dim clsBIRead As New clsBInfoReader(AddressOf BInfoReadUpdate_Remote, AddressOf BInfoReadCompleted_Romote)
+            Dim clsBIRead As New clsBInfoReader(AddressOf BInfoReadUpdate_Remote, AddressOf BInfoReadCompleted_Remote)
             thBInfoReader = New System.Threading.Thread(AddressOf clsBIRead.Read)
 
             thBInfoReader.Name = "BInfoReader"
@@ -461,7 +461,7 @@ Partial Public Class photoManager
         End Try
     End Function
 
-    Private Sub GLoadCompleted_Romote(ByVal iResult As Integer)
+    Private Sub GLoadCompleted_Remote(ByVal iResult As Integer)
         Try
             If Me.InvokeRequired Then
                 Dim rdelg As New clsGridLoader._GLoadCompleted(AddressOf GLoadCompleted_Local)
@@ -497,7 +497,7 @@ Partial Public Class photoManager
             fGrid = New fGridView
             fGrid.iRootLength = txSourcePath.Text.Length
 
-            Dim clsGLoader As New clsGridLoader(AddressOf GLoadUpdate_Remote, AddressOf GLoadCompleted_Romote, fGrid, txSourcePath.Text.Length)
+            Dim clsGLoader As New clsGridLoader(AddressOf GLoadUpdate_Remote, AddressOf GLoadCompleted_Remote, fGrid, txSourcePath.Text.Length)
             thGridLoader = New System.Threading.Thread(AddressOf clsGLoader.LoadGrid)
             thGridLoader.Name = "GridLoader"
 

@@ -136,7 +136,7 @@ Partial Class photoManager
         Me.txDescription = New System.Windows.Forms.TextBox()
         Me.picProcessChecked = New System.Windows.Forms.PictureBox()
         Me.panProcPanel01 = New System.Windows.Forms.Panel()
-        Me.picHelpFixRatation = New System.Windows.Forms.PictureBox()
+        Me.picHelpFixRotation = New System.Windows.Forms.PictureBox()
         Me.picHelpProcExten = New System.Windows.Forms.PictureBox()
         Me.picFixRotation = New System.Windows.Forms.PictureBox()
         Me.picFilterByDate = New System.Windows.Forms.PictureBox()
@@ -254,7 +254,7 @@ Partial Class photoManager
         CType(Me.picOffsetTDate, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picProcessChecked, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.panProcPanel01.SuspendLayout()
-        CType(Me.picHelpFixRatation, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picHelpFixRotation, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picHelpProcExten, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picFixRotation, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picFilterByDate, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1632,7 +1632,7 @@ Partial Class photoManager
         Me.panProcPanel01.BackColor = System.Drawing.Color.Transparent
         Me.panProcPanel01.BackgroundImage = CType(resources.GetObject("panProcPanel01.BackgroundImage"), System.Drawing.Image)
         Me.panProcPanel01.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.panProcPanel01.Controls.Add(Me.picHelpFixRatation)
+        Me.panProcPanel01.Controls.Add(Me.picHelpFixRotation)
         Me.panProcPanel01.Controls.Add(Me.picHelpProcExten)
         Me.panProcPanel01.Controls.Add(Me.picFixRotation)
         Me.panProcPanel01.Controls.Add(Me.picFilterByDate)
@@ -1662,16 +1662,16 @@ Partial Class photoManager
         Me.panProcPanel01.Size = New System.Drawing.Size(417, 300)
         Me.panProcPanel01.TabIndex = 7
         '
-        'picHelpFixRatation
+        'picHelpFixRotation
         '
-        Me.picHelpFixRatation.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
-        Me.picHelpFixRatation.Image = Global.picManager.My.Resources.Resources.btnHelp19
-        Me.picHelpFixRatation.Location = New System.Drawing.Point(152, 197)
-        Me.picHelpFixRatation.Name = "picHelpFixRatation"
-        Me.picHelpFixRatation.Size = New System.Drawing.Size(19, 19)
-        Me.picHelpFixRatation.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.picHelpFixRatation.TabIndex = 126
-        Me.picHelpFixRatation.TabStop = False
+        Me.picHelpFixRotation.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.picHelpFixRotation.Image = Global.picManager.My.Resources.Resources.btnHelp19
+        Me.picHelpFixRotation.Location = New System.Drawing.Point(152, 197)
+        Me.picHelpFixRotation.Name = "picHelpFixRotation"
+        Me.picHelpFixRotation.Size = New System.Drawing.Size(19, 19)
+        Me.picHelpFixRotation.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.picHelpFixRotation.TabIndex = 126
+        Me.picHelpFixRotation.TabStop = False
         '
         'picHelpProcExten
         '
@@ -2643,7 +2643,7 @@ Partial Class photoManager
         CType(Me.picProcessChecked, System.ComponentModel.ISupportInitialize).EndInit()
         Me.panProcPanel01.ResumeLayout(False)
         Me.panProcPanel01.PerformLayout()
-        CType(Me.picHelpFixRatation, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picHelpFixRotation, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picHelpProcExten, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picFixRotation, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picFilterByDate, System.ComponentModel.ISupportInitialize).EndInit()

@@ -23,7 +23,7 @@ Partial Class photoManager
     Friend WithEvents picTL As System.Windows.Forms.PictureBox
     Friend WithEvents lbLocation As System.Windows.Forms.Label
     Friend WithEvents picHelpProcExten As System.Windows.Forms.PictureBox
-    Friend WithEvents picHelpFixRatation As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelpFixRotation As System.Windows.Forms.PictureBox
     Friend WithEvents picHelpGPS As System.Windows.Forms.PictureBox
     Friend WithEvents picHelpDescription As System.Windows.Forms.PictureBox
     Friend WithEvents picHelpAuthor As System.Windows.Forms.PictureBox

@@ -93,11 +93,11 @@ Partial Public Class photoManager
         Try
             Dim pCmd As PictureBox = CType(sender, PictureBox) : pCmd.Image = My.Resources.processButton
             Dim fReview As New fReview
-            fReview.cDelets = New List(Of String)
+            fReview.cDeletes = New List(Of String)
             Dim sExt As String = ""
-            ' Duplicate keys are skipped, so each deleted photo appears in cDelets once.
+            ' Duplicate keys are skipped, so each deleted photo appears in cDeletes once.
             For Each k As String In DeletedPhotos.Keys
-                If Not fReview.cDelets.Contains(k) Then fReview.cDelets.Add(k)
+                If Not fReview.cDeletes.Contains(k) Then fReview.cDeletes.Add(k)
             Next
 
             fReview.oProcOptions = ProcessingOptions.Clone

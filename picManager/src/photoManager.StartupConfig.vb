@@ -62,7 +62,7 @@ Partial Public Class photoManager
             ConfigApp()
             InitializeDefaultSearch()
 
-            ' Runs after ConfigApp, which rebuilds lstProcExt through ConfitProcOptions.
+            ' Runs after ConfigApp, which rebuilds lstProcExt through ConfigProcOptions.
             UpdateCheckedCount()
 
             SetToolTips(Not DefaultOptions.ShowHelp)
@@ -186,7 +186,7 @@ Partial Public Class photoManager
                     picShowPhoto.Image = My.Resources.chkBox18UnCheck
                 End If
 
-                ConfitProcOptions()
+                ConfigProcOptions()
             End With
         Catch ex As Exception
         End Try
@@ -196,8 +196,8 @@ Partial Public Class photoManager
     ''' Builds the processing extension list from the search extensions. The search list decides
     ''' which entries appear in lstProcExt.
     ''' </summary>
-    Private Sub ConfitProcOptions()
-        'ConfitProcOptions is called by config app
+    Private Sub ConfigProcOptions()
+        'ConfigProcOptions is called by config app
         Try
             With ProcessingOptions
                 If .TargetFolder.Length > 0 AndAlso Directory.Exists(.TargetFolder) Then
@@ -532,7 +532,7 @@ Partial Public Class photoManager
                         End If
                         lbExtList.Text = .ExtensionList
 
-                        ' Same merge as in ConfitProcOptions. New search extensions enter the
+                        ' Same merge as in ConfigProcOptions. New search extensions enter the
                         ' processing list as selected.
                         For Each s As String In .Extensions
                             Dim oProcExt As ProcExtension = New ProcExtension(s, True)

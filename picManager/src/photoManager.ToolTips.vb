@@ -310,7 +310,7 @@ Partial Public Class photoManager
                     ' between branches.
                     .SetToolTip(picHelpAuthor, "Show More Author Info")
                     .SetToolTip(picHelpDescription, "Show More Description Info")
-                    .SetToolTip(picHelpFixRatation, "Show More Auto-Rotation Info")
+                    .SetToolTip(picHelpFixRotation, "Show More Auto-Rotation Info")
                     .SetToolTip(picHelpGPS, "Show More GPS Info")
                     .SetToolTip(picHelpProcExten, "Show More Extension Filter Info")
                     .SetToolTip(picHelpTDate, "Show More Taken Date Info")
@@ -816,7 +816,7 @@ Partial Public Class photoManager
 
                     .SetToolTip(picHelpAuthor, "Show More Author Info")
                     .SetToolTip(picHelpDescription, "Show More Description Info")
-                    .SetToolTip(picHelpFixRatation, "Show More Auto-Rotation Info")
+                    .SetToolTip(picHelpFixRotation, "Show More Auto-Rotation Info")
                     .SetToolTip(picHelpGPS, "Show More GPS Info")
                     .SetToolTip(picHelpProcExten, "Show More Extension Filter Info")
                     ' This is the only help button with a long body. It ties the button to the

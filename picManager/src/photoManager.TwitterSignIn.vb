@@ -52,7 +52,7 @@ Partial Public Class photoManager
     Friend Sub TwtAuthenticate()
 
         Try
-            Dim authPess As New twtAuthorize()
+            Dim fAuthorize As New twtAuthorize()
             WebAuthResponse = Me.UserAuthInfo
 
             With WebAuthResponse
@@ -60,9 +60,9 @@ Partial Public Class photoManager
                 ' is exchanged with this request token below.
                 .AppAuthorizationToken = OAuthUtility.GetRequestToken(.AppAccessKey, .AppAccessSecret, "oob")
 
-                authPess.webBrowse.Navigate(OAuthUtility.BuildAuthorizationUri(.AppAuthorizationToken.Token))
-                Dim authResult As DialogResult = authPess.ShowDialog()
-                authPess.Dispose()
+                fAuthorize.webBrowse.Navigate(OAuthUtility.BuildAuthorizationUri(.AppAuthorizationToken.Token))
+                Dim authResult As DialogResult = fAuthorize.ShowDialog()
+                fAuthorize.Dispose()
                 If authResult = DialogResult.OK Then
                     Me.sbarExMsg.Text = "Authentication PIN: " & .AccessPIN
                 Else

@@ -27,28 +27,28 @@ Partial Public Class photoManager
                     ' below covers only e.Bounds, so it shows only the middle part of the
                     ' gradient.
                     Dim rect As New Rectangle(e.Bounds.X, e.Bounds.Y - 2, e.Bounds.Width, e.Bounds.Height + 4)
-                    Dim francisBrush As Brush = New Drawing2D.LinearGradientBrush(rect, HighColor, LowColor, Drawing2D.LinearGradientMode.Vertical)
-                    e.Graphics.FillRectangle(francisBrush, e.Bounds)
-                    francisBrush.Dispose()
+                    Dim selectedBrush As Brush = New Drawing2D.LinearGradientBrush(rect, HighColor, LowColor, Drawing2D.LinearGradientMode.Vertical)
+                    e.Graphics.FillRectangle(selectedBrush, e.Bounds)
+                    selectedBrush.Dispose()
                     ' Each tree level indents 16 px. The expander or photo icon starts at 16 *
                     ' Level and the check box sits 16 px to its right. For example, at level 2 the
                     ' icon is at x = 32 and the box at x = 48.
                     Dim NodechkBoxStart As Integer = 16 + (16 * e.Node.Level)
-                    Dim boicoStart As Integer = 0 + (16 * e.Node.Level)
+                    Dim iIconStart As Integer = 0 + (16 * e.Node.Level)
                     If IsNothing(e.Node.Tag) OrElse CType(e.Node.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then
                         'it's a Folder
                         If e.Node.Nodes.Count <> 0 Then 'node has Children 
                             If e.Node.IsExpanded Then
                                 'draw a minus
-                                e.Graphics.DrawImage(My.Resources.trvMinus, New Rectangle(boicoStart, e.Bounds.Y + 1, 16, 16))
+                                e.Graphics.DrawImage(My.Resources.trvMinus, New Rectangle(iIconStart, e.Bounds.Y + 1, 16, 16))
                             Else
                                 'draw a plus
-                                e.Graphics.DrawImage(My.Resources.trvPlus, New Rectangle(boicoStart, e.Bounds.Y + 1, 16, 16))
+                                e.Graphics.DrawImage(My.Resources.trvPlus, New Rectangle(iIconStart, e.Bounds.Y + 1, 16, 16))
                             End If
                         End If
                     Else
                         'it's a PHOTO node
-                        e.Graphics.DrawImage(My.Resources.trvPicSelect, New Rectangle(boicoStart, e.Bounds.Y, 16, 16))
+                        e.Graphics.DrawImage(My.Resources.trvPicSelect, New Rectangle(iIconStart, e.Bounds.Y, 16, 16))
                     End If
                     'draw active chek box
                     Select Case tagNode.NodeState
@@ -70,20 +70,20 @@ Partial Public Class photoManager
                     Dim francBrush As Brush = Brushes.White
                     e.Graphics.FillRectangle(francBrush, e.Bounds)
                     Dim NodechkBoxStart As Integer = 16 + (16 * e.Node.Level)
-                    Dim boicoStart As Integer = 0 + (16 * e.Node.Level)
+                    Dim iIconStart As Integer = 0 + (16 * e.Node.Level)
                     If tagNode.NodeType <> clsTrvTag.TYPE_FILE Then
                         If e.Node.Nodes.Count <> 0 Then 'node has Children 
                             If e.Node.IsExpanded Then
                                 'draw a minus
-                                e.Graphics.DrawImage(My.Resources.trvMinus, New Rectangle(boicoStart, e.Bounds.Y + 1, 16, 16))
+                                e.Graphics.DrawImage(My.Resources.trvMinus, New Rectangle(iIconStart, e.Bounds.Y + 1, 16, 16))
                             Else
                                 'draw a plus
-                                e.Graphics.DrawImage(My.Resources.trvPlus, New Rectangle(boicoStart, e.Bounds.Y + 1, 16, 16))
+                                e.Graphics.DrawImage(My.Resources.trvPlus, New Rectangle(iIconStart, e.Bounds.Y + 1, 16, 16))
                             End If
                         End If
                     Else
                         'it's a PHOTO node
-                        e.Graphics.DrawImage(My.Resources.trvPicNoSelect, New Rectangle(boicoStart, e.Bounds.Y, 16, 16))
+                        e.Graphics.DrawImage(My.Resources.trvPicNoSelect, New Rectangle(iIconStart, e.Bounds.Y, 16, 16))
                     End If
                     ' Same state mapping as the selected branch. Keep the two in step when states
                     ' change.

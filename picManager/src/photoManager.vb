@@ -38,8 +38,8 @@ Partial Public Class photoManager
     Dim oUserAuthInfo As twtUserAuthInfo
     Dim cUserAuthInfos As Dictionary(Of String, twtUserAuthInfo)
 
-    Dim iRLimit15 As twtRateLimit
-    Dim iRLimit180 As twtRateLimit
+    Dim oRLimit15 As twtRateLimit
+    Dim oRLimit180 As twtRateLimit
 
     Friend oTUser As Twitterizer.TwitterUser
 

@@ -50,21 +50,21 @@ Public Class twtAuthorize
     Private Sub TwitAuthorize_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             'http://www.codeproject.com/Questions/11281/Make-rounded-corners-ofor-non-rectangle-diaglog-f
-            Dim nCurveAmt As Integer = 40
+            Dim iCornerDiameter As Integer = 40
             ' Only the two top corners are rounded, with a 40-pixel diameter; the bottom corners
             ' stay square. With Width 652, the right arc's box spans x 612 to 652.
-            Dim VW As New Drawing2D.GraphicsPath()
-            VW.StartFigure()
-            VW.AddArc(New System.Drawing.Rectangle(0, 0, nCurveAmt, nCurveAmt), 180, 90)
-            VW.AddLine(nCurveAmt \ 2, 0, Width - nCurveAmt, 0)
-            VW.AddArc(New Rectangle(Width - nCurveAmt, 0, nCurveAmt, nCurveAmt), -90, 90)
-            VW.AddLine(Width, nCurveAmt \ 2, Width, Height)
-            VW.AddLine(Width, Height, 0, Height)
-            VW.CloseFigure()
+            Dim formPath As New Drawing2D.GraphicsPath()
+            formPath.StartFigure()
+            formPath.AddArc(New System.Drawing.Rectangle(0, 0, iCornerDiameter, iCornerDiameter), 180, 90)
+            formPath.AddLine(iCornerDiameter \ 2, 0, Width - iCornerDiameter, 0)
+            formPath.AddArc(New Rectangle(Width - iCornerDiameter, 0, iCornerDiameter, iCornerDiameter), -90, 90)
+            formPath.AddLine(Width, iCornerDiameter \ 2, Width, Height)
+            formPath.AddLine(Width, Height, 0, Height)
+            formPath.CloseFigure()
 
             ' The shape uses the size at load time.
-            Region = New Region(VW)
-            VW.Dispose()
+            Region = New Region(formPath)
+            formPath.Dispose()
             sbarExMsg.Text = ""
 
             photoManager.AdjustFonts(Me)

@@ -342,11 +342,11 @@ Public Class twtTweetWord
             If sLink.ToLower.StartsWith("http://") = False AndAlso sLink.ToLower.StartsWith("https://") = False Then
                 Return sBaseURL
             Else
-                Dim iURL As String
+                Dim sRequestURL As String
                 Dim oWClient As New System.Net.WebClient
                 Dim sTmpl As String = ""
-                iURL = System.Configuration.ConfigurationManager.AppSettings("BitlyApiAddress") & "shorten?version=2.0.1&longUrl=" & Uri.EscapeDataString(sLink) & "&login=YOUR_BITLY_LOGIN&apiKey=YOUR_BITLY_API_KEY"
-                sTmpl = oWClient.DownloadString(iURL)
+                sRequestURL = System.Configuration.ConfigurationManager.AppSettings("BitlyApiAddress") & "shorten?version=2.0.1&longUrl=" & Uri.EscapeDataString(sLink) & "&login=YOUR_BITLY_LOGIN&apiKey=YOUR_BITLY_API_KEY"
+                sTmpl = oWClient.DownloadString(sRequestURL)
                 Dim oBRsp As New bitlyResponse(CObj(sTmpl))
 
                 Return oBRsp.Results.ShortURL

@@ -371,7 +371,7 @@ Public Class SettingsTests
         RunModal(Sub()
                  End Sub,
                  HelpSteps(cShown, Function() fMain.picHelpDescription, Function() fMain.picHelpAuthor, Function() fMain.picHelpProcExten,
-                           Function() fMain.picHelpFixRatation, Function() fMain.picHelpWMark, Function() fMain.picHelpGPS))
+                           Function() fMain.picHelpFixRotation, Function() fMain.picHelpWMark, Function() fMain.picHelpGPS))
         Assert.Collection(cShown,
                           Sub(s) Assert.Contains("Picture Description Help", s),
                           Sub(s) Assert.Contains("photographer's name", s),
@@ -381,7 +381,7 @@ Public Class SettingsTests
                           Sub(s) Assert.Contains("GPS Info Removal Help", s))
 
         cShown.Clear()
-        Defaults(HelpSteps(cShown, Function() fD.picHelpSource, Function() fD.picHelpFSize, Function() fD.picHelpFixRatation, Function() fD.picHelpDateFilter,
+        Defaults(HelpSteps(cShown, Function() fD.picHelpSource, Function() fD.picHelpFSize, Function() fD.picHelpFixRotation, Function() fD.picHelpDateFilter,
                            Function() fD.picHelpAuthor, Function() fD.picHelpTitle, Function() fD.picHelpDescription, Function() fD.picHelpGPS,
                            Function() fD.picHelpWMark).Concat({Act(Sub() ClickOn(fD.picCancel))}).ToArray)
         Assert.Equal({"MEDIA SELECTION HELP", "FILE SIZE FILTER HELP", "FIX IMAGE ROTATION HELP", "SOURCE LOAD FILTER BY DATE HELP", "EXIF PHOTO AUTHOR HELP",
