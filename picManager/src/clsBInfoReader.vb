@@ -43,13 +43,13 @@ Public Class clsBInfoReader
                 Try
                     ' Status is checked before calling back, so after a 1 or 2 the callback still
                     ' runs once more with the same BInfo before the loop exits.
-                    If MyArgPair.iStatus = 2 Then
+                    If MyArgPair.iStatus = clsFileScanner.STATUS_CANCELED Then
                         CancelRead = True
-                    ElseIf MyArgPair.iStatus = 3 Then
+                    ElseIf MyArgPair.iStatus = clsFileScanner.STATUS_WAIT Then
                         ' The first pair has status 3, so the first pass waits 500 ms before
                         ' asking the UI for an item.
                         Threading.Thread.Sleep(500)
-                    ElseIf MyArgPair.iStatus = 1 Then
+                    ElseIf MyArgPair.iStatus = clsFileScanner.STATUS_FINISHED Then
                         ReadFinished = True
                     Else
                         MyArgPair.BInfo.CheckForUpdates()
@@ -64,17 +64,17 @@ Public Class clsBInfoReader
             End While
 
             If CancelRead Then
-                ReadCompleted(3)
+                ReadCompleted(clsFileScanner.RESULT_CANCELED)
                 Exit Sub
             End If
 
             ' Finishing through status 1 reports 0. Codes 1 and 2 are never reported by this
             ' method.
-            ReadCompleted(0)
+            ReadCompleted(clsFileScanner.RESULT_SUCCESS)
 
         Catch ex As Exception
             ' Any unexpected failure is reported as 3, the same as a cancel.
-            ReadCompleted(3) : Exit Sub
+            ReadCompleted(clsFileScanner.RESULT_CANCELED) : Exit Sub
         End Try
     End Sub
 

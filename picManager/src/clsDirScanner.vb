@@ -143,14 +143,14 @@ Public Class clsDirScanner
             End If
 
             If cExMsgs.Count > 0 Then
-                Me.iResult = 1
+                Me.iResult = clsFileScanner.RESULT_WITH_ERRORS
             ElseIf Me.CancelScan Then
-                Me.iResult = 3
+                Me.iResult = clsFileScanner.RESULT_CANCELED
             End If
             Me.SearchCompleted.Invoke(Me.iResult, Me.cExMsgs)
         Catch ex As Exception
             cExMsgs.Add(ex.Message)
-            Me.SearchCompleted.Invoke(2, Me.cExMsgs)
+            Me.SearchCompleted.Invoke(clsFileScanner.RESULT_FAILED, Me.cExMsgs)
         End Try
     End Sub
 

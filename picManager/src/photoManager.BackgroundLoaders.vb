@@ -329,7 +329,7 @@ Partial Public Class photoManager
                 ' Status codes sent back to the reader: 0 means an item is returned, 1 means the
                 ' queue is empty and no file search is running, 2 means cancelled, and 3 means the
                 ' queue is empty but a file search may still add more.
-                oResult.iStatus = 2
+                oResult.iStatus = clsFileScanner.STATUS_CANCELED
                 Return oResult
             End If
 
@@ -340,9 +340,9 @@ Partial Public Class photoManager
             '
             If qBInfoQueue.Count = 0 Then
                 If bRunningFileSearch Then
-                    oResult.iStatus = 3
+                    oResult.iStatus = clsFileScanner.STATUS_WAIT
                 Else
-                    oResult.iStatus = 1
+                    oResult.iStatus = clsFileScanner.STATUS_FINISHED
                 End If
                 Return oResult
             Else
@@ -361,7 +361,7 @@ Partial Public Class photoManager
 
                 End Try
 
-                oResult.iStatus = 0
+                oResult.iStatus = clsFileScanner.STATUS_CONTINUE
                 Return oResult
             End If
         Catch ex As Exception
@@ -427,7 +427,7 @@ Partial Public Class photoManager
         Catch ex As Exception
             ' If marshalling to the UI thread fails, status 3 tells the grid loader to wait rather
             ' than finish.
-            oRes.iStatus = 3
+            oRes.iStatus = clsFileScanner.STATUS_WAIT
             Return oRes
         End Try
     End Function
@@ -442,21 +442,21 @@ Partial Public Class photoManager
             If bUpdateGLTTip Then ttipPhManager.SetToolTip(picGridView, "Loading Grid View" & vbNewLine & vbNewLine & iGridCount.ToString & " of " & iFiles.ToString)
 
             If CancelSearch Then
-                oRes.iStatus = 2
+                oRes.iStatus = clsFileScanner.STATUS_CANCELED
             ElseIf qGridView.Count > 0 Then
                 oRes.BInfo = GetBasicInfo(qGridView.Dequeue, False)
-                oRes.iStatus = 0
+                oRes.iStatus = clsFileScanner.STATUS_CONTINUE
             ElseIf Not bRunningFileSearch AndAlso Not bRunningFolderSearch AndAlso Not bLoadingBInfo Then
-                oRes.iStatus = 1
+                oRes.iStatus = clsFileScanner.STATUS_FINISHED
             Else
-                oRes.iStatus = 3
+                oRes.iStatus = clsFileScanner.STATUS_WAIT
             End If
 
             Return oRes
         Catch ex As Exception
             Dim oRes As New BInfoArgumentPair
 
-            oRes.iStatus = 3
+            oRes.iStatus = clsFileScanner.STATUS_WAIT
             Return oRes
         End Try
     End Function

@@ -459,7 +459,7 @@ Partial Public Class photoManager
     Private Sub SearchCompleted_Local(ByVal iResult As Integer, ByVal cExMsgs As List(Of String))
         Try
             Me.bRunningFolderSearch = False
-            If iResult = 3 Then
+            If iResult = clsFileScanner.RESULT_CANCELED Then
                 lbTrvFolderFile01.ForeColor = Color.FromArgb(252, 46, 46)
                 lbTrvFolderFile01.Text = "Search Canceled"
                 sbarStatus.Text = "Ready"
