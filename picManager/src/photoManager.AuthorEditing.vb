@@ -216,7 +216,7 @@ Partial Public Class photoManager
             ' Returns an empty string for no selection, a non-file node or a missing file. A node
             ' without a tag throws inside the Try and also gives an empty string.
             If IsNothing(Me.trvSourceFiles.SelectedNode) Then Return ""
-            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Return ""
+            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Return ""
             Dim sFile As String = Me.trvSourceFiles.SelectedNode.Name.Trim
             If Not System.IO.File.Exists(sFile) Then Return ""
             Return sFile
@@ -234,7 +234,7 @@ Partial Public Class photoManager
             If IsNothing(Me.trvSourceFiles.SelectedNode) Then Exit Sub
             If IsNothing(Me.trvSourceFiles.SelectedNode.Tag) Then Exit Sub
             ' 102 marks a file node. Folder and other nodes are ignored.
-            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
             If Not ValidateFile(Me.trvSourceFiles.SelectedNode.Name) Then Exit Sub
 
             Dim PictureBox As PictureBox = CType(sender, PictureBox)
@@ -293,7 +293,7 @@ Partial Public Class photoManager
             ' does not look active otherwise. MouseLeave always resets it.
             If IsNothing(Me.trvSourceFiles.SelectedNode) Then Exit Sub
             If IsNothing(Me.trvSourceFiles.SelectedNode.Tag) Then Exit Sub
-            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
 
 
             Dim PictureBox As PictureBox = CType(sender, PictureBox)
@@ -309,7 +309,7 @@ Partial Public Class photoManager
 
             If IsNothing(Me.trvSourceFiles.SelectedNode) Then Exit Sub
             If IsNothing(Me.trvSourceFiles.SelectedNode.Tag) Then Exit Sub
-            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
 
 
             Dim PictureBox As PictureBox = CType(sender, PictureBox)
@@ -432,7 +432,7 @@ Partial Public Class photoManager
 
             If IsNothing(Me.trvSourceFiles.SelectedNode) Then Exit Sub
             ' Only file nodes open full screen.
-            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
             ShowFullScreen(Me.trvSourceFiles.SelectedNode.Name, True)
         Catch ex As Exception
 
@@ -445,7 +445,7 @@ Partial Public Class photoManager
             If IsNothing(Me.trvSourceFiles.SelectedNode) Then Exit Sub
             If IsNothing(Me.trvSourceFiles.SelectedNode.Tag) Then Exit Sub
 
-            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
             Dim PictureBox As PictureBox = CType(sender, PictureBox)
             PictureBox.Image = My.Resources.moreInfo28
             Dim tBasicInfo As exifBasicInfo = GetBasicInfo(CType(Me.picPhoto.Tag, clsExtendedInfo).FullPath.ToLower, False)
@@ -503,7 +503,7 @@ Partial Public Class photoManager
 
             If IsNothing(Me.trvSourceFiles.SelectedNode) Then Exit Sub
             If IsNothing(Me.trvSourceFiles.SelectedNode.Tag) Then Exit Sub
-            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
             Dim PictureBox As PictureBox = CType(sender, PictureBox)
             PictureBox.Image = My.Resources.moreInfo28_MClick
         Catch ex As Exception
@@ -515,7 +515,7 @@ Partial Public Class photoManager
 
             If IsNothing(Me.trvSourceFiles.SelectedNode) Then Exit Sub
             If IsNothing(Me.trvSourceFiles.SelectedNode.Tag) Then Exit Sub
-            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If CType(Me.trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
             Dim PictureBox As PictureBox = CType(sender, PictureBox)
             PictureBox.Image = My.Resources.moreInfo28_MOver
         Catch ex As Exception

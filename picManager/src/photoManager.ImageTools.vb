@@ -267,7 +267,7 @@ Partial Public Class photoManager
             ' The button art changes only for tree nodes whose clsTrvTag has NodeType 102, the
             ' same test the click handlers use before acting. A Tag of another type makes the cast
             ' throw, and this handler has no Try.
-            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim tPictureBox1 As PictureBox
                 tPictureBox1 = CType(sender, PictureBox)
                 tPictureBox1.Image = My.Resources.bntRotateLeft30MClick
@@ -277,7 +277,7 @@ Partial Public Class photoManager
 
     Private Sub picRotateLeft_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picRotateLeft.MouseEnter
         If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim tPictureBox1 As PictureBox
                 tPictureBox1 = CType(sender, PictureBox)
                 tPictureBox1.Image = My.Resources.bntRotateLeft30MOver
@@ -286,7 +286,7 @@ Partial Public Class photoManager
     End Sub
     Private Sub picRotateLeft_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picRotateLeft.MouseLeave
         If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim tPictureBox1 As PictureBox
                 tPictureBox1 = CType(sender, PictureBox)
                 tPictureBox1.Image = My.Resources.bntRotateLeft30
@@ -299,7 +299,7 @@ Partial Public Class photoManager
             ' Rotation is offered only while the browsed photo is shown in the viewer.
             If ConfigOptions.ShowBorwsedPhoto Then
                 If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-                    If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+                    If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                         Dim tPictureBox1 As PictureBox
                         tPictureBox1 = CType(sender, PictureBox)
                         tPictureBox1.Image = My.Resources.bntRotateRight30MOver
@@ -318,7 +318,7 @@ Partial Public Class photoManager
 
     Private Sub picRotateRight_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picRotateRight.MouseDown
         If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim tPictureBox1 As PictureBox
                 tPictureBox1 = CType(sender, PictureBox)
                 tPictureBox1.Image = My.Resources.bntRotateRight30MClick
@@ -327,7 +327,7 @@ Partial Public Class photoManager
     End Sub
     Private Sub picRotateRight_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picRotateRight.MouseEnter
         If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim tPictureBox1 As PictureBox
                 tPictureBox1 = CType(sender, PictureBox)
                 tPictureBox1.Image = My.Resources.bntRotateRight30MOver
@@ -336,7 +336,7 @@ Partial Public Class photoManager
     End Sub
     Private Sub picRotateRight_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picRotateRight.MouseLeave
         If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim tPictureBox1 As PictureBox
                 tPictureBox1 = CType(sender, PictureBox)
                 tPictureBox1.Image = My.Resources.bntRotateRight30
@@ -349,7 +349,7 @@ Partial Public Class photoManager
     Private Sub picDateTaken_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picDateTaken.Click
         Try
             If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then 'Image item!
+                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then 'Image item!
                     If ValidateFile(trvSourceFiles.SelectedNode.Name) Then
                         Dim tPictureBox1 As PictureBox
                         tPictureBox1 = CType(sender, PictureBox)
@@ -410,7 +410,7 @@ Partial Public Class photoManager
 
     Private Sub picDateTaken_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picDateTaken.MouseDown
         If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim tPictureBox1 As PictureBox
                 tPictureBox1 = CType(sender, PictureBox)
                 tPictureBox1.Image = My.Resources.bntPicDate30MClick
@@ -419,7 +419,7 @@ Partial Public Class photoManager
     End Sub
     Private Sub picDateTaken_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picDateTaken.MouseEnter
         If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim tPictureBox1 As PictureBox
                 tPictureBox1 = CType(sender, PictureBox)
                 tPictureBox1.Image = My.Resources.bntPicDate30MOver
@@ -428,7 +428,7 @@ Partial Public Class photoManager
     End Sub
     Private Sub picDateTaken_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picDateTaken.MouseLeave
         If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+            If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                 Dim tPictureBox1 As PictureBox
                 tPictureBox1 = CType(sender, PictureBox)
                 tPictureBox1.Image = My.Resources.bntPicDate30
@@ -441,7 +441,7 @@ Partial Public Class photoManager
         Dim oExInfo As EXIF_Helper.clsExtendedInfo
         Try
             If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then 'Image item!
+                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then 'Image item!
                     If ValidateFile(trvSourceFiles.SelectedNode.Name) Then
                         Dim tPictureBox1 As PictureBox
                         tPictureBox1 = CType(sender, PictureBox)
@@ -493,7 +493,7 @@ Partial Public Class photoManager
     Private Sub picAuthorTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picTitle.MouseDown
         Try
             If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                     Dim tPictureBox1 As PictureBox
                     tPictureBox1 = CType(sender, PictureBox)
                     tPictureBox1.Image = My.Resources.btnTitle30_MClick
@@ -506,7 +506,7 @@ Partial Public Class photoManager
     Private Sub picAuthorTitle_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles picTitle.MouseEnter
         Try
             If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                     Dim tPictureBox1 As PictureBox
                     tPictureBox1 = CType(sender, PictureBox)
                     tPictureBox1.Image = My.Resources.btnTitle30_MOver
@@ -519,7 +519,7 @@ Partial Public Class photoManager
     Private Sub picAuthorTitle_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picTitle.MouseLeave
         Try
             If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso Not IsNothing(trvSourceFiles.SelectedNode.Tag) Then
-                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+                If CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                     Dim tPictureBox1 As PictureBox
                     tPictureBox1 = CType(sender, PictureBox)
                     tPictureBox1.Image = My.Resources.btnTitle30

@@ -442,7 +442,7 @@ Partial Public Class photoManager
                         pCmd.Image = My.Resources.btnTweet30_MOver
                         ' The cast of Tag throws when the node carries no clsTrvTag. The inner
                         ' catch handles that by re-showing the form.
-                        If IsNothing(trvSourceFiles.SelectedNode) = False AndAlso CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+                        If IsNothing(trvSourceFiles.SelectedNode) = False AndAlso CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                             Dim sExt As String = ""
                             Dim sTwtTemp As String = ""
 
@@ -506,7 +506,7 @@ Partial Public Class photoManager
                 Case picExifScrub.Name
                     picExifScrub.Image = My.Resources.btnClearEXIF30_MOver : sbarExMsg.Text = ""
                     Try
-                        If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = 102 Then
+                        If Not IsNothing(trvSourceFiles.SelectedNode) AndAlso CType(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType = clsTrvTag.TYPE_FILE Then
                             If Not File.Exists(trvSourceFiles.SelectedNode.Name) Then sbarExMsg.Text = "Invalid File Selected (7534)." : Return
                             Dim sFName As String = trvSourceFiles.SelectedNode.Name
                             Dim sNewName As String = NextFileName(Path.GetTempPath, "~PHM", Path.GetExtension(sFName), 0)

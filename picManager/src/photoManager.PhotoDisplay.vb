@@ -85,12 +85,12 @@ Partial Public Class photoManager
             ' NodeState codes used here and in SetParentCheckedState are 1 checked, 2 unchecked
             ' and 3 partial. Every node's Tag must be a clsTrvTag, or the CType throws and the
             ' message goes to sbarExMsg.
-            Dim iState As Integer = 3  'assume partial state
+            Dim iState As Integer = clsTrvTag.STATE_INTERMEDIATE  'assume partial state
 
             If e.Node.Checked Then                          'If node checked
-                iState = 1                                  '     assume checked state
+                iState = clsTrvTag.STATE_CHECKED            '     assume checked state
             Else                                            'if node not checked
-                iState = 2                                  '     assume unchecked state
+                iState = clsTrvTag.STATE_UNCHECKED          '     assume unchecked state
             End If
             CType(e.Node.Tag, clsTrvTag).NodeState = iState
 
@@ -187,15 +187,15 @@ Partial Public Class photoManager
 
 
             Dim ndCurrentState As Integer = CType(ndCurrent.Tag, clsTrvTag).NodeState
-            Dim iState As Integer = 3
+            Dim iState As Integer = clsTrvTag.STATE_INTERMEDIATE
             Dim iParentState As Integer = CType(ndCurrent.Parent.Tag, clsTrvTag).NodeState
 
             If ndCurrent.Parent.Nodes.Count = 1 Then
                 iState = ndCurrentState
             Else
                 ' A partial child makes its parent partial without looking at the siblings.
-                If ndCurrentState = 3 Then
-                    iState = 3
+                If ndCurrentState = clsTrvTag.STATE_INTERMEDIATE Then
+                    iState = clsTrvTag.STATE_INTERMEDIATE
                 Else
                     ' iState is reset to the child's state on each pass, so it stays 3 only when a
                     ' sibling differs in Checked or NodeState. Setting iCount to Count then ends
@@ -205,7 +205,7 @@ Partial Public Class photoManager
 
                         If Not ndCurrent.Parent.Nodes(iCount).Checked = ndCurrent.Checked OrElse _
                         CType(ndCurrent.Parent.Nodes(iCount).Tag, clsTrvTag).NodeState <> ndCurrentState Then
-                            iState = 3
+                            iState = clsTrvTag.STATE_INTERMEDIATE
                             iCount = ndCurrent.Parent.Nodes.Count
                         End If
 

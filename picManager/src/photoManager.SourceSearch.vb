@@ -80,7 +80,7 @@ Partial Public Class photoManager
             If IsNothing(trvSourceFiles.SelectedNode) Then Exit Sub
             ' Only nodes tagged 102, the file nodes created by LoadRootFiles and LoadHive, show
             ' EXIF details. The root (100) and folder (101) nodes are ignored.
-            If DirectCast(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If DirectCast(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
             Dim sPath As String = trvSourceFiles.SelectedNode.Name
             ' The button gets its normal image back before the modal dialog opens.
             picExifInfo.Image = My.Resources.btnExif30
@@ -94,7 +94,7 @@ Partial Public Class photoManager
         Handles picExifInfo.MouseDown
         Try
             If IsNothing(trvSourceFiles.SelectedNode) Then Exit Sub
-            If DirectCast(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If DirectCast(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
             picExifInfo.Image = My.Resources.btnExif30MClick
         Catch ex As Exception
         End Try
@@ -103,7 +103,7 @@ Partial Public Class photoManager
         Handles picExifInfo.MouseEnter
         Try
             If IsNothing(trvSourceFiles.SelectedNode) Then Exit Sub
-            If DirectCast(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If DirectCast(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
             picExifInfo.Image = My.Resources.btnExif30MOver
         Catch ex As Exception
         End Try
@@ -112,7 +112,7 @@ Partial Public Class photoManager
         Handles picExifInfo.MouseLeave
         Try
             If IsNothing(trvSourceFiles.SelectedNode) Then Exit Sub
-            If DirectCast(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> 102 Then Exit Sub
+            If DirectCast(trvSourceFiles.SelectedNode.Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FILE Then Exit Sub
             picExifInfo.Image = My.Resources.btnExif30
         Catch ex As Exception
         End Try
@@ -292,7 +292,7 @@ Partial Public Class photoManager
                 ' rethrown below, and SetRootFld_Remote then returns True.
                 cQImgSearch.Add(sFolder.ToLower, New Stack(Of String))
                 ndLoop = New TreeNode
-                ndLoop.Tag = New clsTrvTag(101, 2)
+                ndLoop.Tag = New clsTrvTag(clsTrvTag.TYPE_FOLDER, clsTrvTag.STATE_UNCHECKED)
                 ndLoop.Name = sFolder.ToLower
                 ndLoop.Text = Path.GetFileName(sFolder)
                 ndLoop.ImageIndex = 0
@@ -329,7 +329,7 @@ Partial Public Class photoManager
         Try
             Dim ndRoot As New TreeNode
             ndRoot.Name = sNRoot.ToLower
-            ndRoot.Tag = New clsTrvTag(100, 2)
+            ndRoot.Tag = New clsTrvTag(clsTrvTag.TYPE_ROOT, clsTrvTag.STATE_UNCHECKED)
             ndRoot.Text = sNRoot
             ndRoot.ImageIndex = 0
             ndRoot.SelectedImageIndex = 0
@@ -423,7 +423,7 @@ Partial Public Class photoManager
                 oPathStack.Push(ofSub.FolderPath)
                 ndNew = New TreeNode
                 ndNew.Name = ofSub.FolderPath.ToLower
-                ndNew.Tag = New clsTrvTag(101, 2)
+                ndNew.Tag = New clsTrvTag(clsTrvTag.TYPE_FOLDER, clsTrvTag.STATE_UNCHECKED)
                 ndNew.Text = ofSub.Name
                 ndNew.ImageIndex = 0
                 ndNew.SelectedImageIndex = 0
@@ -671,7 +671,7 @@ Partial Public Class photoManager
             For n As Integer = 0 To ndParent.Nodes.Count - 1
                 ' The scan stops at the first non-folder node, so the result is correct only while
                 ' folder nodes precede file nodes under the parent.
-                If DirectCast(ndParent.Nodes(n).Tag, clsTrvTag).NodeType <> 101 Then
+                If DirectCast(ndParent.Nodes(n).Tag, clsTrvTag).NodeType <> clsTrvTag.TYPE_FOLDER Then
                     ' Setting n to Count ends the For loop after this pass.
                     n = ndParent.Nodes.Count    'end for prematurely, file node exists
                 Else
@@ -693,7 +693,7 @@ Partial Public Class photoManager
                 If Not trvSourceFiles.Nodes(0).Nodes.ContainsKey(sFle.ToLower) Then
                     ndNewFle = New TreeNode
                     ndNewFle.Name = sFle
-                    ndNewFle.Tag = New clsTrvTag(102, 2)
+                    ndNewFle.Tag = New clsTrvTag(clsTrvTag.TYPE_FILE, clsTrvTag.STATE_UNCHECKED)
                     ndNewFle.Text = Path.GetFileName(sFle)
                     ndNewFle.ImageIndex = 2
                     ndNewFle.SelectedImageIndex = 3
@@ -712,7 +712,7 @@ Partial Public Class photoManager
             Dim ndNewFle As TreeNode
             For Each sFle As String In tLFiles
                 ndNewFle = New TreeNode
-                ndNewFle.Tag = New clsTrvTag(102, 2)
+                ndNewFle.Tag = New clsTrvTag(clsTrvTag.TYPE_FILE, clsTrvTag.STATE_UNCHECKED)
                 ndNewFle.Name = sFle
                 ndNewFle.Text = Path.GetFileName(sFle)
                 ndNewFle.ImageIndex = 2

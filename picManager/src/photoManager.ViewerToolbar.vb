@@ -54,11 +54,11 @@ Partial Public Class photoManager
                     Select Case tagNode.NodeState
                         ' NodeState 1, 2 and 3 pick the checked, unchecked and not-sure images.
                         ' Any other value draws no check box.
-                        Case 1
+                        Case clsTrvTag.STATE_CHECKED
                             e.Graphics.DrawImage(My.Resources.che18_60_Checked, New Rectangle(NodechkBoxStart, e.Bounds.Y + 1, 16, 16))
-                        Case 2
+                        Case clsTrvTag.STATE_UNCHECKED
                             e.Graphics.DrawImage(My.Resources.chkBox18UnCheck, New Rectangle(NodechkBoxStart, e.Bounds.Y + 1, 16, 16))
-                        Case 3
+                        Case clsTrvTag.STATE_INTERMEDIATE
                             e.Graphics.DrawImage(My.Resources.chkBox18NotSure, New Rectangle(NodechkBoxStart, e.Bounds.Y + 1, 16, 16))
                     End Select
 
@@ -88,11 +88,11 @@ Partial Public Class photoManager
                     ' Same state mapping as the selected branch. Keep the two in step when states
                     ' change.
                     Select Case tagNode.NodeState
-                        Case 1
+                        Case clsTrvTag.STATE_CHECKED
                             e.Graphics.DrawImage(My.Resources.che18_60_Checked, New Rectangle(NodechkBoxStart, e.Bounds.Y + 1, 16, 16))
-                        Case 2
+                        Case clsTrvTag.STATE_UNCHECKED
                             e.Graphics.DrawImage(My.Resources.chkBox18UnCheck, New Rectangle(NodechkBoxStart, e.Bounds.Y + 1, 16, 16))
-                        Case 3
+                        Case clsTrvTag.STATE_INTERMEDIATE
                             e.Graphics.DrawImage(My.Resources.chkBox18NotSure, New Rectangle(NodechkBoxStart, e.Bounds.Y + 1, 16, 16))
                     End Select
                     If tagNode.NodeType = clsTrvTag.TYPE_FILE Then
