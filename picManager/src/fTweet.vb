@@ -324,7 +324,7 @@ Public Class fTweet
             Dim iQuality As Integer
 
             Select Case ImgType
-                Case 1
+                Case exifBasicInfo.exImageType.JPEG
                     iQuality = oExtInfo.ImageQuality
                     sSavedPic = commLib.SaveAsJPEG(CType(tImage.Clone, Image), sNPath, True, iQuality)
                     ' The display is reloaded only after the save is confirmed.
@@ -334,7 +334,7 @@ Public Class fTweet
                     Else
                         Throw New ApplicationException("Photo Helper Failed To Save Watermark Image (292)")
                     End If
-                Case 2
+                Case exifBasicInfo.exImageType.PNG
                     sSavedPic = commLib.SaveAsPNG(tImage, sNPath)
                     If sNPath = sSavedPic Then
                         'Reload the photo
@@ -1057,15 +1057,15 @@ Public Class fTweet
             ' mapping depends on that array's order. Unlisted types raise an error, and the source
             ' path is returned.
             Select Case iImgType
-                Case 3
+                Case exifBasicInfo.exImageType.BMP
                     oEncoder = oImagingEncoders(0)
-                Case 4
+                Case exifBasicInfo.exImageType.GIF
                     oEncoder = oImagingEncoders(2)
-                Case 1
+                Case exifBasicInfo.exImageType.JPEG
                     oEncoder = oImagingEncoders(1)
-                Case 5
+                Case exifBasicInfo.exImageType.TIFF
                     oEncoder = oImagingEncoders(3)
-                Case 2
+                Case exifBasicInfo.exImageType.PNG
                     oEncoder = oImagingEncoders(4)
                 Case Else
                     Throw New ApplicationException("Image sizing not supported for this image format (760)")
@@ -1251,7 +1251,7 @@ Public Class fTweet
             Dim stream As New MemoryStream
 
             Select Case iImgType
-                Case 1
+                Case exifBasicInfo.exImageType.JPEG
                     Dim iEncoders() As Imaging.ImageCodecInfo
                     Dim jpgEncoder As Imaging.ImageCodecInfo
                     Dim EncoderParams As Imaging.EncoderParameters

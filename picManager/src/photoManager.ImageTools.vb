@@ -605,7 +605,7 @@ Partial Public Class photoManager
         Try
             Dim NewIEXT As String = (System.IO.Path.GetExtension(sNPath)).ToLower
             Select Case exifBasicInfo.GetImageType(oExtInfo.FullPath)
-                Case 1 'JPEG
+                Case exifBasicInfo.exImageType.JPEG
                     ' JPEG output keeps the source's recorded quality.
                     Dim SaveRes As String = SaveAsJPEG(tImage, sNPath, True, oExtInfo.ImageQuality)
                     ' A save counts as successful only when the returned path equals the target,
@@ -616,28 +616,28 @@ Partial Public Class photoManager
                     Else
                         ClearPhoto()
                     End If
-                Case 3 'Bitmap
+                Case exifBasicInfo.exImageType.BMP
                     Dim SaveRes As String = SaveAsBMP(tImage, sNPath, True)
                     If SaveRes.ToLower = sNPath.ToLower Then
                         LoadPic(sNPath)
                     Else
                         ClearPhoto()
                     End If
-                Case 2 'PNG
+                Case exifBasicInfo.exImageType.PNG
                     Dim SaveRes As String = SaveAsPNG(tImage, sNPath, True)
                     If SaveRes.ToLower = sNPath.ToLower Then
                         LoadPic(sNPath)
                     Else
                         ClearPhoto()
                     End If
-                Case 5 'TIF
+                Case exifBasicInfo.exImageType.TIFF
                     Dim SaveRes As String = SaveAsTIFF(tImage, sNPath, True)
                     If SaveRes.ToLower = sNPath.ToLower Then
                         LoadPic(sNPath)
                     Else
                         ClearPhoto()
                     End If
-                Case 6 'WMF
+                Case exifBasicInfo.exImageType.WMF
                     Dim SaveRes As String = SaveAsWMF(tImage, sNPath, True)
                     If SaveRes.ToLower = sNPath.ToLower Then
                         LoadPic(sNPath)

@@ -455,13 +455,13 @@ Partial Public Class photoManager
                             ' File.Copy without overwrite throws if the temp name already exists.
                             File.Copy(trvSourceFiles.SelectedNode.Name, sTwtTemp)
                             If File.Exists(sTwtTemp) Then
-                                Dim iType As exifBasicInfo.eSupportType = exifBasicInfo.GetImageType(trvSourceFiles.SelectedNode.Name)
+                                Dim iType As exifBasicInfo.exImageType = exifBasicInfo.GetImageType(trvSourceFiles.SelectedNode.Name)
                                 Select Case iType
                                     ' Files of these two types are attached as the plain copy,
                                     ' with no conversion.
-                                    Case exifBasicInfo.eSupportType.NoSupport     ' No Support
-                                    Case exifBasicInfo.eSupportType.EXIFOnly   ' Exif only
-                                    Case exifBasicInfo.eSupportType.ExtendedEXIF, exifBasicInfo.eSupportType.BasicEXIF, exifBasicInfo.eSupportType.ExtendedEXIFBMP
+                                    Case exifBasicInfo.exImageType.Unknown
+                                    Case exifBasicInfo.exImageType.JPEG
+                                    Case exifBasicInfo.exImageType.TIFF, exifBasicInfo.exImageType.PNG, exifBasicInfo.exImageType.BMP
                                         Dim sExisting As String = sTwtTemp
                                         Dim sNew As String = NextFileName(Path.GetTempPath, "~twtTemp", ".jpg", 0).Replace("\\", "\")
                                         ' These types are re-encoded to JPEG at quality 95.
