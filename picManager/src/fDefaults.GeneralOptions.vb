@@ -268,8 +268,8 @@ Partial Public Class fDefaults
             If oDefaults.FilterFilesByDate Then
                 ' 1 is stored for the taken date and 2 for the file date, matching the two
                 ' handlers.
-                If oDefaults.UseDateType <> 1 Then
-                    oDefaults.UseDateType = 1
+                If oDefaults.UseDateType <> UseType.DateTaken Then
+                    oDefaults.UseDateType = UseType.DateTaken
                 End If
                 SynchFormToDefaults()
             End If
@@ -281,8 +281,8 @@ Partial Public Class fDefaults
     Private Sub picUseFileDate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbUseFileDate.Click, picUseFileDate.Click
         Try
             If oDefaults.FilterFilesByDate Then
-                If oDefaults.UseDateType <> 2 Then
-                    oDefaults.UseDateType = 2
+                If oDefaults.UseDateType <> appEnums.enumDateType.FileDate Then
+                    oDefaults.UseDateType = appEnums.enumDateType.FileDate
                 End If
                 SynchFormToDefaults()
             End If

@@ -454,7 +454,7 @@ Partial Public Class photoManager
 
             ' The details dialog opens only for support types 1 and 2. Other files do nothing on
             ' click.
-            If tBasicInfo.SupportType = 2 Or tBasicInfo.SupportType = 1 Then
+            If tBasicInfo.SupportType = EXIF_Helper.clsExifTools.EXIFSupport.ImageMagick Or tBasicInfo.SupportType = EXIF_Helper.clsExifTools.EXIFSupport.EXIF Then
                 Dim fMoreInfo As New fMoreInfo
                 With fMoreInfo
                     .lbTitle.Text = tExtInfo.Title

@@ -117,7 +117,7 @@ Partial Public Class photoManager
                 If ProcessingOptions.FilterFilesByDate Then
                     ' The photo's own date is used only when the file has a supported type and
                     ' UseDateType is 1. In every other case the file date decides.
-                    If oInfo.SupportType <> 0 AndAlso ProcessingOptions.UseDateType = 1 Then
+                    If oInfo.SupportType <> EXIF_Helper.clsExifTools.EXIFSupport.NotSupported AndAlso ProcessingOptions.UseDateType = UseType.DateTaken Then
                         dWork = oInfo.PhotoDate
                     Else
                         dWork = oInfo.FileDate

@@ -137,7 +137,7 @@ Partial Public Class photoManager
                             Dim dt As DateTime
                             ' The photo date is used only when the file has EXIF support and
                             ' UseDateType is 1. In every other case the file date is used.
-                            If Not exifBasic.SupportType = EXIF_Helper.clsExifTools.EXIFSupport.NotSupported AndAlso ProcessingOptions.UseDateType = 1 Then
+                            If Not exifBasic.SupportType = EXIF_Helper.clsExifTools.EXIFSupport.NotSupported AndAlso ProcessingOptions.UseDateType = UseType.DateTaken Then
                                 dt = exifBasic.PhotoDate
                             Else
                                 dt = exifBasic.FileDate
