@@ -111,12 +111,12 @@ Partial Public Class fDefaults
             ' Clicking the tab that is already active does nothing, and so does any value other
             ' than 1 or 2.
             Select Case iProcOptionsTAB
-                Case 1
+                Case TAB01
                     Exit Sub
-                Case 2
+                Case TAB02
                     panSTabProcOpt01.BackgroundImage = My.Resources.dStub01
                     lbStab01.ForeColor = Color.FromArgb(255, 142, 199, 208)
-                    iProcOptionsTAB = 1
+                    iProcOptionsTAB = TAB01
 
                     ' The old panel is hidden and the UI repaints before the new one is shown, so
                     ' the two never draw on top of each other.
@@ -140,12 +140,12 @@ Partial Public Class fDefaults
 
         Try
             Select Case iProcOptionsTAB
-                Case 2
+                Case TAB02
                     Exit Sub
-                Case 1
+                Case TAB01
                     panSTabProcOpt02.BackgroundImage = My.Resources.dStub02
                     lbStab02.ForeColor = Color.FromArgb(255, 142, 199, 208)
-                    iProcOptionsTAB = 2
+                    iProcOptionsTAB = TAB02
                     panDefaults01.Visible = False
                     panSTabProcOpt01.BackgroundImage = My.Resources.dstubNoSelect
                     lbStab01.ForeColor = Color.FromArgb(255, 18, 35, 46)

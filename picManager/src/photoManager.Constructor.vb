@@ -13,7 +13,7 @@ Partial Public Class photoManager
     'Required by the Windows Form Designer
 
     Friend iLicLevel As Integer = 0
-    Dim iProcOptionsTAB As Integer = 1
+    Dim iProcOptionsTAB As Integer = TAB01
     Dim bLoadingPhoto As Boolean = False
     ''' <summary>
     ''' Sits under the all-users application data folder, so every Windows account on the machine

@@ -251,12 +251,12 @@ Partial Public Class photoManager
         Try
             ' Clicking the tab that is already active does nothing.
             Select Case iProcOptionsTAB
-                Case 1
-                Case 2, 3
+                Case TAB01
+                Case TAB02, TAB03
 
                     panSTabProcOpt01.BackgroundImage = My.Resources.STub01
                     lbStab01.ForeColor = Color.FromArgb(255, 142, 199, 208)
-                    iProcOptionsTAB = 1
+                    iProcOptionsTAB = TAB01
 
                     panProcPanel02.Visible = False
                     panProcPanel03.Visible = False
@@ -285,9 +285,9 @@ Partial Public Class photoManager
         Try
 
             Select Case iProcOptionsTAB
-                Case 1
+                Case TAB01
 
-                Case 2, 3
+                Case TAB02, TAB03
 
                     panSTabProcOpt01.BackgroundImage = My.Resources.stubNoSelect01_MClick
 
@@ -303,9 +303,9 @@ Partial Public Class photoManager
         Try
 
             Select Case iProcOptionsTAB
-                Case 1
+                Case TAB01
 
-                Case 2, 3
+                Case TAB02, TAB03
 
                     panSTabProcOpt01.BackgroundImage = My.Resources.stubNoSelect01_MOver
                     panSTabProcOpt01.ForeColor = Color.FromArgb(255, 18, 35, 46)
@@ -322,9 +322,9 @@ Partial Public Class photoManager
         Try
 
             Select Case iProcOptionsTAB
-                Case 1
+                Case TAB01
 
-                Case 2, 3
+                Case TAB02, TAB03
 
                     panSTabProcOpt01.BackgroundImage = My.Resources.stubNoSelect01
 
@@ -339,13 +339,13 @@ Partial Public Class photoManager
     Private Sub lbStab02_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbStab02.Click
         Try
             Select Case iProcOptionsTAB
-                Case 2
+                Case TAB02
 
-                Case 1
+                Case TAB01
 
                     panSTabProcOpt02.BackgroundImage = My.Resources.STub02
                     lbStab02.ForeColor = Color.FromArgb(255, 142, 199, 208)
-                    iProcOptionsTAB = 2
+                    iProcOptionsTAB = TAB02
 
                     panProcPanel01.Visible = False
                     panProcPanel03.Visible = False
@@ -360,11 +360,11 @@ Partial Public Class photoManager
                     panProcPanel02.Visible = True
 
 
-                Case 3
+                Case TAB03
 
                     panSTabProcOpt02.BackgroundImage = My.Resources.STub02
                     lbStab02.ForeColor = Color.FromArgb(255, 142, 199, 208)
-                    iProcOptionsTAB = 2
+                    iProcOptionsTAB = TAB02
 
                     panProcPanel01.Visible = False
                     panProcPanel03.Visible = False
@@ -390,9 +390,9 @@ Partial Public Class photoManager
         Try
 
             Select Case iProcOptionsTAB
-                Case 2
+                Case TAB02
 
-                Case 1, 3
+                Case TAB01, TAB03
 
                     panSTabProcOpt02.BackgroundImage = My.Resources.stubNoSelect02_MClick
 
@@ -408,9 +408,9 @@ Partial Public Class photoManager
         Try
 
             Select Case iProcOptionsTAB
-                Case 2
+                Case TAB02
 
-                Case 1, 3
+                Case TAB01, TAB03
 
                     panSTabProcOpt02.BackgroundImage = My.Resources.stubNoSelect02_MOver
 
@@ -426,9 +426,9 @@ Partial Public Class photoManager
         Try
 
             Select Case iProcOptionsTAB
-                Case 2
+                Case TAB02
 
-                Case 1, 3
+                Case TAB01, TAB03
 
                     panSTabProcOpt02.BackgroundImage = My.Resources.stubNoSelect02
 
@@ -443,13 +443,13 @@ Partial Public Class photoManager
     Private Sub lbStab03_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbStab03.Click
         Try
             Select Case iProcOptionsTAB
-                Case 3
+                Case TAB03
 
-                Case 1, 2
+                Case TAB01, TAB02
 
                     panSTabProcOpt03.BackgroundImage = My.Resources.STub03
                     lbStab03.ForeColor = Color.FromArgb(255, 142, 199, 208)
-                    iProcOptionsTAB = 3
+                    iProcOptionsTAB = TAB03
 
                     panProcPanel01.Visible = False
                     panProcPanel02.Visible = False
@@ -477,9 +477,9 @@ Partial Public Class photoManager
         Try
 
             Select Case iProcOptionsTAB
-                Case 3
+                Case TAB03
 
-                Case 2
+                Case TAB02
 
                     panSTabProcOpt03.BackgroundImage = My.Resources.stubNoSelect02_MClick
 
@@ -495,9 +495,9 @@ Partial Public Class photoManager
         Try
 
             Select Case iProcOptionsTAB
-                Case 3
+                Case TAB03
 
-                Case 2
+                Case TAB02
 
                     panSTabProcOpt03.BackgroundImage = My.Resources.stubNoSelect02_MOver
 
@@ -513,9 +513,9 @@ Partial Public Class photoManager
         Try
 
             Select Case iProcOptionsTAB
-                Case 3
+                Case TAB03
 
-                Case 2
+                Case TAB02
 
                     panSTabProcOpt03.BackgroundImage = My.Resources.stubNoSelect02
 

@@ -28,7 +28,7 @@ Partial Public Class photoManager
             panProcPanel03.Left = 487
             panProcPanel01.Visible = True
 
-            iProcOptionsTAB = 1
+            iProcOptionsTAB = TAB01
             ' The selected tab label gets the light colour and the other two get the dark one.
             ' Keep these in step with the tab images below.
             lbStab01.ForeColor = System.Drawing.Color.FromArgb(CType(CType(142, Byte), Integer), CType(CType(199, Byte), Integer), CType(CType(208, Byte), Integer))

@@ -44,8 +44,7 @@ Partial Public Class photoManager
     Friend oTUser As Twitterizer.TwitterUser
 
     ''' <summary>
-    ''' The tab constants run from 1 to 4. iProcOptionsTAB starts at 0, which matches none of them
-    ''' until a tab is assigned.
+    ''' The tab constants run from 1 to 4. iProcOptionsTAB starts at TAB01, the first options tab.
     ''' </summary>
     Public Const TAB01 As Integer = 1
     Public Const TAB02 As Integer = 2
