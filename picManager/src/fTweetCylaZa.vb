@@ -396,11 +396,11 @@ Public Class fTweetCylaZa
             End If
             ' The 130 limit leaves room for the 9-character " #phMan40" suffix that sending may
             ' append inside the 140 limit.
-            Dim iChars As Integer = CInt(130 - CalcTweetLength).ToString
+            Dim iChars As Integer = 130 - CalcTweetLength()
             lbCharsLeft.Text = "Characters Left: " & iChars.ToString
             ' A negative count turns the label red and warns that the tweet will be truncated.
             If iChars < 0 Then
-                lbCharsLeft.ForeColor = Color.FromArgb(CType(CType(253, Byte), Integer), CType(CType(187, Byte), Integer), CType(CType(187, Byte), Integer))
+                lbCharsLeft.ForeColor = Color.FromArgb(253, 187, 187)
                 sbarExMsg.Text = "Your tweet is too long, it will be truncated !!!   (#phMan40 hashtag will be automatically inserted into your tweet)"
             Else
                 lbCharsLeft.ForeColor = Color.Silver

@@ -415,7 +415,7 @@ Partial Public Class photoManager
             If Not System.IO.File.Exists(sTempFile) Then Return False
             Dim fs As System.IO.FileStream = System.IO.File.Open(sTempFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim src = DirectCast(Image.FromStream(fs, False, False), Bitmap)
-            DirectCast(src, IDisposable).Dispose()
+            src.Dispose()
             fs.Close()
             fs.Dispose()
         Catch ex As Exception

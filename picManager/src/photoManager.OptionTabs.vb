@@ -589,8 +589,7 @@ Partial Public Class photoManager
 
         Try
 
-            Dim cgc As New GpsCoordinate
-            cgc = GpsCoordinate.Parse(tProp.DisplayValue)
+            Dim cgc As GpsCoordinate = GpsCoordinate.Parse(tProp.DisplayValue)
 
             Return cgc.Value.ToString
 

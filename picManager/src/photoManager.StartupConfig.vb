@@ -31,9 +31,9 @@ Partial Public Class photoManager
             iProcOptionsTAB = TAB01
             ' The selected tab label gets the light colour and the other two get the dark one.
             ' Keep these in step with the tab images below.
-            lbStab01.ForeColor = System.Drawing.Color.FromArgb(CType(CType(142, Byte), Integer), CType(CType(199, Byte), Integer), CType(CType(208, Byte), Integer))
-            lbStab02.ForeColor = System.Drawing.Color.FromArgb(CType(CType(18, Byte), Integer), CType(CType(35, Byte), Integer), CType(CType(46, Byte), Integer))
-            lbStab03.ForeColor = System.Drawing.Color.FromArgb(CType(CType(18, Byte), Integer), CType(CType(35, Byte), Integer), CType(CType(46, Byte), Integer))
+            lbStab01.ForeColor = System.Drawing.Color.FromArgb(142, 199, 208)
+            lbStab02.ForeColor = System.Drawing.Color.FromArgb(18, 35, 46)
+            lbStab03.ForeColor = System.Drawing.Color.FromArgb(18, 35, 46)
 
             panSTabProcOpt01.BackgroundImage = My.Resources.STub01
             panSTabProcOpt02.BackgroundImage = My.Resources.stubNoSelect02

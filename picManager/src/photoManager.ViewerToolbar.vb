@@ -67,8 +67,7 @@ Partial Public Class photoManager
                     fnt.Dispose()
 
                 Else
-                    Dim francBrush As Brush = Brushes.White
-                    e.Graphics.FillRectangle(francBrush, e.Bounds)
+                    e.Graphics.FillRectangle(Brushes.White, e.Bounds)
                     Dim NodechkBoxStart As Integer = 16 + (16 * e.Node.Level)
                     Dim iIconStart As Integer = 0 + (16 * e.Node.Level)
                     If tagNode.NodeType <> clsTrvTag.TYPE_FILE Then
