@@ -186,7 +186,11 @@ Public Module UiAid
     ''' oAct sets, as a user fills it and presses OK.
     ''' </summary>
     Public Function OnDialog(Of T As CommonDialog)(oAct As Action(Of T)) As Func(Of Boolean)
+        Dim fAnswered As Form = Nothing
         Return Function()
+                   ' The step ends once the answered window has closed; one answered before its modal loop
+                   ' began is still open then, and is answered again.
+                   If fAnswered IsNot Nothing AndAlso Not fAnswered.Visible Then Return True
                    Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) o.GetType.Name = "DialogForm" AndAlso o.Visible)
                    If f Is Nothing Then Return False
                    Dim oDlg As Object = f.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
@@ -206,7 +210,8 @@ Public Module UiAid
                    Else
                        f.DialogResult = DialogResult.OK
                    End If
-                   Return True
+                   fAnswered = f
+                   Return False
                End Function
     End Function
 
