@@ -55,6 +55,7 @@ Imports Twitterizer
 
             Dim binForm As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
+            binForm.Binder = New AuthFileBinder
             Dim oTmpl As New twtUserAuthInfo
 
             Dim updFile As System.IO.FileStream = File.OpenRead(sPath)
@@ -102,6 +103,7 @@ Imports Twitterizer
             End If
 
             Dim binForm As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            binForm.Binder = New AuthFileBinder
             Dim DicTmp As New Dictionary(Of String, twtUserAuthInfo)
             Dim updFile As System.IO.FileStream = File.OpenRead(sPath)
             DicTmp = binForm.Deserialize(updFile)
@@ -112,6 +114,22 @@ Imports Twitterizer
             Throw ex
         End Try
     End Function
+
+    ''' <summary>
+    '''     Lets the credentials files build only the types they are saved with; any other type
+    '''     in the file is refused before it is built.
+    ''' </summary>
+    Private Class AuthFileBinder
+        Inherits Runtime.Serialization.SerializationBinder
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim tType As Type = Type.GetType(typeName & ", " & assemblyName)
+            If {GetType(twtUserAuthInfo), GetType(OAuthTokenResponse), GetType(Dictionary(Of String, twtUserAuthInfo)),
+                GetType(KeyValuePair(Of String, twtUserAuthInfo)), GetType(KeyValuePair(Of String, twtUserAuthInfo)()),
+                EqualityComparer(Of String).Default.GetType}.Contains(tType) Then Return tType
+            Throw New Runtime.Serialization.SerializationException("Not a Twitter credentials file (" & typeName & ")")
+        End Function
+    End Class
 
 #End Region
 #Region "Properties"
@@ -362,7 +380,7 @@ Public Class twtTweetWord
     Public Property WordType() As Integer
         Get
             'determin the word type
-            Select Case Word.Substring(0, 1).ToLower
+            Select Case Strings.Left(Word, 1).ToLower
                 Case "@"
                     If Word.Trim.Length < 2 Then
                         iWType = WORD_WORD

@@ -142,7 +142,27 @@ Public Class TweetTests
                                                         ClickOn(f.picClose)
                                                     End Sub))
         Assert.Equal("1|@tester|tester" & vbCrLf & Environment.MachineName & "|" & Path.Combine(sTwitter, "avatars", "1.png"), sShown)
+
+        ' A LastUser.bin that holds another kind of object is refused before that object is built.
+        CloseApp()
+        Using fs As FileStream = File.Create(AppFile("LastUser.bin"))
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, New NotCredentials)
+        End Using
+        StartApp()
+        RunModal(Sub() fMain.mnuTweetUs.PerformClick(),
+                 OnForm(Of picManager.fTweetCylaZa)(Sub(f) ClickOn(f.picClose)))
+        Assert.False(NotCredentials.bBuilt)
+        Assert.StartsWith("Not a Twitter credentials file", fMain.sbarExMsg.Text)
     End Sub
+
+    <Serializable>
+    Private Class NotCredentials
+        Public Shared bBuilt As Boolean
+        <Runtime.Serialization.OnDeserialized>
+        Private Sub Built(c As Runtime.Serialization.StreamingContext)
+            bBuilt = True
+        End Sub
+    End Class
 
     <Fact>
     Public Sub AWrongPinIsRefused()
