@@ -104,7 +104,7 @@ Public Sub ProcessPhotos()
             End Try
 
             oCurrentInfo = NextPhoto.Invoke(oCurrentInfo)
-            Dim sFiles() As String = IO.Directory.GetFiles(IO.Path.GetDirectoryName(sCurSource), sTmpBase & "*")
+            Dim sFiles() As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), sTmpBase & "*")
             For Each sTmpFile As String In sFiles
                 Try
                     IO.File.Delete(sTmpFile)
@@ -253,15 +253,15 @@ Public Function RotatePhoto(ByVal iRotation As System.Drawing.Imaging.EncoderVal
         Dim cInfo As System.Drawing.Imaging.ImageCodecInfo
         Select Case iImageType
             Case EXIF_Helper.exifBasicInfo.exImageType.TIFF
-                cInfo = cCodecs(0)
+                cInfo = cCodecs(3)
             Case EXIF_Helper.exifBasicInfo.exImageType.PNG
-                cInfo = cCodecs(2)
+                cInfo = cCodecs(4)
             Case EXIF_Helper.exifBasicInfo.exImageType.JPEG
                 cInfo = cCodecs(1)
             Case EXIF_Helper.exifBasicInfo.exImageType.GIF
-                cInfo = cCodecs(3)
+                cInfo = cCodecs(2)
             Case EXIF_Helper.exifBasicInfo.exImageType.BMP
-                cInfo = cCodecs(4)
+                cInfo = cCodecs(0)
             Case Else
                 oCurrentInfo.ProcessingMessages.Add("Rotate not available for this image type (115)")
                 Return sSource
@@ -668,7 +668,7 @@ Public Function SaveEXIFInfo(ByVal sSourcePath As String, ByVal cRProps As ExifU
         oOpts = Nothing
         Return sFinal
     Catch ex As Exception
-        Return ""
+        Throw ex
     End Try
 End Function
 Private Function WipeGPS(ByVal sSourcePath As String, ByVal cRProps As ExifUtils.Exif.ExifPropertyCollection) As String
@@ -741,7 +741,7 @@ Private Function WipeGPS(ByVal sSourcePath As String, ByVal cRProps As ExifUtils
         oOpts = Nothing
         Return sFinal
     Catch ex As Exception
-        Return ""
+        Throw ex
     End Try
 End Function
 

@@ -250,6 +250,20 @@ Public Class ProcessTests
         Assert.Equal("a.jpg:Error:1", sRows)
     End Sub
 
+    ''' <summary>A photo whose EXIF block is nearly full cannot take the file date: it fails with that reason, and the run goes on.</summary>
+    <Fact>
+    Public Sub APhotoWhoseExifCannotBeWrittenFailsWithItsReasonAndTheRunGoesOn()
+        MakePhoto("src/a.jpg", 40, 20, Tag(37500, New Byte(65469) {}))
+        MakePhoto("src/b.jpg", 40, 20)
+        StartAndCheck()
+        fMain.ProcessingOptions.TargetFolder = Path.Combine(sWork, "out")
+        fMain.ProcessingOptions.EXIFOptions.UseFileDate = True
+        RunModal(Sub() ClickOn(fMain.picProcessChecked), RunEnded(), CloseReview())
+
+        Assert.Equal("a.jpg:Error:1,b.jpg:OK:0", sRows)
+        Assert.Equal({"EXIF data larger than one APP1 segment"}, rv.ProcessedFiles(Path.Combine(sWork, "src", "a.jpg").ToLower).ProcessingMessages)
+    End Sub
+
     <Fact>
     Public Sub ClosingTheReviewDuringARunStopsTheWork()
         StartAndCheckPhotos(8, 400, 300)
