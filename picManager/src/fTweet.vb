@@ -313,8 +313,8 @@ Public Class fTweet
     End Sub
 
     ''' <summary>
-    ''' The image type is read from sTwtTemp, not from sNPath. For types 1 and 2, a save that
-    ''' returns a different path raises an error. Other types are saved as JPEG at quality 100.
+    ''' The image type is read from sTwtTemp, not from sNPath. A save that returns a different path
+    ''' raises an error. Other types than 1 and 2 are saved as JPEG at quality 100.
     ''' </summary>
     Private Sub SavePhoto(tImage As Image, sNPath As String, oExtInfo As clsExtendedInfo)
         Try
@@ -348,6 +348,8 @@ Public Class fTweet
                     If sNPath = sSavedPic Then
                         'Reload the photo
                         LoadPic()
+                    Else
+                        Throw New ApplicationException("Photo Helper Failed To Save Watermark Image (292)")
                     End If
             End Select
         Catch ex As Exception
@@ -929,8 +931,7 @@ Public Class fTweet
             End While
 
             ' EXIF removal takes precedence, and GPS wiping is only tried when EXIF is kept. A
-            ' failed EXIF scrub aborts the send. A failed GPS wipe returns "", and the photo is
-            ' then sent with its GPS data.
+            ' failed EXIF scrub or GPS wipe aborts the send.
             If bRemExif Then
                 Dim sPathNoEXIF As String = EXIF_Scrubber.JPEG_ExifScrub(sPhotoToUpload, commLib.NextFileName(System.IO.Path.GetTempPath, "~PHM", System.IO.Path.GetExtension(sPhotoToUpload), 0))
                 If sPathNoEXIF.Length > 0 AndAlso File.Exists(sPathNoEXIF) Then
@@ -1167,8 +1168,8 @@ Public Class fTweet
 
     ''' <summary>
     ''' GPS values are overwritten with blanks or zero rationals rather than removed. Only the GPS
-    ''' tags present in the source are written. With no GPS tags the source path is returned, and ""
-    ''' is returned on error.
+    ''' tags present in the source are written. With no GPS tags the source path is returned; an
+    ''' error goes to the caller.
     ''' </summary>
     Private Function WipeTweetGPS(ByVal sSourcePath As String, cRProps As ExifPropertyCollection) As String
         Dim sTempPath As String = ""
@@ -1241,7 +1242,7 @@ Public Class fTweet
             End If
 
         Catch ex As Exception
-            Return ""
+            Throw ex
         End Try
     End Function
 

@@ -598,8 +598,8 @@ Partial Public Class photoManager
         End Try
     End Sub
     ''' <summary>
-    ''' Writes tImage over sNPath in the format detected from the source file, then reloads it. Any
-    ''' error is swallowed, so the caller sees no failure.
+    ''' Writes tImage over sNPath in the format detected from the source file, then reloads it. A
+    ''' failed save clears the viewer, and every error goes to the caller.
     ''' </summary>
     Private Sub SavePhoto(ByVal tImage As Drawing.Image, ByVal sNPath As String, ByVal oExtInfo As EXIF_Helper.clsExtendedInfo)
         Try
@@ -615,6 +615,7 @@ Partial Public Class photoManager
                         LoadPic(sNPath)
                     Else
                         ClearPhoto()
+                        Throw New ApplicationException("Photo Helper Failed To Save Watermark Image (292)")
                     End If
                 Case exifBasicInfo.exImageType.BMP
                     Dim SaveRes As String = SaveAsBMP(tImage, sNPath, True)
@@ -622,6 +623,7 @@ Partial Public Class photoManager
                         LoadPic(sNPath)
                     Else
                         ClearPhoto()
+                        Throw New ApplicationException("Photo Helper Failed To Save Watermark Image (292)")
                     End If
                 Case exifBasicInfo.exImageType.PNG
                     Dim SaveRes As String = SaveAsPNG(tImage, sNPath, True)
@@ -629,6 +631,7 @@ Partial Public Class photoManager
                         LoadPic(sNPath)
                     Else
                         ClearPhoto()
+                        Throw New ApplicationException("Photo Helper Failed To Save Watermark Image (292)")
                     End If
                 Case exifBasicInfo.exImageType.TIFF
                     Dim SaveRes As String = SaveAsTIFF(tImage, sNPath, True)
@@ -636,6 +639,7 @@ Partial Public Class photoManager
                         LoadPic(sNPath)
                     Else
                         ClearPhoto()
+                        Throw New ApplicationException("Photo Helper Failed To Save Watermark Image (292)")
                     End If
                 Case exifBasicInfo.exImageType.WMF
                     Dim SaveRes As String = SaveAsWMF(tImage, sNPath, True)
@@ -643,6 +647,7 @@ Partial Public Class photoManager
                         LoadPic(sNPath)
                     Else
                         ClearPhoto()
+                        Throw New ApplicationException("Photo Helper Failed To Save Watermark Image (292)")
                     End If
                 ' Only the five detected types can be saved. Any other type leaves the file
                 ' unchanged and only sets the status text.
@@ -652,6 +657,7 @@ Partial Public Class photoManager
                     'however...
             End Select
         Catch ex As Exception
+            Throw ex
         End Try
     End Sub
 
