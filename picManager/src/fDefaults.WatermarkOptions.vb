@@ -666,7 +666,7 @@ Partial Public Class fDefaults
 
     End Sub
 
-    Private Sub picHelpFixRatation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picHelpFixRotation.Click
+    Private Sub picHelpFixRotation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picHelpFixRotation.Click
         Try
             Dim pbBtn As System.Windows.Forms.PictureBox = sender
             pbBtn.Image = My.Resources.btnHelp19

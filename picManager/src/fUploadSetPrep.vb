@@ -694,7 +694,7 @@ Public Class fUploadSetPrep
         End Try
     End Sub
 
-    Private Sub picHelpFixRatation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpFixRotation.Click
+    Private Sub picHelpFixRotation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picHelpFixRotation.Click
         Try
             Dim PBox As PictureBox = CType(sender, PictureBox)
             PBox.Image = My.Resources.btnHelp19

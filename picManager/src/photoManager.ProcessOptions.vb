@@ -483,7 +483,7 @@ Partial Public Class photoManager
         End Try
     End Sub
 
-    Private Sub picHelpFixRatation_Click(sender As Object, e As EventArgs) Handles picHelpFixRotation.Click
+    Private Sub picHelpFixRotation_Click(sender As Object, e As EventArgs) Handles picHelpFixRotation.Click
         Try
             Dim defPic As PictureBox = sender
             defPic.Image = My.Resources.btnHelp19
